@@ -1,0 +1,56 @@
+Partial Class ctl_cut
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents stb_bl As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents stb_tmd As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents stb_tmd10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd20 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd30 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd40 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd50 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd60 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd70 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd80 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd90 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_tmd100 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl1000 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl900 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl800 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl700 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl600 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl500 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl400 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl300 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl200 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl100 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents stb_bl90 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl80 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl70 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl60 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl50 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl40 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl30 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl20 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb_bl2 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Public WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Public WithEvents HScrollBar1 As System.Windows.Forms.HScrollBar
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsb_select As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsb_div As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' Declares no members, so instances carry only what Object provides.
+''' </summary>
+Public Class pic_mem
+End Class
