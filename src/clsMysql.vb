@@ -173,7 +173,7 @@ Public Class clsMysql
 
         For i As Integer = 0 To ds_tmp.Tables("Tables").Rows.Count - 1
             Dim tableName As String = ds_tmp.Tables("Tables").Rows(i).Item(0)
-            CreateFields(ds_tmp, tableName)
+            all.CreateFields(ds_tmp, tableName)
         Next
     End Sub
 End Class

@@ -97,7 +97,7 @@ Public Class clsOracle
         ' The rename must follow getAllTablesFields, which still reads the column as TABLE_NAME.
         ds_tmp.Tables("Tables").Columns(0).ColumnName = "name"
         dc.ColumnName = "mulLanguage"
-        dc.DataType = Type.GetType("System.Boolean")
+        dc.DataType = System.Type.GetType("System.Boolean")
         dc.DefaultValue = True
         ' Rows already present take the default value when the column is added.
         ds_tmp.Tables("Tables").Columns.Add(dc)
@@ -105,7 +105,7 @@ Public Class clsOracle
         ' A DataColumn can belong to only one table, so a fresh instance is needed.
         dc = New DataColumn
         dc.ColumnName = "type"
-        dc.DataType = Type.GetType("System.String")
+        dc.DataType = System.Type.GetType("System.String")
         dc.DefaultValue = "table"
         ds_tmp.Tables("Tables").Columns.Add(dc)
         Dim tableName As String

@@ -56,7 +56,7 @@ Public Class code_catas
 
         Dim column As DataColumn = New DataColumn()
         column.ColumnName = "xh"
-        column.DataType = Type.GetType("System.Int64")
+        column.DataType = System.Type.GetType("System.Int64")
         column.DefaultValue = 0
         ' The xh column is not in code_cata; it is added after the fetch for the dgc_xh column.
         dt.Columns.Add(column)

@@ -68,7 +68,7 @@ Public Class codes
 
         Dim myColumn As DataColumn = New DataColumn()
         myColumn.ColumnName = "xh"
-        myColumn.DataType = Type.GetType("System.Int64")
+        myColumn.DataType = System.Type.GetType("System.Int64")
         myColumn.DefaultValue = 0
         dt.Columns.Add(myColumn)
         ' The row number continues across pages, so the first row on page 2 is 26.

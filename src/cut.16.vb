@@ -1,4 +1,4 @@
-Public Module cut
+Partial Public Module cut
 
     Public Function create_img(ByVal dt As System.Data.DataTable, ByVal _space_level As String, ByVal a As System.Data.DataRow) As String
         Dim _img As String = ""

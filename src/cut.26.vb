@@ -10,7 +10,7 @@ Imports System.Data.SqlClient 'NameSpace For SqlClient
 Imports MySql.Data.MySqlClient
 Imports System.Data.OracleClient
 
-Public Module cut
+Partial Public Module cut
 
 
     Public Function create_js_move(ByVal dt As DataTable, ByVal div_name As String)

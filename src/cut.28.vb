@@ -41,7 +41,7 @@ Partial Public Module cut
         For i = 0 To bmpData.Width - 1
             Dim col1 As DataColumn = New DataColumn
             col1.ColumnName = "pic_col_" & i
-            col1.DataType = Type.GetType("System.Int16")
+            col1.DataType = System.Type.GetType("System.Int16")
             col1.DefaultValue = 255
             bm_rows.Columns.Add(col1)
         Next
@@ -99,7 +99,7 @@ Partial Public Module cut
             ' when either side is a single pixel.
             If ((Not is_colorExists_hengxiang And is_colorExists_hengxiang_first) Or (is_colorExists_hengxiang And bm_rows_index = bm_rows.Rows.Count - 1)) AndAlso ((Not ((x_max + 1 - x_min) = bmp.Width) Or Not ((y_max + 1 - y_min) = bmp.Height)) And (x_max + 1 - x_min > 1) And (y_max + 1 - y_min > 1)) Then
                 ' The second "|"-separated field of add's return is the id looked up in power.dt.
-                Dim id_new As String = add(Ctl_cut1, x_min + old_x + Ctl_cut1._x, y_min + old_y + Ctl_cut1._y, x_max + 1 - x_min, y_max + 1 - y_min, False, "", "")
+                Dim id_new As String = power.add(Ctl_cut1, x_min + old_x + Ctl_cut1._x, y_min + old_y + Ctl_cut1._y, x_max + 1 - x_min, y_max + 1 - y_min, False, "", "")
                 Dim id_new_arr() As String = id_new.Split("|"c)
                 Dim dt As DataTable = GetDataTableFromDataTable(power.dt, "id=" & id_new_arr(1), "")
 
@@ -177,7 +177,7 @@ Partial Public Module cut
                     ' whatever its width.
                     If bm_cols_index = bm_rows.Columns.Count - 1 Then
                         If ((Not (x_max + 1 - x_min = bmp.Width) Or Not (y_max + 1 - y_min = bmp.Height)) And (x_max + 1 - x_min > 1) And (y_max + 1 - y_min > 1)) Then
-                            Dim id_new As String = add(Ctl_cut1, x_min + old_x + Ctl_cut1._x, y_min + old_y + Ctl_cut1._y, x_max + 1 - x_min, y_max + 1 - y_min, False, "", "")
+                            Dim id_new As String = power.add(Ctl_cut1, x_min + old_x + Ctl_cut1._x, y_min + old_y + Ctl_cut1._y, x_max + 1 - x_min, y_max + 1 - y_min, False, "", "")
                             Dim id_new_arr() As String = id_new.Split("|"c)
                             Dim dt As DataTable = GetDataTableFromDataTable(power.dt, "id=" & id_new_arr(1), "")
 
@@ -226,7 +226,7 @@ Partial Public Module cut
                         If ((Not (w1 = bmp.Width) Or Not (h1 = bmp.Height))) Then
 
 
-                            Dim id_new As String = add(Ctl_cut1, x_min + old_x + Ctl_cut1._x, y_min + old_y + Ctl_cut1._y, x_max + 1 - x_min, y_max + 1 - y_min, False, "", "")
+                            Dim id_new As String = power.add(Ctl_cut1, x_min + old_x + Ctl_cut1._x, y_min + old_y + Ctl_cut1._y, x_max + 1 - x_min, y_max + 1 - y_min, False, "", "")
                             Dim id_new_arr() As String = id_new.Split("|"c)
                             Dim dt As DataTable = GetDataTableFromDataTable(power.dt, "id=" & id_new_arr(1), "")
 
@@ -446,7 +446,7 @@ Partial Public Module cut
         Dim h_new As Integer = p2.Y - p1.Y
         If w_new <= 0 Then Return
         If h_new <= 0 Then Return
-        Dim id_new As String = add(Ctl_cut1, x_new, y_new, w_new, h_new, False, "", "")
+        Dim id_new As String = power.add(Ctl_cut1, x_new, y_new, w_new, h_new, False, "", "")
         Dim id_new_arr() As String = id_new.Split("|"c)
         Dim dt As DataTable = GetDataTableFromDataTable(power.dt, "id=" & id_new_arr(1), "")
 
@@ -500,7 +500,7 @@ Partial Public Module cut
         For i = 0 To bmpData.Width - 1
             Dim col1 As DataColumn = New DataColumn
             col1.ColumnName = "pic_col_" & i
-            col1.DataType = Type.GetType("System.Int16")
+            col1.DataType = System.Type.GetType("System.Int16")
             col1.DefaultValue = 255
             bm_rows.Columns.Add(col1)
         Next
@@ -635,13 +635,13 @@ Partial Public Module cut
         ' middle covers y_min_1 up to x_max_1, and the bottom runs from y_max_1 (equal to x_max_1)
         ' through y_max. Each spans columns x_min to x_max inclusive, hence the + 1 in the widths.
         ' The one-element arrays pass one property name and value with each add.
-        add(Ctl_cut1, x_min + old_x + Ctl_cut1._x, y_min + old_y + Ctl_cut1._y, x_right_1 - x_min + 1, y_min_next - y_min, False, "", "", str_id_s, str_node_s)
+        power.add(Ctl_cut1, x_min + old_x + Ctl_cut1._x, y_min + old_y + Ctl_cut1._y, x_right_1 - x_min + 1, y_min_next - y_min, False, "", "", str_id_s, str_node_s)
         str_id_s(0) = "is_bg_repert_y"
         str_node_s(0) = True
-        add(Ctl_cut1, x_left_1 + old_x + Ctl_cut1._x, y_min_1 + old_y + Ctl_cut1._y, x_right_2 - x_left_1 + 1, x_max_1 - y_min_1, False, "", "", str_id_s, str_node_s)
+        power.add(Ctl_cut1, x_left_1 + old_x + Ctl_cut1._x, y_min_1 + old_y + Ctl_cut1._y, x_right_2 - x_left_1 + 1, x_max_1 - y_min_1, False, "", "", str_id_s, str_node_s)
         str_id_s(0) = "is_bg_out"
         str_node_s(0) = True
-        add(Ctl_cut1, x_left_2 + old_x + Ctl_cut1._x, y_max_1 + old_y + Ctl_cut1._y, x_right_3 - x_left_2 + 1, y_max - y_max_1 + 1, False, "", "", str_id_s, str_node_s)
+        power.add(Ctl_cut1, x_left_2 + old_x + Ctl_cut1._x, y_max_1 + old_y + Ctl_cut1._y, x_right_3 - x_left_2 + 1, y_max - y_max_1 + 1, False, "", "", str_id_s, str_node_s)
 
         Dim t2 As DateTime = Now
         Dim span As System.TimeSpan = t2.Subtract(t1)

@@ -3,7 +3,7 @@ Imports System.Data
 Imports System.Data.SqlClient
 Imports System.Windows.Forms
 
-Public Module cut
+Partial Public Module cut
     '取li的上级上级div_css。一般用在二级导航
     Public Function get_li_up_css_name(ByVal li_row As DataRow) As String
         Dim msg, css_name As String

@@ -60,7 +60,7 @@ Public Class dlg_data_tj
                 sql = "select * from " & data_table.Text
             End If
 
-            Dim Ds As DataTable = GetDataTable(sql)
+            Dim Ds As DataTable = data_all.GetDataTable(sql)
 
             DataGrid3.DataSource = Ds
             ' Bind follows the grid's current row. Button1 and the double-click read Bind.Current.
@@ -265,7 +265,7 @@ Public Class dlg_data_tj
             Else
                 sql = "select * from  " & data_table.Text
             End If
-            Dim Ds As DataTable = GetDataTable(sql)
+            Dim Ds As DataTable = data_all.GetDataTable(sql)
             DataGrid3.DataSource = Ds
             Bind = BindingContext(Ds)
 
@@ -306,7 +306,7 @@ Public Class dlg_data_tj
                         sql = "select * from " & ds_table
                     End If
 
-                    Dim Ds As DataTable = GetDataTable(sql)
+                    Dim Ds As DataTable = data_all.GetDataTable(sql)
                     DataGrid3.DataSource = Ds
                     Bind = BindingContext(Ds)
                 End If
@@ -339,7 +339,7 @@ Public Class dlg_data_tj
                         sql = "select * from " & ds_table & temp
                     End If
 
-                    Dim Ds As DataTable = GetDataTable(sql)
+                    Dim Ds As DataTable = data_all.GetDataTable(sql)
                     DataGrid3.DataSource = Ds
                     Bind = BindingContext(Ds)
                 End If

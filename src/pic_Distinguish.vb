@@ -136,7 +136,7 @@ Public Class pic_Distinguish
         For x = 0 To cBitmapData.Width - 1
             Dim dc As New DataColumn
             dc.ColumnName = "pic_col_" & x
-            dc.DataType = Type.GetType("System.Int16")
+            dc.DataType = System.Type.GetType("System.Int16")
             dc.DefaultValue = 255
             dt.Columns.Add(dc)
         Next
@@ -180,7 +180,7 @@ Public Class pic_Distinguish
         For x = 0 To cBitmapData.Width - 1
             Dim dc As New DataColumn
             dc.ColumnName = "pic_col_" & x
-            dc.DataType = Type.GetType("System.Int16")
+            dc.DataType = System.Type.GetType("System.Int16")
             dc.DefaultValue = 255
             dt.Columns.Add(dc)
         Next
@@ -641,49 +641,49 @@ Public Class pic_Distinguish
         Dim dt As New DataTable
         dc = New DataColumn
         dc.ColumnName = "c"
-        dc.DataType = Type.GetType("System.Int16")
+        dc.DataType = System.Type.GetType("System.Int16")
         dc.DefaultValue = 255
         dt.Columns.Add(dc)
         dc = New DataColumn
         dc.ColumnName = "r"
-        dc.DataType = Type.GetType("System.Int16")
+        dc.DataType = System.Type.GetType("System.Int16")
         dc.DefaultValue = 255
         dt.Columns.Add(dc)
         dc = New DataColumn
         dc.ColumnName = "g"
-        dc.DataType = Type.GetType("System.Int16")
+        dc.DataType = System.Type.GetType("System.Int16")
         dc.DefaultValue = 255
         dt.Columns.Add(dc)
         dc = New DataColumn
         dc.ColumnName = "b"
-        dc.DataType = Type.GetType("System.Int16")
+        dc.DataType = System.Type.GetType("System.Int16")
         dc.DefaultValue = 255
         dt.Columns.Add(dc)
 
         Dim mt As New DataTable
         dc = New DataColumn
         dc.ColumnName = "c"
-        dc.DataType = Type.GetType("System.Int16")
+        dc.DataType = System.Type.GetType("System.Int16")
         dc.DefaultValue = 255
         mt.Columns.Add(dc)
         dc = New DataColumn
         dc.ColumnName = "r"
-        dc.DataType = Type.GetType("System.Int16")
+        dc.DataType = System.Type.GetType("System.Int16")
         dc.DefaultValue = 255
         mt.Columns.Add(dc)
         dc = New DataColumn
         dc.ColumnName = "g"
-        dc.DataType = Type.GetType("System.Int16")
+        dc.DataType = System.Type.GetType("System.Int16")
         dc.DefaultValue = 255
         mt.Columns.Add(dc)
         dc = New DataColumn
         dc.ColumnName = "b"
-        dc.DataType = Type.GetType("System.Int16")
+        dc.DataType = System.Type.GetType("System.Int16")
         dc.DefaultValue = 255
         mt.Columns.Add(dc)
         dc = New DataColumn
         dc.ColumnName = "num"
-        dc.DataType = Type.GetType("System.Int32")
+        dc.DataType = System.Type.GetType("System.Int32")
         dc.DefaultValue = 0
         mt.Columns.Add(dc)
         Dim al1 As New ArrayList

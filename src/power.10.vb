@@ -390,7 +390,7 @@ Partial Public Module power
             ' exact and case-sensitive, and rows come from the module-level dt.
             For i As Integer = 0 To dt.Rows.Count - 1
                 If dt.Rows(i).Item("is_swf_switch").ToString = "1" And dt.Rows(i).Item("is_swf_switch_type").ToString = "Bcastr4" Then
-                    create_flash_switch_code4_xml(dt, "", dt.Rows(i), file_path)
+                    swf_bcastr4.create_flash_switch_code4_xml(dt, "", dt.Rows(i), file_path)
                 End If
             Next
         End If

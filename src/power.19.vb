@@ -11,17 +11,13 @@ Imports MySql.Data.MySqlClient
 Imports System.Security.Cryptography
 Imports ScintillaNet
 
-Public Module power
+Partial Public Module power
 
     Public Structure PicSize
         Dim direct As String
         Dim id As String
     End Structure
 
-    Public dt_system_set As DataTable
-    Public ofd_img_select As OpenFileDialog
-
-    Public NL As String
 
     Public Sub un_rar()
         Dim str_path As String = Application.StartupPath

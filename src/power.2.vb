@@ -1,10 +1,4 @@
-Public Module power
-    Public operation_flag As String
-    Public dt As DataTable
-    Public dt_system_set As DataTable
-    Public flag_select_id As String
-    Public flag_select_index As String
-    Public percent As Decimal
+Partial Public Module power
     '增加一个切片
     Public Function add(ByVal Ctl_cut1 As ctl_cut, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer, ByVal is_tab_item As String, ByVal is_html_tab_item_father As String, ByVal is_html_tab_item_caption As String, ByVal fields() As String, ByVal values() As String) As String
         ' Any new region marks the design as unsaved.

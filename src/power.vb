@@ -46,7 +46,7 @@ Partial Public Module power
     Public is_picture_refresh As Boolean = False
     Public design_file_name As String = Application.StartupPath & "\resouce.gl.xml"
     Public preview_file_name As String = ""
-    Public iniPath As String = ""
+    Public iniPath As String = all.iniPath
 
     Public copyright As String = ""
     Public copyright1 As String = ""

@@ -57,6 +57,7 @@ Public Module repeater
         dt_repeater_index = dt_array.Count - 1
     End Sub
 End Module
+#If False Then
 Public Module repeater1
     Public dt_rp As DataTable = New DataTable
     Public Sub init_dt_rp()
@@ -157,3 +158,4 @@ Public Module repeater1
         dt_rp.Rows.Add(dr)
     End Sub
 End Module
+#End If
