@@ -428,4 +428,23 @@ Public Class dlg_files
             seek_treeview_and_insert(n, filename)
         Next
     End Sub
+
+    ''' <summary>
+    ''' Fills the site-folder tree, watches site_path when it exists and lists the tables of the
+    ''' data-source design.
+    ''' </summary>
+    Private Sub dlg_links_Load(ByVal sender As Object, ByVal e As EventArgs)
+        power.fill_site_tree(TreeView1)
+        If power.site_path <> "" AndAlso Directory.Exists(power.site_path) Then FileSystemWatcher1.Path = power.site_path
+        data_table.Items.Clear()
+        If data_all.ds_data.Tables.Contains("tables") Then
+            For Each r As DataRow In power.GetDataTableFromDataTable(data_all.ds_data.Tables("tables"), "", "name").Rows
+                data_table.Items.Add(r("name"))
+            Next
+        End If
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs)
+        power.fill_site_tree(TreeView1)
+    End Sub
 End Class

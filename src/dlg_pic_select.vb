@@ -224,4 +224,11 @@ Public Class dlg_pic_select
     Private Sub TreeView1_NodeMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseClick
       
     End Sub
+
+    ''' <summary>
+    ''' Rebuilds the site-folder tree (Tag "folder"/"file", full path in ToolTipText).
+    ''' </summary>
+    Public Sub fill_tree()
+        power.fill_site_tree(TreeView1)
+    End Sub
 End Class

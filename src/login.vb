@@ -78,7 +78,7 @@ Public Class login
                         reg.userstatus = s_arry(2)
                         reg.is_reg = True
                         Dim ss As String
-                        ss = "http://www.cyvodor.example/active/" & reg.userid & "/gl.txt"
+                        ss = My.Settings.site_url & "active/" & reg.userid & "/gl.txt"
                         power.DownFile(ss, Application.StartupPath & "/gl.license")
                         MessageBox.Show("Congratulations, register successfully! The software will automatically restart.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Shell(Application.ExecutablePath, AppWinStyle.NormalFocus, False)

@@ -510,7 +510,7 @@ Partial Public Module power
         Else
             Try
                 Dim objNetRequest As HttpWebRequest = _
-                CType(WebRequest.Create(New Uri("http://www.product-site.example")), _
+                CType(WebRequest.Create(New Uri(My.Settings.site_url)), _
                 HttpWebRequest)
                 objNetRequest.Credentials = CredentialCache.DefaultCredentials
                 Dim objNetResponse As HttpWebResponse = _

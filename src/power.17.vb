@@ -349,9 +349,6 @@ Partial Public Module power
     ''' resets shared state, runs the progress dialog, and then shows the code and the messages.
     ''' </summary>
     Public Sub run(ByVal file_name As ToolStripTextBox, ByVal Uc_property1 As uc_property, ByVal TextBox1 As ScintillaNet.Scintilla, ByVal TreeView1 As TreeView, ByVal Ctl_cut1 As ctl_cut)
-        ' These flags are reset at the start of every run.
-        is_create_edit_code = False
-        is_create_data_banner_admin = False
         If file_name.Text = "" Then
             MessageBox.Show("Please enter the file name!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
             file_name.Focus()
@@ -373,7 +370,6 @@ Partial Public Module power
             Uc_property1.lbl_tip.Text = "Auto Successfully saved"
         End If
         all.is_out_cancel = False
-        _is_out_all = False
         ' These shared fields collect output during the progress dialog and are read back
         ' afterwards. They are emptied first so a previous run's text does not carry over.
         TextBox1.Text = ""
@@ -390,6 +386,10 @@ Partial Public Module power
         ' ShowDialog blocks until the dialog closes, so div_content and _err are read only after
         ' generation ends.
         dlg_progress1.ShowDialog()
+        ' The variant flags that a command set before this run hold for this run only.
+        is_create_edit_code = False
+        is_create_data_banner_admin = False
+        _is_out_all = False
 
 
         TextBox1.Text = div_content

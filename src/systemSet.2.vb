@@ -1,7 +1,7 @@
 Partial Public Class systemSet
     Inherits System.Windows.Forms.Form
 
-    Dim frm As dlg_set_subject
+    Dim frm As New dlg_set_subject
     Dim template_file As String
 
     Friend WithEvents title As System.Windows.Forms.TextBox
@@ -82,7 +82,7 @@ Partial Public Class systemSet
     End Sub
 
 
-    Private Sub link_active_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles link_active.Load
+    Private Sub link_active_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles link_active.Load, txt_bgcolor.Load
 
     End Sub
 

@@ -321,13 +321,13 @@ Partial Public Class systemSet
         ' All page options come from row 0 of dt_system_set, so the table must hold at least one
         ' row.
         img_auto_size_bg_color.color = dt_system_set.Rows(0).Item("img_auto_size_bg_color")
-        color_cut.color = _color_cut
-        color_help_line.color = _color_help_line
-        color_area_select.color = _color_area_select
-        color_cut_selected.color = _color_cut_selected
-        color_cut_normal.color = _color_cut_normal
-        color_ul.color = _color_ul
-        color_li.color = _color_li
+        color_cut.color = power._color_cut
+        color_help_line.color = power._color_help_line
+        color_area_select.color = power._color_area_select
+        color_cut_selected.color = power._color_cut_selected
+        color_cut_normal.color = power._color_cut_normal
+        color_ul.color = power._color_ul
+        color_li.color = power._color_li
 
         css_body.Text = cut.css_body
         If cut.css_body_create = "1" Then

@@ -117,7 +117,7 @@ Public Class uc_memberAdd
 
         Dim Webbrowse1 As New WebBrowser
         Dim postdata() As Byte
-        Dim uriAdd As New Uri("http://www.product-site.example/product_reg.aspx")
+        Dim uriAdd As New Uri(My.Settings.site_url & "product_reg.aspx")
         Dim headers As String
         Dim targetFrame As String = "_blank"
         Dim encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding("gb2312")

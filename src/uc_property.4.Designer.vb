@@ -17,11 +17,11 @@ Partial Class uc_property
         Me.template_item_field_title.Name = "template_item_field_title"
         Me.template_item_field_title.Size = New System.Drawing.Size(80, 20)
         Me.template_item_field_title.TabIndex = 92
-        Me.renvezo_field.FormattingEnabled = True
-        Me.renvezo_field.Location = New System.Drawing.Point(262, 5)
-        Me.renvezo_field.Name = "renvezo_field"
-        Me.renvezo_field.Size = New System.Drawing.Size(73, 22)
-        Me.renvezo_field.TabIndex = 90
+        Me.guanlian_field.FormattingEnabled = True
+        Me.guanlian_field.Location = New System.Drawing.Point(262, 5)
+        Me.guanlian_field.Name = "guanlian_field"
+        Me.guanlian_field.Size = New System.Drawing.Size(73, 22)
+        Me.guanlian_field.TabIndex = 90
         Me.Label83.AutoSize = True
         Me.Label83.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Label83.Location = New System.Drawing.Point(167, 9)

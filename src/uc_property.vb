@@ -20,7 +20,6 @@ Partial Public Class uc_property
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents renvezo_field As System.Windows.Forms.ComboBox
     Friend WithEvents is_flash_file As uc_file_select
     Friend WithEvents is_insert_pic_url As uc_file_select
     Friend WithEvents isVedioFile As uc_file_select
@@ -171,7 +170,7 @@ Partial Public Class uc_property
     ''' resolves to the field. Where only a type can appear, such as after New or As, it resolves to
     ''' the type.
     ''' </summary>
-    Public dlg_border As dlg_border
+    Public dlg_border As New dlg_border
     ''' <summary>
     ''' Like the other plain Public fields, these menu items are Nothing until assigned. A Click
     ''' handler for one of them has to be added with AddHandler once the item exists.
@@ -188,5 +187,5 @@ Partial Public Class uc_property
     ''' This field is Private and is Nothing until assigned, so any dialog use through it has to
     ''' create or receive an instance first.
     ''' </summary>
-    Dim frm_name As dlg_name
+    Dim frm_name As New dlg_name
 End Class

@@ -1,0 +1,295 @@
+''' <summary>
+''' The main window. It hosts one uc_div_edit (slice tree, canvas and property panel), the page
+''' code and CSS views and the menus, and hands its parts to the routines of the power, cut and
+''' data modules, which do the work.
+''' </summary>
+Public Class frm_main
+    Private Ctl_cut1 As ctl_cut
+    Private TreeView1 As TreeView
+    Private Uc_property1 As uc_property
+    Private lbl_tip As Label
+    Private data_table_pick As New ToolStripComboBox
+
+    Private Function menu(ByVal text As String) As ToolStripMenuItem
+        menu = New ToolStripMenuItem(text)
+        MenuStrip1.Items.Add(menu)
+    End Function
+
+    Private Function item(ByVal parent As ToolStripMenuItem, ByVal text As String, ByVal h As EventHandler) As ToolStripMenuItem
+        item = New ToolStripMenuItem(text, Nothing, h)
+        parent.DropDownItems.Add(item)
+    End Function
+
+    Private Sub frm_main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Ctl_cut1 = Uc_div_edit1.Ctl_cut1
+        TreeView1 = Uc_div_edit1.TreeView1
+        Uc_property1 = Uc_div_edit1.Uc_property1
+        lbl_tip = Uc_property1.lbl_tip
+        Uc_property1.dlg_border = New dlg_border
+        AddHandler Ctl_cut1._import_pic, AddressOf Ctl_cut1__import_pic
+        AddHandler Uc_property1.TabControl2.SelectedIndexChanged, Sub(s, a) _property_select_tab_index = Uc_property1.TabControl2.SelectedIndex
+        init_menu()
+
+        ' Start-up: lib.ini, the name, sprite and undo tables, pending update archives, the trial
+        ' count, the recent and history menus, then the blank design.
+        If IO.File.Exists(all.iniPath) Then
+            For Each line As String In IO.File.ReadAllLines(all.iniPath)
+                If line.StartsWith("pic_edit_soft=") Then pic_edit_soft = line.Substring(14)
+            Next
+        End If
+        names.fill_array()
+        out_bgs.init_dt_tj()
+        repeater.init_dt_rp()
+        power.un_rar()
+        reg.count_use()
+        For Each r As Object In New Object() {rc, rc1, rc2}
+            r.form = Me : r.TreeView1 = TreeView1 : r.Ctl_cut1 = Ctl_cut1 : r.lbl_tip = lbl_tip
+            r.SaveFileDialog1 = SaveFileDialog1 : r.SaveFileDialog2 = SaveFileDialog2 : r.FolderBrowserDialog1 = FolderBrowserDialog1
+            r.TextBox1 = TextBox1 : r.rtb_css = rtb_css : r.file_name = file_name : r.file_ext = file_ext
+        Next
+        rc.init()
+        open_design1(design_file_name, Me, TreeView1, Ctl_cut1, lbl_tip, SaveFileDialog1, SaveFileDialog2, FolderBrowserDialog1, TextBox1, rtb_css, file_name, file_ext)
+        init_history()
+        operation_flag = "select"
+        node_select_status = True
+        init_ok = True
+    End Sub
+
+    Private Sub init_history()
+        rc1.cut_full_file_name = design_file_name
+        rc2.cut_full_file_name = design_file_name
+        rc1.init()
+        rc2.init()
+    End Sub
+
+    Private Sub init_menu()
+        Dim m As ToolStripMenuItem = menu("&File")
+        item(m, "&New", Sub(s, e)
+                            new_design(Ctl_cut1, TreeView1)
+                            Me.Text = design_file_name
+                        End Sub)
+        item(m, "&Open...", Sub(s, e)
+                                open_design(Me, TreeView1, Ctl_cut1, lbl_tip, SaveFileDialog1, SaveFileDialog2, FolderBrowserDialog1, TextBox1, rtb_css, file_name, file_ext)
+                                init_history()
+                            End Sub)
+        rc.mLastFile = item(m, "Recent files", Nothing)
+        item(m, "Clear recent files", Sub(s, e) rc.ClearRecentFiles())
+        rc1.mLastFile = item(m, "History versions", Nothing)
+        rc2.mLastFile = item(m, "History versions (more)", Nothing)
+        item(m, "&Save", Sub(s, e)
+                             ' The blank design beside the program is a template: it is saved under a new name.
+                             If design_file_name = Application.StartupPath & "\resouce.gl.xml" Then save_design(Me) Else save_dt1()
+                         End Sub)
+        item(m, "Save &As...", Sub(s, e) save_design(Me))
+        item(m, "E&xit", Sub(s, e) Me.Close())
+
+        m = menu("&Edit")
+        item(m, "&Undo", Sub(s, e) edit(Sub() repeater.go_pre("cut")))
+        item(m, "&Redo", Sub(s, e) edit(Sub() repeater.go_next(Ctl_cut1, "cut")))
+        item(m, "&Copy slices", Sub(s, e) copyDiv())
+        item(m, "Cu&t slices", Sub(s, e) edit(Sub() cutDiv()))
+        item(m, "&Paste slices", Sub(s, e) edit(Sub() PasteDiv(Ctl_cut1)))
+        item(m, "&Delete branch", Sub(s, e) edit(Sub() DeleteTreeDiv(TreeView1)))
+        item(m, "&Find and replace...", Sub(s, e) edit(Sub() Call New dlg_find_replace().ShowDialog()))
+        item(m, "Add &text to slices...", Sub(s, e) edit(Sub() Call New dlg_add_text().ShowDialog()))
+
+        m = menu("&View")
+        For Each t As String() In New String()() {New String() {"Only backgrounds", "bg"}, New String() {"Only images", "img"}, New String() {"Only data tables", "data_table"}, New String() {"Only controls", "control"}, New String() {"Only fields", "field"}}
+            Dim flag As String = t(1)
+            Dim mi As ToolStripMenuItem = item(m, t(0), Nothing)
+            mi.CheckOnClick = True
+            AddHandler mi.CheckedChanged, Sub(s, e)
+                                              Select Case flag
+                                                  Case "bg" : Ctl_cut1._is_show_cut_bg = mi.Checked
+                                                  Case "img" : Ctl_cut1._is_show_cut_img = mi.Checked
+                                                  Case "data_table" : Ctl_cut1._is_show_cut_data_table = mi.Checked
+                                                  Case "control" : Ctl_cut1._is_show_cut_control = mi.Checked
+                                                  Case "field" : Ctl_cut1._is_show_cut_field = mi.Checked
+                                              End Select
+                                              Ctl_cut1.PictureBox1.Refresh()
+                                          End Sub
+        Next
+        Dim lang As ToolStripMenuItem = item(m, "Interface language", Nothing)
+        item(lang, "English", Sub(s, e) LanguageHelper.SetLanguage("en", Me))
+        item(lang, "中文", Sub(s, e) LanguageHelper.SetLanguage("zh-CN", Me))
+        item(m, "&Preview", Sub(s, e) open_path(preview_file_name))
+        item(m, "Open site folder", Sub(s, e) open_path(site_path))
+
+        m = menu("&Slices")
+        item(m, "Auto-slice the whole picture", Sub(s, e)
+                                                    If newImage Is Nothing Then Exit Sub
+                                                    cut.autoDraw1(Ctl_cut1, newImage, cut.SetBitMapToBlackAndWhite(New Bitmap(newImage)), 0, 0, True)
+                                                    edit(Nothing)
+                                                End Sub)
+        item(m, "Split the selected frame", Sub(s, e) split_selected(False))
+        item(m, "Split the selected slice by image analysis", Sub(s, e) split_selected(True))
+        item(m, "Top / middle / bottom...", Sub(s, e)
+                                                Dim dlg As New dlg_auto_set
+                                                dlg.Ctl_cut1 = Ctl_cut1
+                                                edit(Sub() dlg.ShowDialog())
+                                            End Sub)
+        item(m, "Equal slices across...", Sub(s, e)
+                                              _dlg_create_cut.Ctl_cut1 = Ctl_cut1
+                                              _dlg_create_cut.old_w = selected_size("w")
+                                              edit(Sub() _dlg_create_cut.ShowDialog())
+                                          End Sub)
+        item(m, "Equal slices down...", Sub(s, e)
+                                            _dlg_create_cut_h.Ctl_cut1 = Ctl_cut1
+                                            _dlg_create_cut_h.old_h = selected_size("h")
+                                            edit(Sub() _dlg_create_cut_h.ShowDialog())
+                                        End Sub)
+        item(m, "Add ASP.NET form region", Sub(s, e) edit(Sub() add_aspnet_form(Ctl_cut1)))
+        item(m, "Rebuild nesting", Sub(s, e) edit(Sub() refresh_structure()))
+
+        m = menu("&Generate")
+        item(m, "Generate page (F5)", Sub(s, e) generate())
+        item(m, "Static page and program files", Sub(s, e)
+                                                     is_create_static = True
+                                                     generate()
+                                                     is_create_static = False
+                                                 End Sub)
+        item(m, "Batch inner pages...", Sub(s, e)
+                                            If _dlg_out_all.ShowDialog() <> DialogResult.OK Then Exit Sub
+                                            _is_out_all = True
+                                            generate()
+                                        End Sub)
+        item(m, "JSP list / add page", Sub(s, e)
+                                           all.nowTable = data_table_pick.Text
+                                           is_create_edit_code = True
+                                           generate()
+                                       End Sub)
+        item(m, "Data banner admin", Sub(s, e)
+                                         is_create_data_banner_admin = True
+                                         generate()
+                                     End Sub)
+        item(m, "Export slices", Sub(s, e) out_pic(dt, Ctl_cut1, div_name, False))
+
+        m = menu("&Database")
+        item(m, "&Connect...", Sub(s, e) Call New dlg_connet().ShowDialog())
+        item(m, "Save data design", Sub(s, e) autoSave())
+        item(m, "Open data design...", Sub(s, e) open_data_design())
+        m.DropDownItems.Add(data_table_pick)
+        AddHandler m.DropDownOpening, Sub(s, e)
+                                          data_table_pick.Items.Clear()
+                                          For Each t As DataTable In ds_data.Tables
+                                              If t.TableName <> "Tables" And t.TableName <> "DataSet" Then data_table_pick.Items.Add(t.TableName)
+                                          Next
+                                      End Sub
+        item(m, "Generate data code...", Sub(s, e) generate_data_code(data_table_pick.Text))
+        item(m, "Code library...", Sub(s, e) Call New dlg_code_select().ShowDialog())
+
+        m = menu("&Tools")
+        item(m, "&Options...", Sub(s, e) Call New systemSet().ShowDialog())
+        item(m, "&Register...", Sub(s, e) Call New login().ShowDialog())
+        item(m, "&Buy...", Sub(s, e)
+                               Dim f As New Form
+                               f.Size = New Size(720, 560)
+                               f.Controls.Add(New uc_memberAdd With {.Dock = DockStyle.Fill})
+                               f.ShowDialog()
+                           End Sub)
+    End Sub
+
+    ' The command runs, then the tree is built anew and the canvas redrawn.
+    Private Sub edit(ByVal command As Action)
+        If command IsNot Nothing Then command()
+        Uc_div_edit1.refresh_tree()
+        Ctl_cut1.PictureBox1.Refresh()
+    End Sub
+
+    Private Sub generate()
+        run(file_name, Uc_property1, TextBox1, TreeView1, Ctl_cut1)
+        TabControl1.SelectedTab = TabPage代码
+    End Sub
+
+    Private Function selected_size(ByVal field As String) As Integer
+        If flag_select_id = "," Then Return 0
+        Return GetDataTableFromDataTable(dt, "id in (" & flag_select_id.Substring(1, flag_select_id.Length - 2) & ")", "").Rows(0)(field)
+    End Function
+
+    ' The selected slice's part of the picture is split: by its frame (cut.autoDrawSubDiv) or by
+    ' image analysis (pic_Distinguish.auto_split_div).
+    Private Sub split_selected(ByVal by_analysis As Boolean)
+        If newImage Is Nothing Or flag_select_id = "," Then Exit Sub
+        Dim dr As DataRow = dt.Select("id in (" & flag_select_id.Substring(1, flag_select_id.Length - 2) & ")")(0)
+        Dim part As New Bitmap(CInt(dr("w")), CInt(dr("h")))
+        Using g As Graphics = Graphics.FromImage(part)
+            g.DrawImage(newImage, New Rectangle(0, 0, part.Width, part.Height), New Rectangle(dr("x"), dr("y"), part.Width, part.Height), GraphicsUnit.Pixel)
+        End Using
+        If by_analysis Then
+            Call New pic_Distinguish().auto_split_div(dr, Ctl_cut1, part, cut.SetBitMapToBlackAndWhite(part), dr("x"), dr("y"))
+        Else
+            cut.autoDrawSubDiv(Ctl_cut1, cut.SetBitMapToBlackAndWhite(part), dr("x"), dr("y"))
+        End If
+        edit(Nothing)
+    End Sub
+
+    Private Sub open_path(ByVal path As String)
+        Try
+            If path <> "" Then Process.Start(path)
+        Catch ex As Exception
+            MessageBox.Show(path & NL & ex.Message, "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    ' The reverse of autoSave: the tables, then the connection values from the "DataSet" table.
+    Private Sub open_data_design()
+        Dim f As New OpenFileDialog
+        f.Filter = "xml|*.xml"
+        If f.ShowDialog() <> DialogResult.OK Then Exit Sub
+        dsfile = f.FileName
+        ds_data = New DataSet
+        ds_data.ReadXml(dsfile)
+        all.compareFields(ds_data)
+        all.update_maxlen()
+        Dim r As DataRow = ds_data.Tables("dataset").Rows(0)
+        _data_type = r("dataType").ToString : _data_ip = r("ip").ToString : _data_port = r("port").ToString
+        _data_username = r("username").ToString : _data_password = r("password").ToString
+        _data_base = r("database").ToString : _data_codeType = r("codeType").ToString
+    End Sub
+
+    Private Sub Ctl_cut1__import_pic()
+        newImage = Ctl_cut1.pic_image
+        pic_file = dt_system_set.Rows(0)("source_pic").ToString
+        Ctl_cut1.PictureBox1.Refresh()
+    End Sub
+
+    Private Sub file_name_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles file_name.TextChanged
+        div_name = file_name.Text
+        If dt_system_set.Rows.Count > 0 Then dt_system_set.Rows(0)("div_name") = file_name.Text
+    End Sub
+
+    Private Sub file_ext_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles file_ext.SelectedIndexChanged
+        If dt_system_set.Rows.Count = 0 Then Exit Sub
+        dt_system_set.Rows(0)("file_ext") = file_ext.Text
+        SetLanguage(TextBox1, "")
+    End Sub
+
+    Private Sub ToolStripUcSlider1_ScroolChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripUcSlider1.ScroolChanged
+        Ctl_cut1.PictureBox1.Refresh()
+    End Sub
+
+    Private Sub frm_main_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If Ctl_cut1.is_in_selected Or e.KeyCode = Keys.F5 Then
+            key_deal(Me, Ctl_cut1, TreeView1, e, file_name, Uc_property1, TextBox1)
+            init_old_position()
+            If flag_select = "单选" Then Uc_div_edit1.update_property_panel()
+        End If
+        Ctl_cut1.PictureBox1.Refresh()
+    End Sub
+
+    Private Sub frm_main_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+        If e.KeyCode = Keys.Space Then operation_flag = "select"
+        select_shift = False
+        Ctl_cut1.PictureBox1.Refresh()
+    End Sub
+
+    Private Sub frm_main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If Not _is_Save Then
+            Select Case MessageBox.Show("Save the changes to the current document?", "Information", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+                Case DialogResult.Yes : save_dt1()
+                Case DialogResult.Cancel : e.Cancel = True : Exit Sub
+            End Select
+        End If
+        cut.clear_tmpfile()
+    End Sub
+End Class
