@@ -764,12 +764,11 @@ Public Class uc_div_edit
                     Uc_property1.form_js_submit.action_click.Items.Clear()
 
                     Dim sss() As String
-                    ' Form submit actions are split on "|", not on the "♣" used by the click and
-                    ' mouse actions.
-                    sss = dt.Rows(s_i).Item("form_js_submit").ToString.Split("|")
+                    ' Form submit actions are stored as the click and mouse actions are: Text☂Tag♣.
+                    sss = dt.Rows(s_i).Item("form_js_submit").ToString.Split("♣")
                     For i1 As Integer = 0 To sss.Length - 1 Step 1
                         If sss(i1) <> "" Then
-                            Uc_property1.form_js_submit.action_click.Items.Add(sss(i1))
+                            Uc_property1.form_js_submit.add_item(sss(i1))
                         End If
                     Next
                 Else
@@ -780,10 +779,10 @@ Public Class uc_div_edit
                     Uc_property1.form_server_submit.action_click.Items.Clear()
 
                     Dim sss() As String
-                    sss = dt.Rows(s_i).Item("form_server_submit").ToString.Split("|")
+                    sss = dt.Rows(s_i).Item("form_server_submit").ToString.Split("♣")
                     For i1 As Integer = 0 To sss.Length - 1 Step 1
                         If sss(i1) <> "" Then
-                            Uc_property1.form_server_submit.action_click.Items.Add(sss(i1))
+                            Uc_property1.form_server_submit.action_click.Items.Add(sss(i1).Split("☂")(0)).Tag = sss(i1).Substring(sss(i1).IndexOf("☂") + 1)
                         End If
                     Next
                 Else

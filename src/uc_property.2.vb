@@ -412,7 +412,7 @@ Partial Public Class uc_property
     End Sub
 
 #End Region
-    Private Sub is_textbox_color_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub is_textbox_color_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles is_textbox_color.ColorChange
         ' The handlers check power.property_ok themselves, and save_property checks it again.
         ' Nothing is written while it is False.
         If power.property_ok = False Then Exit Sub
@@ -679,7 +679,7 @@ Partial Public Class uc_property
 
     End Sub
 
-    Private Sub isVedioType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub isVedioType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles isVedioType_flv.CheckedChanged, isVedioType_rm.CheckedChanged, isVedioType_swf.CheckedChanged, isVedioType_wmv.CheckedChanged
         If power.property_ok = False Then Exit Sub
         save_property("isVedioType")
     End Sub

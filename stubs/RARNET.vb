@@ -2,7 +2,6 @@
 ' archive with SharpCompress and raises the wrapper's events for each entry.
 Imports SharpCompress.Archives
 Imports SharpCompress.Common
-Imports SharpCompress.Readers
 
 Namespace RARNET
     Public Class Decompressor
@@ -27,17 +26,16 @@ Namespace RARNET
         ' before each entry; a handler answering Cancel stops the unpacking.
         Public Sub UnPackAll(destPath As String)
             Dim options As New ExtractionOptions With {.ExtractFullPath = True, .Overwrite = True}
-            Using archive = ArchiveFactory.Open(path, Nothing), reader = archive.ExtractAllEntries()
+            Using archive = ArchiveFactory.Open(path, Nothing)
                 Dim total = archive.TotalUncompressSize, done As Long = 0
-                While reader.MoveToNextEntry()
+                For Each entry In archive.Entries.Where(Function(e) Not e.IsDirectory)
                     Dim disposition = RarDisposition.Continue
                     RaiseEvent Unpacking(total, done, disposition)
-                    If disposition = RarDisposition.Cancel Then Exit While
-                    If reader.Entry.IsDirectory Then Continue While
-                    IReaderExtensions.WriteEntryToDirectory(reader, destPath, options)
-                    done += reader.Entry.Size
-                    RaiseEvent OnUnpack(New RAREntry With {.FileName = reader.Entry.Key, .UnpackedSize = reader.Entry.Size})
-                End While
+                    If disposition = RarDisposition.Cancel Then Exit For
+                    IArchiveEntryExtensions.WriteToDirectory(entry, destPath, options)
+                    done += entry.Size
+                    RaiseEvent OnUnpack(New RAREntry With {.FileName = entry.Key, .UnpackedSize = entry.Size})
+                Next
             End Using
         End Sub
     End Class
