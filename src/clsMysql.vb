@@ -143,7 +143,8 @@ Public Class clsMysql
         ' Backticks in the name are doubled so it stays a single quoted identifier.
         Dim sql As String = "SHOW tables FROM `" & Replace(database, "`", "``") & "`"
         Dim sourceTable As DataTable = Query(ds_tmp, sql, database, "Tables")
-
+        ' Query has already shown the connection error.
+        If sourceTable Is Nothing Then Exit Sub
 
         For i As Integer = 0 To sourceTable.Rows.Count - 1
             sql = "show full fields from `" & Replace(CStr(sourceTable.Rows(i).Item(0)), "`", "``") & "`"
@@ -159,6 +160,7 @@ Public Class clsMysql
         Dim column As New DataColumn
 
         getAllTablesFields(ds_tmp)
+        If Not ds_tmp.Tables.Contains("Tables") Then Exit Sub
 
         InitSet(ds_tmp, "mysql", ip, port, username, password, database, mulLanguage, codetype)
 

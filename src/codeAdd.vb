@@ -11,6 +11,8 @@ Public Class codeAdd
     Public init_cataid As String
     Private Sub codeAdd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            cataid.DisplayMember = "subject" : cataid.ValueMember = "id"
+            cataid.DataSource = welvidor.data_all.GetDataTable("select id,subject from code_cata order by id")
             If flag = "add" And init_cataid <> "" Then
                 welvidor.power.setCombox(cataid, "id", init_cataid)
             End If

@@ -82,6 +82,10 @@ Public Class codes
         init_dg = True
     End Sub
     Private Sub departs_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The category list; item 0 (no id) shows the codes of every category.
+        Dim t As DataTable = data_all.GetDataTable("select id,subject from code_cata order by id")
+        t.Rows.InsertAt(t.NewRow(), 0)
+        cataid.DisplayMember = "subject" : cataid.ValueMember = "id" : cataid.DataSource = t
         init = False
         init = True
         cataid.SelectedIndex = 1

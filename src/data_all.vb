@@ -55,7 +55,9 @@ Public Module data_all
                 ' Fill skips start records and keeps up to size. For example, start 20 and size 10
                 ' keeps records 20 to 29 counted from zero, while the query itself still reads the
                 ' skipped rows.
-                dpMyPe.Fill(ds_data, start, size, table)
+                ' The rows go into dt, named after table for the callers' grid table styles.
+                dt.TableName = table
+                dpMyPe.Fill(start, size, dt)
                 conn.Close()
                 Return dt
             End If

@@ -36,7 +36,9 @@ Public Module Harness
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f.GetHashCode() & "") Then
                                        seen.Add(f.GetHashCode() & "")
-                                       seen.Add(f.Text & ": " & String.Join(" ", AllText(f)))
+                                       ' A message box draws its text: it is read from the form's own field.
+                                       Dim msg = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                       seen.Add(f.Text & ": " & If(msg Is Nothing, "", msg.GetValue(f) & " ") & String.Join(" ", AllText(f)))
                                        answer(f)
                                    End If
                                Next

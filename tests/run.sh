@@ -12,12 +12,14 @@ trap 'kill $server 2>/dev/null || true' EXIT
 sleep 2
 out=tests/bin/Debug/net48
 set +e
-(cd "$out" && xvfb-run -a mono xunit.console.exe welvidor.Tests.dll -parallel none -noshadow -xml results.xml)
-rc=$?
+rm -f "$out/results.xml"
+(cd "$out" && xvfb-run -a mono xunit.console.exe welvidor.Tests.dll -parallel none -noshadow -noappdomain -xml results.xml) | tee "$out/console.log"
 set -e
-python3 - "$out/results.xml" <<'PY'
-import sys, xml.etree.ElementTree as ET
-a = ET.parse(sys.argv[1]).getroot().find('assembly')
-print(f"{a.get('passed')} passed, {a.get('failed')} failed, {a.get('skipped')} skipped")
+# The closing line in the plain form: from the runner's summary "Total: T, Errors: E, Failed: F, Skipped: S".
+python3 - "$out/console.log" <<'PY'
+import re, sys
+m = re.search(r"Total: (\d+), Errors: (\d+), Failed: (\d+), Skipped: (\d+)", open(sys.argv[1], errors="replace").read())
+t, e, f, s = map(int, m.groups()) if m else (1, 1, 0, 0)
+print(f"{t - f - s - e} passed, {f + e} failed, {s} skipped")
+sys.exit(0 if m and f + e == 0 else 1)
 PY
-exit $rc

@@ -1,0 +1,159 @@
+''' <summary>
+''' The database jobs on the loopback MariaDB set up by tests/mysql_setup.sql (welvidor_test: news,
+''' users, code_cata, code), through the program's own forms.
+''' </summary>
+Public Class DatabaseTests
+    Private Const Db As String = "welvidor_test"
+
+    ''' <summary>
+    ''' Database ▸ Connect… as a user fills it (MySQL, c#+asp.net) and clicks button. With pick the
+    ''' database is chosen from the list the box loads when clicked; else it is typed. Every other
+    ''' dialog that opens is answered Yes/OK. Returns the texts of the dialogs seen.
+    ''' </summary>
+    Friend Shared Function ConnectDialog(ByVal button As String, Optional ByVal pwd As String = "welvidor", Optional ByVal pick As Boolean = True, Optional ByVal fill As Boolean = True) As List(Of String)
+        Return WithDialogs(Sub() Command(MainWindow(), "Database", "Connect..."),
+            Sub(f)
+                Dim d = TryCast(f, dlg_connet)
+                If d Is Nothing Then Click(f, "Yes", "OK") : Exit Sub
+                If fill Then
+                    d.mysql.Checked = True : d.caspnet.Checked = True
+                    d.ip.Text = "127.0.0.1" : d.username.Text = "welvidor" : d.password.Text = pwd
+                    If pick Then
+                        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d.database, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                        d.database.SelectedValue = Db
+                    Else
+                        d.database.Text = Db
+                    End If
+                End If
+                d.BeginInvoke(Sub() Click(d, button))
+            End Sub)
+    End Function
+
+    Private Shared Function Fields(ByVal t As DataTable) As String
+        Return String.Join(",", t.Rows.Cast(Of DataRow).Select(Function(r) r("Field").ToString))
+    End Function
+
+    <Fact>
+    Public Sub Connect_loads_the_tables_and_fields_of_the_picked_database()
+        data_all.ds_data = New DataSet
+        ConnectDialog("Connect")
+        Dim ds = data_all.ds_data
+        Assert.Equal("id,title,content,addtime", Fields(ds.Tables("news")))
+        Assert.Equal("id,username,email", Fields(ds.Tables("users")))
+        Assert.Contains("users", ds.Tables("Tables").Rows.Cast(Of DataRow).Select(Function(r) r("name").ToString))
+        Assert.Equal(Db, ds.Tables("DataSet").Rows(0)("database"))
+        Assert.Equal("Title", ds.Tables("news").Rows(1)("caption"))
+        ' The c# dsInit: a text field is multi-line, the key is not on the form; update_maxlen.
+        Assert.True(ds.Tables("news").Rows(2)("multi"))
+        Assert.False(ds.Tables("news").Rows(0)("FormShow"))
+        Assert.Equal(30, CInt(ds.Tables("users").Rows(1)("maxLen")))
+    End Sub
+
+    <Fact>
+    Public Sub Connect_with_a_wrong_password_shows_the_server_message()
+        Dim seen = ConnectDialog("Connect", "wrong", False)
+        Assert.Contains(seen, Function(s) s.Contains("Access denied for user 'welvidor'"))
+        Assert.False(data_all.ds_data.Tables.Contains("news"))
+    End Sub
+
+    <Fact>
+    Public Sub Compare_and_update_adds_a_new_column_and_drops_a_removed_one()
+        ConnectDialog("Connect")
+        data_all.ExecuteSql("alter table users add phone varchar(20)")
+        Try
+            data_all.ds_data.Tables("news").Rows.RemoveAt(3)
+            data_all.ds_data.Tables("news").Rows.Add(data_all.ds_data.Tables("news").NewRow()("Field") = "gone")
+            Dim seen = ConnectDialog("Contrast Update Data", fill:=False)
+            Assert.Contains(seen, Function(s) s.Contains("对比完成"))
+            Assert.Equal("id,username,email,phone", Fields(data_all.ds_data.Tables("users")))
+            Assert.Equal("id,title,content,addtime", Fields(data_all.ds_data.Tables("news")))
+        Finally
+            data_all.ExecuteSql("alter table users drop phone")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Code_library_adds_lists_and_deletes_a_snippet()
+        ConnectDialog("Confirm", pick:=False)
+        Dim cata = "cata " & Guid.NewGuid.ToString("N")
+        Dim catas As New code_catas
+        catas.Show()
+        WithDialogs(Sub() catas.bt_add.PerformClick(), Sub(f)
+                                                          If TypeOf f Is code_cataAdd Then CType(f, code_cataAdd).subject.Text = cata
+                                                          f.BeginInvoke(Sub() Click(f, "Save", "OK"))
+                                                      End Sub)
+        catas.Close()
+        Dim id = data_all.GetDataTable("select id from code_cata where subject='" & cata & "'").Rows(0)("id")
+        Dim list As New codes
+        list.Show()
+        list.cataid.SelectedValue = id
+        WithDialogs(Sub() list.bt_add.PerformClick(), Sub(f)
+                                                         Dim a = TryCast(f, codeAdd)
+                                                         If a IsNot Nothing Then a.code.Text = "<%=now%>" : a.subject.Text = "time now" : a.sortid.Text = "3"
+                                                         f.BeginInvoke(Sub() Click(f, "保存", "OK"))
+                                                     End Sub)
+        Dim grid As DataTable = list.DataGrid1.DataSource
+        Assert.Equal(1, grid.Rows.Count)
+        Assert.Equal("time now", grid.Rows(0)("subject"))
+        list.DataGrid1.Select(0)
+        WithDialogs(Sub() list.bt_del.PerformClick(), Sub(f) Click(f, "Yes", "OK"))
+        Assert.Equal(0, CType(list.DataGrid1.DataSource, DataTable).Rows.Count)
+        list.Close()
+        data_all.ExecuteSql("delete from code_cata where id=" & id)
+    End Sub
+
+    <Fact>
+    Public Sub Code_list_pages_by_25_and_searches()
+        ConnectDialog("Confirm", pick:=False)
+        data_all.ExecuteSql("insert into code_cata (subject) values ('paging')")
+        Dim id = data_all.GetDataTable("select max(id) as id from code_cata").Rows(0)("id")
+        For i = 1 To 26
+            data_all.ExecuteSql("insert into code (cataid,code,subject,sortid) values (" & id & ",'c','s" & i & "'," & i & ")")
+        Next
+        Try
+            Dim list As New codes
+            list.Show()
+            list.cataid.SelectedValue = id
+            Assert.Equal("共26条 第1/2页 ", list.lbl_total.Text)
+            Assert.Equal(25, CType(list.DataGrid1.DataSource, DataTable).Rows.Count)
+            list.lk_next.Links(0).Enabled = True
+            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(list.lk_next, {New LinkLabelLinkClickedEventArgs(list.lk_next.Links(0))})
+            Dim page2 As DataTable = list.DataGrid1.DataSource
+            Assert.Equal("s26", page2.Rows(0)("subject"))
+            Assert.Equal(26L, page2.Rows(0)("xh"))
+            list.txt_keywords.Text = "s2"
+            Assert.Equal("共8条 第1/1页 ", list.lbl_total.Text)
+            list.Close()
+        Finally
+            data_all.ExecuteSql("delete from code where cataid=" & id)
+            data_all.ExecuteSql("delete from code_cata where id=" & id)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Saved_data_design_opens_with_its_connection_and_tables()
+        ConnectDialog("Connect")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_design_" & Guid.NewGuid.ToString("N") & ".xml")
+        all.dsfile = file
+        power.autoSave()
+        data_all.ds_data = New DataSet : data_all._data_base = "" : data_all._data_type = ""
+        WithDialogs(Sub() Command(MainWindow(), "Database", "Open data design..."),
+                    Sub(f)
+                        Dim box = AllControls(f).OfType(Of ComboBox).First(Function(c) c.Name = "fileNameComboBox")
+                        box.Text = file
+                        f.BeginInvoke(Sub() Click(f, "Open", "OK"))
+                    End Sub)
+        Assert.Equal("mysql", data_all._data_type)
+        Assert.Equal(Db, data_all._data_base)
+        Assert.Equal("id,username,email", Fields(data_all.ds_data.Tables("users")))
+        IO.File.Delete(file)
+    End Sub
+
+    Private Shared Function AllControls(ByVal c As Control) As List(Of Control)
+        Dim r As New List(Of Control)
+        For Each x As Control In c.Controls
+            r.Add(x) : r.AddRange(AllControls(x))
+        Next
+        Return r
+    End Function
+End Class

@@ -1,0 +1,112 @@
+''' <summary>
+''' Slices made and selected as the program does it: power.add, the tree rebuilt, the slice's node
+''' selected (uc_div_edit's AfterSelect sets the selection and fills the property panel).
+''' </summary>
+Public Module SliceHelper
+    Public Function DivEdit() As uc_div_edit
+        Return Field(Of uc_div_edit)(MainWindow(), "Uc_div_edit1")
+    End Function
+
+    ''' <summary>A new design with n slices side by side; the last one is selected. Returns the panel.</summary>
+    Public Function NewSlices(ByVal n As Integer) As uc_property
+        Command(MainWindow(), "File", "New")
+        For i As Integer = 0 To n - 1
+            power.add(DivEdit().Ctl_cut1, 50 + 120 * i, 50, 100, 60, "0", "", "")
+        Next
+        DivEdit().refresh_tree()
+        SelectRow(n - 1)
+        Return DivEdit().Uc_property1
+    End Function
+
+    Public Sub SelectRow(ByVal i As Integer)
+        DivEdit().TreeView1.SelectedNode = FindNode(DivEdit().TreeView1.Nodes, power.dt.Rows(i)("id").ToString)
+    End Sub
+
+    Private Function FindNode(ByVal nodes As TreeNodeCollection, ByVal id As String) As TreeNode
+        For Each n As TreeNode In nodes
+            If n.Tag.ToString = id Then Return n
+            Dim c As TreeNode = FindNode(n.Nodes, id)
+            If c IsNot Nothing Then Return c
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Brings c's tab pages to the front, as a user opens them before using c.</summary>
+    Public Sub ShowTab(ByVal c As Control)
+        While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = c
+            c = c.Parent
+        End While
+        Application.DoEvents()
+    End Sub
+End Module
+
+''' <summary>The property panel (uc_property) and its user controls, saving into the selected slice's row.</summary>
+Public Class PanelTests
+    <Fact>
+    Public Sub Name_typed_in_the_panel_reaches_only_the_selected_slice()
+        Dim p = NewSlices(2)
+        p.tname.Text = "banner"
+        Assert.Equal("banner", power.dt.Rows(1)("name"))
+        ' Selecting the other slice refills the panel without writing it into that slice.
+        Dim other As String = power.dt.Rows(0)("name").ToString
+        SelectRow(0)
+        Assert.Equal(other, p.tname.Text)
+        Assert.Equal(other, power.dt.Rows(0)("name").ToString)
+        Assert.Equal("banner", power.dt.Rows(1)("name"))
+    End Sub
+
+    <Fact>
+    Public Sub Background_colour_picked_in_the_panel_is_saved()
+        Dim p = NewSlices(1)
+        p.back_ground_color.color = "#ff0000"
+        Assert.Equal("#ff0000", power.dt.Rows(0)("back_ground_color"))
+    End Sub
+
+    <Fact>
+    Public Sub Checking_image_mode_clears_the_background_mode()
+        Dim p = NewSlices(1)
+        ShowTab(p.is_bg_out)
+        p.is_bg_out.Checked = True
+        Assert.Equal("True", power.dt.Rows(0)("is_bg_out").ToString)
+        p.is_img.Checked = True
+        Assert.False(p.is_bg_out.Checked)
+        Assert.Equal("False", power.dt.Rows(0)("is_bg_out").ToString)
+        Assert.Equal("True", power.dt.Rows(0)("is_img").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Image_chosen_in_the_picture_chooser_is_saved_as_the_menu_background()
+        Dim site As String = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_site_pic")
+        IO.Directory.CreateDirectory(site)
+        Using b As New Bitmap(8, 8)
+            b.Save(IO.Path.Combine(site, "bg.png"), Imaging.ImageFormat.Png)
+        End Using
+        Dim p = NewSlices(1)
+        power.site_path = site
+        power.dt_system_set.Rows(0)("path_is_absolute") = "0"
+        ShowTab(p.is_menu_bg)
+        Field(Of Button)(p.is_menu_bg, "Button1").PerformClick()
+        Dim dlg = power.picDialog
+        Field(Of Button)(dlg, "Button2").PerformClick()
+        Dim pic As uc_pic = Field(Of Panel)(dlg, "Panel1").Controls.Cast(Of uc_pic)().First(Function(x) x.filename.EndsWith("bg.png"))
+        pic.RadioButton1.Checked = True
+        Field(Of Button)(dlg, "OK_Button").PerformClick()
+        Assert.False(dlg.Visible)
+        Assert.Equal("../bg.png", p.is_menu_bg.Text)
+        Assert.Equal("../bg.png", power.dt.Rows(0)("is_menu_bg"))
+    End Sub
+
+    <Fact>
+    Public Sub Sliding_door_setting_is_saved()
+        Dim p = NewSlices(1)
+        Dim tab As uc_property_tab = p.Uc_property_tab1
+        ShowTab(tab)
+        tab.is_html_tab.Checked = True
+        tab.is_html_tab_caption_width.Value = 88
+        tab.is_html_tab_caption_selected_font_color.color = "#00ff00"
+        Assert.Equal("1", power.dt.Rows(0)("is_html_tab").ToString)
+        Assert.Equal("88", power.dt.Rows(0)("is_html_tab_caption_width").ToString)
+        Assert.Equal("#00ff00", power.dt.Rows(0)("is_html_tab_caption_selected_font_color"))
+    End Sub
+End Class
