@@ -77,7 +77,7 @@ Partial Public Module power
     ''' </summary>
     Public Sub writeText(ByVal path As String, ByVal mode As Integer, ByVal text As String)
         Dim enc As Encoding = Encoding.Default
-        If mode = 1 Then enc = If(out_file_encode = "utf8", Encoding.UTF8, Encoding.GetEncoding("GB2312"))
+        If mode = 1 Then enc = If(out_file_encode = "utf8", New UTF8Encoding(False), Encoding.GetEncoding("GB2312"))
         Using sw As New StreamWriter(path, mode = 1, enc)
             sw.Write(text)
         End Using

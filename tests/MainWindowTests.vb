@@ -36,8 +36,9 @@ Public Class ExportTests
                         End If
                         Click(f, "Yes", "OK", "Confirm")
                     End Sub)
-        Dim page As String = IO.File.ReadAllText(IO.Path.Combine(dir, "shop.php"))
-        Assert.Contains("<?php", page)
+        ' The page starts with its script tag itself: a byte-order mark there would break header().
+        Dim page As String = Text.Encoding.UTF8.GetString(IO.File.ReadAllBytes(IO.Path.Combine(dir, "shop.php")))
+        Assert.StartsWith("<?php header(""Content-Type: text/html; charset=UTF-8"")", page)
         Assert.Contains("id=""shop_" & power.dt.Rows(0)("name").ToString & """", page)
         Assert.Contains("id=""shop_" & power.dt.Rows(1)("name").ToString & """", page)
     End Sub

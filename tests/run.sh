@@ -11,6 +11,9 @@ server=$!
 trap 'kill $server 2>/dev/null || true' EXIT
 sleep 2
 out=tests/bin/Debug/net48
+# The runner is the process here: it gets the program's finalizer-thread policy (src/app.config).
+grep -q legacyUnhandledExceptionPolicy "$out/xunit.console.exe.config" ||
+  sed -i 's#<runtime>#<runtime><legacyUnhandledExceptionPolicy enabled="1" />#' "$out/xunit.console.exe.config"
 set +e
 rm -f "$out/results.xml"
 (cd "$out" && xvfb-run -a mono xunit.console.exe welvidor.Tests.dll -parallel none -noshadow -noappdomain -xml results.xml) | tee "$out/console.log"

@@ -1,0 +1,63 @@
+''' <summary>Design documents and slicing, through the main window's commands.</summary>
+Public Class DesignTests
+    Private Shared Function Cut1(ByVal w As frm_main) As ctl_cut
+        Return Field(Of uc_div_edit)(w, "Uc_div_edit1").Ctl_cut1
+    End Function
+
+    ' Opens path as the recent-files menu does: its item for the file is clicked.
+    Private Shared Sub OpenRecent(ByVal w As frm_main, ByVal path As String)
+        power.rc.add(path)
+        Dim recent As ToolStripMenuItem = power.rc.mLastFile
+        WithDialogs(Sub() recent.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) i.Tag.ToString.EndsWith(IO.Path.GetFileName(path))).PerformClick(), Sub(f) Click(f, "Yes", "OK"))
+    End Sub
+
+    <Fact>
+    Public Sub Save_then_open_gives_the_same_rows()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        power.add(Cut1(w), 20, 30, 200, 40, "0", "", "")
+        power.add(Cut1(w), 20, 80, 90, 50, "0", "", "")
+        power.dt.Rows(1)("url") = "next.html"
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "round_trip.gl.xml")
+        power.design_file_name = path
+        Command(w, "File", "Save")
+        Command(w, "File", "New")
+        Assert.Equal(0, power.dt.Rows.Count)
+        OpenRecent(w, path)
+        Assert.Equal(2, power.dt.Rows.Count)
+        Assert.Equal("90", power.dt.Rows(1)("w").ToString)
+        Assert.Equal("next.html", power.dt.Rows(1)("url").ToString)
+        Assert.Equal(2, Field(Of uc_div_edit)(w, "Uc_div_edit1").TreeView1.Nodes(0).Nodes.Count)
+    End Sub
+
+    <Fact>
+    Public Sub A_design_missing_columns_gets_them_with_their_starting_values()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        power.add(Cut1(w), 20, 30, 200, 40, "0", "", "")
+        power.dt.Columns.Remove("is_menu_font_size")
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "old_design.gl.xml")
+        power.dt.DataSet.WriteXml(path, XmlWriteMode.WriteSchema)
+        OpenRecent(w, path)
+        Assert.True(power.dt.Columns.Contains("is_menu_font_size"))
+        Assert.Equal("14", power.dt.Rows(0)("is_menu_font_size").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Auto_slice_finds_the_two_blocks_of_the_picture()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        Dim pic As String = IO.Path.Combine(IO.Path.GetTempPath(), "two_blocks.png")
+        Using b As New Bitmap(300, 200), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Navy, 20, 20, 120, 60)
+            g.FillRectangle(Brushes.Maroon, 20, 120, 200, 50)
+            b.Save(pic, Imaging.ImageFormat.Png)
+        End Using
+        Cut1(w).import_pic(pic, Cut1(w))
+        Command(w, "Slices", "Auto-slice the whole picture")
+        Assert.Equal(2, power.dt.Rows.Count)
+        Assert.Equal("120", power.dt.Rows(0)("w").ToString)
+        Assert.Equal(2, Field(Of uc_div_edit)(w, "Uc_div_edit1").TreeView1.Nodes(0).Nodes.Count)
+    End Sub
+End Class
