@@ -25,7 +25,6 @@ Public Class frm_main
         TreeView1 = Uc_div_edit1.TreeView1
         Uc_property1 = Uc_div_edit1.Uc_property1
         lbl_tip = Uc_property1.lbl_tip
-        Uc_property1.dlg_border = New dlg_border
         AddHandler Ctl_cut1._import_pic, AddressOf Ctl_cut1__import_pic
         AddHandler Uc_property1.TabControl2.SelectedIndexChanged, Sub(s, a) _property_select_tab_index = Uc_property1.TabControl2.SelectedIndex
         init_menu()

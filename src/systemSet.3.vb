@@ -88,11 +88,10 @@ Partial Public Class systemSet
     End Sub
 
     ''' <summary>
-    ''' Writes one option into row 0 of dt_system_set. A design whose table lacks the column keeps
-    ''' the option only in the power/cut setting.
+    ''' Writes one option into row 0 of dt_system_set.
     ''' </summary>
     Private Sub set_system_set(ByVal field As String, ByVal value As Object)
-        If dt_system_set.Columns.Contains(field) Then dt_system_set.Rows(0).Item(field) = value
+        dt_system_set.Rows(0).Item(field) = value
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

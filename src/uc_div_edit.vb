@@ -297,6 +297,7 @@ Public Class uc_div_edit
                     Uc_property1.is_scroll.Checked = False
                 End If
 
+                Uc_property1.is_scroll_content.Text = dt.Rows(s_i).Item("is_scroll_content").ToString
                 ' Items are matched by their display text. An empty column clears the selection,
                 ' while a value with no matching item keeps the selection of the previously shown
                 ' slice.

@@ -240,6 +240,7 @@ Partial Public Class uc_property
         save_property_item(field, "isVedioField", isVedioField)
         save_property_item(field, "pre_load_pic", pre_load_pic, False)
         save_property_item(field, "title", title)
+        save_property_item(field, "is_scroll_content", is_scroll_content)
         save_property_item(field, "display", display_show)
         ' Three separate action controls supply the click, mouse-over and mouse-out scripts. Each
         ' one is read through its action_click member.

@@ -184,8 +184,7 @@ Partial Public Class uc_property
     ''' </summary>
     Dim sb As StatusBar
     ''' <summary>
-    ''' This field is Private and is Nothing until assigned, so any dialog use through it has to
-    ''' create or receive an instance first.
+    ''' This field is Private; the one name dialog serves both name buttons.
     ''' </summary>
     Dim frm_name As New dlg_name
 End Class
