@@ -61,8 +61,9 @@ Public Class DatabaseTests
         ConnectDialog("Connect")
         data_all.ExecuteSql("alter table users add phone varchar(20)")
         Try
-            data_all.ds_data.Tables("news").Rows.RemoveAt(3)
-            data_all.ds_data.Tables("news").Rows.Add(data_all.ds_data.Tables("news").NewRow()("Field") = "gone")
+            Dim news = data_all.ds_data.Tables("news")
+            news.Rows.RemoveAt(3)
+            Dim r = news.NewRow() : r("Field") = "gone" : news.Rows.Add(r)
             Dim seen = ConnectDialog("Contrast Update Data", fill:=False)
             Assert.Contains(seen, Function(s) s.Contains("对比完成"))
             Assert.Equal("id,username,email,phone", Fields(data_all.ds_data.Tables("users")))
@@ -89,7 +90,7 @@ Public Class DatabaseTests
         list.cataid.SelectedValue = id
         WithDialogs(Sub() list.bt_add.PerformClick(), Sub(f)
                                                          Dim a = TryCast(f, codeAdd)
-                                                         If a IsNot Nothing Then a.code.Text = "<%=now%>" : a.subject.Text = "time now" : a.sortid.Text = "3"
+                                                         If a IsNot Nothing Then a.code.Text = "now()" : a.subject.Text = "time now" : a.sortid.Text = "3"
                                                          f.BeginInvoke(Sub() Click(f, "保存", "OK"))
                                                      End Sub)
         Dim grid As DataTable = list.DataGrid1.DataSource
@@ -116,7 +117,6 @@ Public Class DatabaseTests
             list.cataid.SelectedValue = id
             Assert.Equal("共26条 第1/2页 ", list.lbl_total.Text)
             Assert.Equal(25, CType(list.DataGrid1.DataSource, DataTable).Rows.Count)
-            list.lk_next.Links(0).Enabled = True
             GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(list.lk_next, {New LinkLabelLinkClickedEventArgs(list.lk_next.Links(0))})
             Dim page2 As DataTable = list.DataGrid1.DataSource
             Assert.Equal("s26", page2.Rows(0)("subject"))
@@ -139,7 +139,8 @@ Public Class DatabaseTests
         data_all.ds_data = New DataSet : data_all._data_base = "" : data_all._data_type = ""
         WithDialogs(Sub() Command(MainWindow(), "Database", "Open data design..."),
                     Sub(f)
-                        Dim box = AllControls(f).OfType(Of ComboBox).First(Function(c) c.Name = "fileNameComboBox")
+                        ' Mono's file dialog: the file-name box is the plain, empty combo box.
+                        Dim box = AllControls(f).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "")
                         box.Text = file
                         f.BeginInvoke(Sub() Click(f, "Open", "OK"))
                     End Sub)

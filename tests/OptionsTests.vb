@@ -37,14 +37,18 @@ Public Class OptionsTests
         Options(Sub(s)
                     s.css_link_create.Checked = True
                     s.text_decoration.SelectedIndex = 3
-                    s.link_hover.color = "#ff0000"
+                    s.link_hover.color = "#a1b2c3"
                     s.css_body_create.Checked = True
                     s.background_image.Text = "images/bg.png"
                 End Sub, "Button1")
-        Assert.Contains("a:hover {" & NL & "	text-decoration: underline;" & NL & "	color: #ff0000;", cut.css_links)
+        Assert.Contains("a:hover {" & NL & "	text-decoration: underline;" & NL & "	color: #a1b2c3;", cut.css_links)
         Assert.Contains("a:link {" & NL & "	color: " & cut.css_link_normal & ";" & NL & "	text-decoration: none;", cut.css_links)
         Assert.Contains("background-image: url(images/bg.png);", cut.css_body)
-        Options(Sub(s) s.css_link_create.Checked = False, "Button1")
+        Options(Sub(s)
+                    s.css_link_create.Checked = False
+                    s.css_body_create.Checked = False
+                End Sub, "Button1")
         Assert.Equal("", cut.css_links)
+        Assert.Equal("", cut.css_body)
     End Sub
 End Class
