@@ -10,9 +10,9 @@ Public Class frm_main
     Private lbl_tip As Label
     Private data_table_pick As New ToolStripComboBox
 
-    Private Function menu(ByVal text As String) As ToolStripMenuItem
-        menu = New ToolStripMenuItem(text)
-        MenuStrip1.Items.Add(menu)
+    Private Function top_menu(ByVal text As String) As ToolStripMenuItem
+        top_menu = New ToolStripMenuItem(text)
+        MenuStrip1.Items.Add(top_menu)
     End Function
 
     Private Function item(ByVal parent As ToolStripMenuItem, ByVal text As String, ByVal h As EventHandler) As ToolStripMenuItem
@@ -26,7 +26,6 @@ Public Class frm_main
         Uc_property1 = Uc_div_edit1.Uc_property1
         lbl_tip = Uc_property1.lbl_tip
         AddHandler Ctl_cut1._import_pic, AddressOf Ctl_cut1__import_pic
-        AddHandler Uc_property1.TabControl2.SelectedIndexChanged, Sub(s, a) _property_select_tab_index = Uc_property1.TabControl2.SelectedIndex
         init_menu()
 
         ' Start-up: lib.ini, the name, sprite and undo tables, pending update archives, the trial
@@ -62,7 +61,7 @@ Public Class frm_main
     End Sub
 
     Private Sub init_menu()
-        Dim m As ToolStripMenuItem = menu("&File")
+        Dim m As ToolStripMenuItem = top_menu("&File")
         item(m, "&New", Sub(s, e)
                             new_design(Ctl_cut1, TreeView1)
                             Me.Text = design_file_name
@@ -82,7 +81,7 @@ Public Class frm_main
         item(m, "Save &As...", Sub(s, e) save_design(Me))
         item(m, "E&xit", Sub(s, e) Me.Close())
 
-        m = menu("&Edit")
+        m = top_menu("&Edit")
         item(m, "&Undo", Sub(s, e) edit(Sub() repeater.go_pre("cut")))
         item(m, "&Redo", Sub(s, e) edit(Sub() repeater.go_next(Ctl_cut1, "cut")))
         item(m, "&Copy slices", Sub(s, e) copyDiv())
@@ -92,7 +91,7 @@ Public Class frm_main
         item(m, "&Find and replace...", Sub(s, e) edit(Sub() Call New dlg_find_replace().ShowDialog()))
         item(m, "Add &text to slices...", Sub(s, e) edit(Sub() Call New dlg_add_text().ShowDialog()))
 
-        m = menu("&View")
+        m = top_menu("&View")
         For Each t As String() In New String()() {New String() {"Only backgrounds", "bg"}, New String() {"Only images", "img"}, New String() {"Only data tables", "data_table"}, New String() {"Only controls", "control"}, New String() {"Only fields", "field"}}
             Dim flag As String = t(1)
             Dim mi As ToolStripMenuItem = item(m, t(0), Nothing)
@@ -114,7 +113,7 @@ Public Class frm_main
         item(m, "&Preview", Sub(s, e) open_path(preview_file_name))
         item(m, "Open site folder", Sub(s, e) open_path(site_path))
 
-        m = menu("&Slices")
+        m = top_menu("&Slices")
         item(m, "Auto-slice the whole picture", Sub(s, e)
                                                     If newImage Is Nothing Then Exit Sub
                                                     cut.autoDraw1(Ctl_cut1, newImage, cut.SetBitMapToBlackAndWhite(New Bitmap(newImage)), 0, 0, True)
@@ -140,7 +139,7 @@ Public Class frm_main
         item(m, "Add ASP.NET form region", Sub(s, e) edit(Sub() add_aspnet_form(Ctl_cut1)))
         item(m, "Rebuild nesting", Sub(s, e) edit(Sub() refresh_structure()))
 
-        m = menu("&Generate")
+        m = top_menu("&Generate")
         item(m, "Generate page (F5)", Sub(s, e) generate())
         item(m, "Static page and program files", Sub(s, e)
                                                      is_create_static = True
@@ -163,7 +162,7 @@ Public Class frm_main
                                      End Sub)
         item(m, "Export slices", Sub(s, e) out_pic(dt, Ctl_cut1, div_name, False))
 
-        m = menu("&Database")
+        m = top_menu("&Database")
         item(m, "&Connect...", Sub(s, e) Call New dlg_connet().ShowDialog())
         item(m, "Save data design", Sub(s, e) autoSave())
         item(m, "Open data design...", Sub(s, e) open_data_design())
@@ -177,7 +176,7 @@ Public Class frm_main
         item(m, "Generate data code...", Sub(s, e) generate_data_code(data_table_pick.Text))
         item(m, "Code library...", Sub(s, e) Call New dlg_code_select().ShowDialog())
 
-        m = menu("&Tools")
+        m = top_menu("&Tools")
         item(m, "&Options...", Sub(s, e) Call New systemSet().ShowDialog())
         item(m, "&Register...", Sub(s, e) Call New login().ShowDialog())
         item(m, "&Buy...", Sub(s, e)

@@ -10,7 +10,7 @@ Public Class DatabaseTests
     ''' database is chosen from the list the box loads when clicked; else it is typed. Every other
     ''' dialog that opens is answered Yes/OK. Returns the texts of the dialogs seen.
     ''' </summary>
-    Friend Shared Function ConnectDialog(ByVal button As String, Optional ByVal pwd As String = "welvidor", Optional ByVal pick As Boolean = True, Optional ByVal fill As Boolean = True) As List(Of String)
+    Private Shared Function ConnectDialog(ByVal button As String, Optional ByVal pwd As String = "welvidor", Optional ByVal pick As Boolean = True, Optional ByVal fill As Boolean = True) As List(Of String)
         Return WithDialogs(Sub() Command(MainWindow(), "Database", "Connect..."),
             Sub(f)
                 Dim d = TryCast(f, dlg_connet)
