@@ -50,6 +50,22 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub Generate_data_code_writes_the_table_pages_of_the_connected_code_type()
+        data_all.ds_data = New DataSet
+        ConnectDialog("Connect")
+        Dim w = MainWindow()
+        Field(Of ToolStripComboBox)(w, "data_table_pick").Text = "news"
+        power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_code")
+        IO.Directory.CreateDirectory(power.site_path)
+        WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
+        Dim page As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_add.aspx"), Text.Encoding.GetEncoding("gb2312"))
+        Assert.Contains("title", page)
+        Assert.DoesNotContain("{tablename}", page)
+        Assert.True(IO.File.Exists(IO.Path.Combine(power.site_path, "news_view.aspx.cs")))
+        power.site_path = ""
+    End Sub
+
+    <Fact>
     Public Sub Connect_with_a_wrong_password_shows_the_server_message()
         Dim seen = ConnectDialog("Connect", "wrong", False)
         Assert.Contains(seen, Function(s) s.Contains("Access denied for user 'welvidor'"))
