@@ -1,4 +1,4 @@
-<%@ Page Language="C#" AutoEventWireup="true" CodeFile="{tablename}.aspx.cs" Inherits="{tablename}" %>
+<%@ Page Language="C#" AutoEventWireup="true" CodeFile="list_foreground.aspx.cs" Inherits="{tablename}" %>
 <html>
 <head runat="server">
 <meta http-equiv="Content-Type" content="text/html; charset=utf-8" />
@@ -16,7 +16,7 @@
 {columnTitle}<td>&nbsp;</td></tr>
 <asp:Repeater ID="Repeater1" runat="server"><ItemTemplate>
 <tr>
-{columnValue}<td><a href="{aspModifyFile}?{primaryKey}=<%# Eval("{primaryKey}") %>">Edit</a> <a href="{aspfile}?action=del&{primaryKey}=<%# Eval("{primaryKey}") %>">Delete</a></td></tr>
+{columnValue}<td><a href="{aspModifyFile}.aspx?{primaryKey}=<%# Eval("{primaryKey}") %>">Edit</a> <a href="{aspfile}.aspx?action=del&{primaryKey}=<%# Eval("{primaryKey}") %>">Delete</a></td></tr>
 </ItemTemplate></asp:Repeater>
 </table>
 </form>

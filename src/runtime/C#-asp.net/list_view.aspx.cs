@@ -9,7 +9,7 @@ public partial class {tablename} : System.Web.UI.Page
 {field_define}
     protected void Page_Load(object sender, EventArgs e)
     {
-        DataTable dt = cls_db.GetDataTable("select * from {tablename} where {primaryKey}='" + (Request.QueryString["{primaryKey}"] ?? "").Replace("'", "''") + "'");
+        DataTable dt = cls_db.GetDataTable("select * from {tablename} where id='" + (Request.QueryString["id"] ?? "").Replace("'", "''") + "'");
         if (dt.Rows.Count == 0) return;
 {field_get_value}
     }

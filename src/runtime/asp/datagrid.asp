@@ -35,7 +35,7 @@ rs.Open "select * from {tablename}" & tj & "{orderby}", conn, 1, 1
 Do While Not rs.EOF
 %>
 <tr>
-{columnValue}<td><a href="{file}?{primaryKey}=<%=rs("{primaryKey}")%>">Edit</a> <a href="{aspfile}?action=del&{primaryKey}=<%=rs("{primaryKey}")%>">Delete</a></td></tr>
+{columnValue}<td><a href="{file}?flag=edit&{primaryKey}=<%=rs("{primaryKey}")%>">Edit</a> <a href="{aspfile}?action=del&{primaryKey}=<%=rs("{primaryKey}")%>">Delete</a></td></tr>
 <%
     rs.MoveNext
 Loop

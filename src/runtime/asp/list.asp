@@ -39,7 +39,7 @@ i = 0
 Do While Not rs.EOF And i < 20
 %>
 <tr>
-{columnValue}<td><a href="{aspModifyFile}?{primaryKey}=<%=rs("{primaryKey}")%>">Edit</a> <a href="{aspfile}?action=del&{primaryKey}=<%=rs("{primaryKey}")%>">Delete</a></td></tr>
+{columnValue}<td><a href="{aspModifyFile}?flag=edit&{primaryKey}=<%=rs("{primaryKey}")%>">Edit</a> <a href="{aspfile}?action=del&{primaryKey}=<%=rs("{primaryKey}")%>">Delete</a></td></tr>
 <%
     i = i + 1
     rs.MoveNext

@@ -26,7 +26,7 @@ $result = mysql_query("select * from {tablename}" . $tj . "{orderby}");
 {columnTitle}<td>&nbsp;</td></tr>
 <?php while ($rs = mysql_fetch_array($result)) { ?>
 <tr>
-{columnValue}<td><a href="{phpModifyFile}?{primaryKey}=<?php echo $rs["{primaryKey}"]; ?>">Edit</a> <a href="{phpfile}?action=del&{primaryKey}=<?php echo $rs["{primaryKey}"]; ?>">Delete</a></td></tr>
+{columnValue}<td><a href="{phpModifyFile}?flag=mod&{primaryKey}=<?php echo $rs["{primaryKey}"]; ?>">Edit</a> <a href="{phpfile}?action=del&{primaryKey}=<?php echo $rs["{primaryKey}"]; ?>">Delete</a></td></tr>
 <?php } ?>
 </table>
 </body>

@@ -1,4 +1,4 @@
-<%@ Page Language="C#" AutoEventWireup="true" CodeFile="{tablename}.aspx.cs" Inherits="{tablename}" %>
+<%@ Page Language="C#" AutoEventWireup="true" CodeFile="list_view.aspx.cs" Inherits="{tablename}" %>
 <html>
 <head runat="server">
 <meta http-equiv="Content-Type" content="text/html; charset=utf-8" />
