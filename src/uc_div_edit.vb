@@ -751,10 +751,6 @@ Public Class uc_div_edit
 
                 Uc_property1.form_action.Text = dt.Rows(s_i).Item("form_action").ToString
 
-                ' The raw joined string goes into Text first. The Items list is rebuilt from the
-                ' same column just below.
-                Uc_property1.form_js_submit.action_click.Text = dt.Rows(s_i).Item("form_js_submit").ToString
-
                 Uc_property1.form_target.Text = dt.Rows(s_i).Item("form_target").ToString
 
                 Uc_property1.form_method.Text = dt.Rows(s_i).Item("form_method").ToString

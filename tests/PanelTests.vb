@@ -110,3 +110,19 @@ Public Class PanelTests
         Assert.Equal("#00ff00", power.dt.Rows(0)("is_html_tab_caption_selected_font_color"))
     End Sub
 End Class
+
+''' <summary>The form region's submit actions, saved as Text☂Tag♣ and shown again from the row.</summary>
+Public Class FormActionTests
+    <Fact>
+    Public Sub Submit_actions_come_back_as_saved_when_the_slice_is_shown_again()
+        Dim p = NewSlices(2)
+        p.form_js_submit.add_item("Check☂alert(1)")
+        p.save_property("form_js_submit")
+        Dim saved As String = power.dt.Rows(1)("form_js_submit").ToString
+        SelectRow(0)
+        SelectRow(1)
+        Assert.Equal("alert(1)", p.form_js_submit.action_click.Items(0).Tag)
+        p.save_property("form_js_submit")
+        Assert.Equal(saved, power.dt.Rows(1)("form_js_submit").ToString)
+    End Sub
+End Class
