@@ -116,7 +116,7 @@ Partial Public Module cut
 
                 ' Each crop is written to the application folder, named by the current tick count.
                 Dim img_path_new As String = Application.StartupPath & "\" & Now.Ticks & ".tif"
-                Bitmap2.Save(img_path_new)
+                Bitmap2.Save(os_path(img_path_new))
                 ' The nested call gets the crop as bmp and the stored x, y as its offset.
                 If is_Nested Then autoDraw1(Ctl_cut1, old_bmp, Bitmap2, dt.Rows(0)("x"), dt.Rows(0)("y"), is_Nested)
                 is_hengxiang_exists = True
@@ -191,7 +191,7 @@ Partial Public Module cut
                             Bitmap2 = CType(Bitmap1.Clone, Bitmap)
 
                             Dim img_path_new As String = Application.StartupPath & "\" & Now.Ticks & ".tif"
-                            Bitmap2.Save(img_path_new)
+                            Bitmap2.Save(os_path(img_path_new))
                             If is_Nested Then autoDraw1(Ctl_cut1, old_bmp, Bitmap2, dt.Rows(0)("x"), dt.Rows(0)("y"), is_Nested)
 
                             is_hengxiang_exists = True
@@ -240,7 +240,7 @@ Partial Public Module cut
                             Bitmap2 = CType(Bitmap1.Clone, Bitmap)
 
                             Dim img_path_new As String = Application.StartupPath & "\" & Now.Ticks & ".tif"
-                            Bitmap2.Save(img_path_new)
+                            Bitmap2.Save(os_path(img_path_new))
                             If is_Nested Then autoDraw1(Ctl_cut1, old_bmp, Bitmap2, dt.Rows(0)("x"), dt.Rows(0)("y"), is_Nested)
 
                             is_hengxiang_exists = True

@@ -38,6 +38,7 @@ Partial Class frm_main
         '
         'ToolStrip1
         '
+        Me.file_name.AutoSize = False
         Me.file_name.Name = "file_name"
         Me.file_name.Size = New System.Drawing.Size(120, 25)
         Me.file_name.ToolTipText = "Page name"

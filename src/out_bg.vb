@@ -220,7 +220,7 @@ Public Module out_bgs
                     If IO.File.Exists(output_file) Then
                         IO.File.Delete(output_file)
                     End If
-                    n.pic.Save(output_file, myImageCodecInfo, myEncoderParameters)
+                    n.pic.Save(os_path(output_file), myImageCodecInfo, myEncoderParameters)
                     power.ChangeColor(output_file)
 
                 Case "gif"
@@ -233,7 +233,7 @@ Public Module out_bgs
                     If IO.File.Exists(output_file) Then
                         IO.File.Delete(output_file)
                     End If
-                    gif_bitmap.Save(output_file, System.Drawing.Imaging.ImageFormat.Gif)
+                    gif_bitmap.Save(os_path(output_file), System.Drawing.Imaging.ImageFormat.Gif)
 
                     power.ChangeColor(output_file)
 
@@ -245,7 +245,7 @@ Public Module out_bgs
 
                     ' The PNG is first saved under a 1_ prefixed name; deal_png reads that file
                     ' and writes the final name.
-                    n.pic.Save(file_path & "\images\" & filename & "\1_" & n.filename, System.Drawing.Imaging.ImageFormat.Png)
+                    n.pic.Save(os_path(file_path & "\images\" & filename & "\1_" & n.filename), System.Drawing.Imaging.ImageFormat.Png)
                     power.deal_png(file_path & "\images\" & filename & "\1_" & n.filename, output_file2)
                     power.ChangeColor(output_file2)
             End Select

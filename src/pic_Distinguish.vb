@@ -116,7 +116,7 @@ Public Class pic_Distinguish
         ' Each call writes a new file named by tick count into the startup folder. This method
         ' does not delete it.
         Dim path = System.Windows.Forms.Application.StartupPath() & "\" & Now.Ticks & ".tif"
-        bmp_2_color.Save(path, Imaging.ImageFormat.Jpeg)
+        bmp_2_color.Save(os_path(path), Imaging.ImageFormat.Jpeg)
     End Sub
     Public Sub init_pic_table()
         Dim cBitmapRectangle As New Rectangle(0, 0, bmp.Width, bmp.Height)
@@ -763,7 +763,7 @@ Public Class pic_Distinguish
         ' The 12 px font at Height-17 puts the marker in the last 17 pixel rows. Callers must
         ' leave that band blank, which is why get_lines adds 25 px.
         gs2.DrawString("为了不出错添加的", New Font("Arial", 12, GraphicsUnit.Pixel), Brushes.Black, 0, big_bitmap.Height - 12 - 5)
-        big_bitmap.Save(path, System.Drawing.Imaging.ImageFormat.Tiff)
+        big_bitmap.Save(os_path(path), System.Drawing.Imaging.ImageFormat.Tiff)
         ' A failure during recognition is swallowed, and the cell text then stays an empty string.
         Try
             Application.DoEvents()

@@ -54,7 +54,7 @@ Partial Public Module power
         ' grey value.
         g.DrawImage(bm, New Rectangle(0, 0, bm.Width, bm.Height), 0, 0, bm.Width, bm.Height, GraphicsUnit.Pixel, ia)
 
-        bm.Save(filename)
+        bm.Save(os_path(filename))
 
     End Sub
     Public Sub picEdit(ByVal filename As String)

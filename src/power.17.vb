@@ -150,7 +150,7 @@ Partial Public Module power
                                 File.Delete(file_name_)
                             End If
 
-                            bmpResized.Save(file_name_, jpgEncoder, myEncoderParameters)
+                            bmpResized.Save(os_path(file_name_), jpgEncoder, myEncoderParameters)
                             If is_edit = True Then
                                 picEdit(file_name_)
                             End If
@@ -171,7 +171,7 @@ Partial Public Module power
                                 File.Delete(file_name_)
                             End If
 
-                            dst_new.Save(file_name_, Drawing.Imaging.ImageFormat.Gif)
+                            dst_new.Save(os_path(file_name_), Drawing.Imaging.ImageFormat.Gif)
                             If is_edit = True Then
                                 picEdit(file_name_)
                             End If
@@ -185,16 +185,16 @@ Partial Public Module power
                                 File.Delete(file_name_)
                             End If
                             ' fullpath_filename is reused here as the folder, with a trailing
-                            ' backslash. file_name becomes the chosen name with its leading
-                            ' backslash.
-                            fullpath_filename = file_name_.Substring(0, file_name_.LastIndexOf("\") + 1)
-                            file_name = file_name_.Substring(file_name_.LastIndexOf("\"))
+                            ' separator. file_name becomes the chosen name with its leading
+                            ' separator.
+                            fullpath_filename = file_name_.Substring(0, file_name_.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
+                            file_name = file_name_.Substring(file_name_.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
 
                             ' The raw image goes to an intermediate file whose name has a trailing
                             ' underscore and comes from the slice name, for example
                             ' "top_logo_.png". deal_png then writes the final file from it.
-                            bmpResized.Save(fullpath_filename & file_name2, Drawing.Imaging.ImageFormat.Png)
+                            bmpResized.Save(os_path(fullpath_filename & file_name2), Drawing.Imaging.ImageFormat.Png)
                             deal_png(fullpath_filename & file_name2, fullpath_filename & file_name)
                             If is_edit = True Then
                                 picEdit(fullpath_filename & file_name)
@@ -294,7 +294,7 @@ Partial Public Module power
                                     File.Delete(file_name_)
                                 End If
 
-                                bmpResized.Save(out_path & "/" & div_name & "_" & dt.Rows(i)("name").ToString & ".jpg", jpgEncoder, myEncoderParameters)
+                                bmpResized.Save(os_path(out_path & "/" & div_name & "_" & dt.Rows(i)("name").ToString & ".jpg"), jpgEncoder, myEncoderParameters)
                                 If is_edit = True Then
                                     picEdit(out_path & "/" & div_name & "_" & dt.Rows(i)("name").ToString & ".jpg")
                                 End If
@@ -308,7 +308,7 @@ Partial Public Module power
                                     File.Delete(file_name_)
                                 End If
 
-                                dst_new.Save(out_path & "/" & div_name & "_" & dt.Rows(i)("name").ToString & ".gif", Drawing.Imaging.ImageFormat.Gif)
+                                dst_new.Save(os_path(out_path & "/" & div_name & "_" & dt.Rows(i)("name").ToString & ".gif"), Drawing.Imaging.ImageFormat.Gif)
                                 If is_edit = True Then
                                     picEdit(out_path & "/" & div_name & "_" & dt.Rows(i)("name").ToString & ".gif")
                                 End If
@@ -324,7 +324,7 @@ Partial Public Module power
 
                                 ' As in the single case, the raw PNG is saved as
                                 ' "<div>_<slice>_.png" and deal_png produces "<div>_<slice>.png".
-                                bmpResized.Save(out_path & "\" & div_name & "_" & dt.Rows(i)("name").ToString & "_.png", Drawing.Imaging.ImageFormat.Png)
+                                bmpResized.Save(os_path(out_path & "\" & div_name & "_" & dt.Rows(i)("name").ToString & "_.png"), Drawing.Imaging.ImageFormat.Png)
                                 deal_png(out_path & "\" & div_name & "_" & dt.Rows(i)("name").ToString & "_.png", out_path & "\" & div_name & "_" & dt.Rows(i)("name").ToString & ".png")
 
                                 If is_edit = True Then

@@ -71,6 +71,15 @@ Partial Public Module power
     End Sub
 
     ''' <summary>
+    ''' The program writes its paths with backslashes. File and folder calls find them under Mono
+    ''' (MONO_IOMAP), but Image.Save hands the name to GDI+ as it is: image files are saved
+    ''' under this form of the path, with the separator of this system.
+    ''' </summary>
+    Public Function os_path(ByVal path As String) As String
+        Return path.Replace("\"c, IO.Path.DirectorySeparatorChar)
+    End Function
+
+    ''' <summary>
     ''' mode 0 overwrites path in Encoding.Default (templates, read back so by refresh_div); mode 1
     ''' appends to it in the output encoding (out_file_encode "utf8" gives UTF-8, anything else
     ''' GB2312, as the {out_file_encode} placeholder says).

@@ -340,7 +340,7 @@ Partial Module power
                             File.Delete(filename_out)
                         End If
 
-                        desImage.Save(filename_out, ICI, encoderParams)
+                        desImage.Save(os_path(filename_out), ICI, encoderParams)
                         ChangeColor(filename_out)
                     Catch eer As Exception
                         ' Save errors in the jpg and png branches are logged and the slice still
@@ -357,7 +357,7 @@ Partial Module power
                     If File.Exists(filename_out) Then
                         File.Delete(filename_out)
                     End If
-                    quantized.Save(filename_out, Imaging.ImageFormat.Gif)
+                    quantized.Save(os_path(filename_out), Imaging.ImageFormat.Gif)
                     ChangeColor(filename_out)
                 Case "png"
                     filename_out = file_path & "\images\" & filename & "\" & filename & "_" & dr.Item("name") & "." & cut.out_format
@@ -367,7 +367,7 @@ Partial Module power
                         End If
                         ' The "_.png" file is an intermediate; deal_png crushes it into
                         ' filename_out and deletes it.
-                        desImage.Save(file_path & "\images\" & filename & "\" & filename & "_" & dr.Item("name") & "_.png", Imaging.ImageFormat.Png)
+                        desImage.Save(os_path(file_path & "\images\" & filename & "\" & filename & "_" & dr.Item("name") & "_.png"), Imaging.ImageFormat.Png)
                         deal_png(file_path & "\images\" & filename & "\" & filename & "_" & dr.Item("name") & "_.png", filename_out)
                         ChangeColor(filename_out)
                     Catch eer As Exception

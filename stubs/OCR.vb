@@ -10,7 +10,8 @@ Namespace OCR
         ' ("eng"). The caller stamps a Chinese marker line under the text and strips it from the result,
         ' so Chinese ("chi_sim") is read as well when Debian's tesseract-ocr-chi-sim is installed.
         Public Sub New(path As String, language As Integer)
-            Me.path = path
+            ' The program's backslash paths, handed to another program, take this system's separator.
+            Me.path = path.Replace("\"c, IO.Path.DirectorySeparatorChar)
             Dim tessdata = "/usr/share/tesseract-ocr"
             Dim chinese = IO.Directory.Exists(tessdata) AndAlso IO.Directory.GetFiles(tessdata, "chi_sim.traineddata", IO.SearchOption.AllDirectories).Any()
             Me.language = If(chinese, "chi_sim+eng", "eng")

@@ -42,4 +42,48 @@ Public Class ExportTests
         Assert.Contains("id=""shop_" & power.dt.Rows(0)("name").ToString & """", page)
         Assert.Contains("id=""shop_" & power.dt.Rows(1)("name").ToString & """", page)
     End Sub
+
+    ' A background slice and an image slice, exported with the page as PNG (through pngcrush) and as
+    ' GIF (through the colour quantizer).
+    <Fact>
+    Public Sub Exported_page_writes_its_background_and_image_slices()
+        Dim w = MainWindow()
+        Dim cut1 As ctl_cut = Field(Of uc_div_edit)(w, "Uc_div_edit1").Ctl_cut1
+        Dim pic As String = IO.Path.Combine(IO.Path.GetTempPath(), "two_blocks.png")
+        Using b As New Bitmap(300, 200), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Navy, 20, 20, 120, 60)
+            g.FillRectangle(Brushes.Maroon, 20, 120, 200, 50)
+            b.Save(pic, Imaging.ImageFormat.Png)
+        End Using
+        Dim format As String = cut.out_format
+        For Each fmt As String In {"png", "gif"}
+            Command(w, "File", "New")
+            cut1.import_pic(pic, cut1)
+            Command(w, "Slices", "Auto-slice the whole picture")
+            power.dt.Rows(0)("is_bg_out") = True
+            power.dt.Rows(1)("is_img") = True
+            cut.out_format = fmt
+            Field(Of ToolStripTextBox)(w, "file_name").Text = "page"
+            Field(Of ToolStripComboBox)(w, "file_ext").Text = ".html"
+            Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_images_" & fmt)
+            If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+            IO.Directory.CreateDirectory(dir)
+            WithDialogs(Sub() Command(w, "Generate", "Generate page (F5)"),
+                        Sub(f)
+                            If TypeOf f Is dlg_out_set Then
+                                CType(f, dlg_out_set).txt_site_path.Text = dir
+                                CType(f, dlg_out_set).out_pic.Checked = True
+                            End If
+                            Click(f, "Yes", "OK", "Confirm")
+                        End Sub)
+            Dim page As String = IO.File.ReadAllText(IO.Path.Combine(dir, "page.html"))
+            Assert.Contains("background-image: url(images/page/page_1." & fmt & ")", page)
+            Assert.Contains("src='images/page/page_2." & fmt & "'", page)
+            Using img As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(IO.Path.Combine(dir, "images", "page", "page_2." & fmt))))
+                Assert.Equal(200, img.Width)
+            End Using
+        Next
+        cut.out_format = format
+    End Sub
 End Class
