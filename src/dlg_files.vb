@@ -383,14 +383,14 @@ Public Class dlg_files
     Private Sub FileSystemWatcher1_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher1.Created
         Try
             Dim file_path As String = e.FullPath
-            ' The parent directory is the text before the last "\". Example: "C:\site\news\a.htm"
+            ' The parent directory is the text before the last "\" or "/". Example: "C:\site\news\a.htm"
             ' gives "C:\site\news", and the node text is "a.htm".
-            Dim last_path As String = file_path.Substring(0, file_path.LastIndexOf("\"))
+            Dim last_path As String = file_path.Substring(0, file_path.LastIndexOfAny("\/".ToCharArray()))
             ' Matches are by full path stored in ToolTipText, not by node text. An empty tree
             ' throws here and the event is ignored.
             If TreeView1.Nodes(0).ToolTipText = last_path Then
                 Dim tree_node As New TreeNode
-                tree_node.Text = file_path.Substring(file_path.LastIndexOf("\") + 1)
+                tree_node.Text = file_path.Substring(file_path.LastIndexOfAny("\/".ToCharArray()) + 1)
                 tree_node.ToolTipText = file_path
                 tree_node.Tag = "file"
                 ' Index 1 is the file icon; folders use the default index 0.
@@ -411,11 +411,11 @@ Public Class dlg_files
     ''' </summary>
     Public Sub seek_treeview_and_insert(ByVal node As TreeNode, ByVal filename As String)
         Dim file_path As String = filename
-        Dim last_path As String = file_path.Substring(0, file_path.LastIndexOf("\"))
+        Dim last_path As String = file_path.Substring(0, file_path.LastIndexOfAny("\/".ToCharArray()))
         For Each n As TreeNode In node.Nodes
             If node.ToolTipText = last_path Then
                 Dim tree_node As New TreeNode
-                tree_node.Text = filename.Substring(filename.LastIndexOf("\") + 1)
+                tree_node.Text = filename.Substring(filename.LastIndexOfAny("\/".ToCharArray()) + 1)
                 tree_node.ToolTipText = filename
                 tree_node.Tag = "file"
                 tree_node.ImageIndex = 1

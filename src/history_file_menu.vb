@@ -31,7 +31,7 @@ Public Class history_file_menu
         mLastFile.DropDownItems.Clear()
         cut_file_name = cut_full_file_name.Substring(0, cut_full_file_name.LastIndexOf(".gl"))
         Dim cut_path As String
-        cut_path = cut_file_name.Substring(0, cut_file_name.LastIndexOf("\"))
+        cut_path = cut_file_name.Substring(0, cut_file_name.LastIndexOfAny("\/".ToCharArray()))
 
 
         Dim files() As String = System.IO.Directory.GetFiles(cut_path, "*.gl")

@@ -334,9 +334,9 @@ Partial Public Module power
             Dim i As Integer
             Dim file_name_tmp As String
             For i = 0 To fileListArray.Length - 1
-                ' Keeps only the name after the last backslash. For example,
+                ' Keeps only the name after the last separator. For example,
                 ' "D:\out\images\home\a.gif" becomes "a.gif".
-                file_name_tmp = fileListArray(i).Substring(fileListArray(i).LastIndexOf("\") + 1)
+                file_name_tmp = fileListArray(i).Substring(fileListArray(i).LastIndexOfAny("\/".ToCharArray()) + 1)
                 FileCopy(fileListArray(i), tmp_dir & "\" & file_name_tmp)
             Next
         End If
@@ -353,7 +353,7 @@ Partial Public Module power
         If dlg.out_html1.Checked Then
             Dim out_file_html As String
             ' Only the file name is kept, so the page lands directly in copy_path.
-            out_file_html = out_file_name.Substring(out_file_name.LastIndexOf("\") + 1)
+            out_file_html = out_file_name.Substring(out_file_name.LastIndexOfAny("\/".ToCharArray()) + 1)
             If File.Exists(out_file_html) Then
                 If MessageBox.Show("File: " & out_file_html & " has existed in the current location. Do you want to overwrite?", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then
                     Return False

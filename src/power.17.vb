@@ -187,8 +187,8 @@ Partial Public Module power
                             ' fullpath_filename is reused here as the folder, with a trailing
                             ' separator. file_name becomes the chosen name with its leading
                             ' separator.
-                            fullpath_filename = file_name_.Substring(0, file_name_.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
-                            file_name = file_name_.Substring(file_name_.LastIndexOf(IO.Path.DirectorySeparatorChar))
+                            fullpath_filename = file_name_.Substring(0, file_name_.LastIndexOfAny("\/".ToCharArray()) + 1)
+                            file_name = file_name_.Substring(file_name_.LastIndexOfAny("\/".ToCharArray()))
 
 
                             ' The raw image goes to an intermediate file whose name has a trailing

@@ -154,23 +154,10 @@ Public Class DatabaseTests
         power.autoSave()
         data_all.ds_data = New DataSet : data_all._data_base = "" : data_all._data_type = ""
         WithDialogs(Sub() Command(MainWindow(), "Database", "Open data design..."),
-                    Sub(f)
-                        ' Mono's file dialog: the file-name box is the plain, empty combo box.
-                        Dim box = AllControls(f).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "")
-                        box.Text = file
-                        f.BeginInvoke(Sub() Click(f, "Open", "OK"))
-                    End Sub)
+                    Sub(f) ChooseFile(f, file))
         Assert.Equal("mysql", data_all._data_type)
         Assert.Equal(Db, data_all._data_base)
         Assert.Equal("id,username,email", Fields(data_all.ds_data.Tables("users")))
         IO.File.Delete(file)
     End Sub
-
-    Private Shared Function AllControls(ByVal c As Control) As List(Of Control)
-        Dim r As New List(Of Control)
-        For Each x As Control In c.Controls
-            r.Add(x) : r.AddRange(AllControls(x))
-        Next
-        Return r
-    End Function
 End Class

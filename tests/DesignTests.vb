@@ -23,7 +23,7 @@ Public Class DesignTests
         Command(w, "File", "Save")
         Command(w, "File", "New")
         Assert.Equal(0, power.dt.Rows.Count)
-        OpenRecent(w, path)
+        WithDialogs(Sub() Command(w, "File", "Open..."), Sub(f) ChooseFile(f, path))
         Assert.Equal(2, power.dt.Rows.Count)
         Assert.Equal("90", power.dt.Rows(1)("w").ToString)
         Assert.Equal("next.html", power.dt.Rows(1)("url").ToString)

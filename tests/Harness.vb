@@ -52,6 +52,21 @@ Public Module Harness
         Return seen
     End Function
 
+    Public Function AllControls(ByVal c As Control) As List(Of Control)
+        Dim r As New List(Of Control)
+        For Each x As Control In c.Controls
+            r.Add(x) : r.AddRange(AllControls(x))
+        Next
+        Return r
+    End Function
+
+    ''' <summary>Answers Mono's file dialog: the path goes into its file-name box, then Open or Save.</summary>
+    Public Sub ChooseFile(ByVal f As Form, ByVal path As String)
+        ' The file-name box is the plain, empty combo box.
+        AllControls(f).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = path
+        f.BeginInvoke(Sub() Click(f, "Open", "Save", "OK"))
+    End Sub
+
     Public Function AllText(ByVal c As Control) As List(Of String)
         Dim r As New List(Of String)
         For Each x As Control In c.Controls

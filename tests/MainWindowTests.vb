@@ -78,9 +78,11 @@ Public Class ExportTests
                             Click(f, "Yes", "OK", "Confirm")
                         End Sub)
             Dim page As String = IO.File.ReadAllText(IO.Path.Combine(dir, "page.html"))
-            Assert.Contains("background-image: url(images/page/page_1." & fmt & ")", page)
-            Assert.Contains("src='images/page/page_2." & fmt & "'", page)
-            Using img As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(IO.Path.Combine(dir, "images", "page", "page_2." & fmt))))
+            Dim bg As String = "page_" & power.dt.Rows(0)("name").ToString & "." & fmt
+            Dim img_file As String = "page_" & power.dt.Rows(1)("name").ToString & "." & fmt
+            Assert.Contains("background-image: url(images/page/" & bg & ")", page)
+            Assert.Contains("src='images/page/" & img_file & "'", page)
+            Using img As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(IO.Path.Combine(dir, "images", "page", img_file))))
                 Assert.Equal(200, img.Width)
             End Using
         Next
