@@ -92,21 +92,11 @@ Public Class frm_main
         item(m, "Add &text to slices...", Sub(s, e) edit(Sub() Call New dlg_add_text().ShowDialog()))
 
         m = top_menu("&View")
-        For Each t As String() In New String()() {New String() {"Only backgrounds", "bg"}, New String() {"Only images", "img"}, New String() {"Only data tables", "data_table"}, New String() {"Only controls", "control"}, New String() {"Only fields", "field"}}
-            Dim flag As String = t(1)
-            Dim mi As ToolStripMenuItem = item(m, t(0), Nothing)
-            mi.CheckOnClick = True
-            AddHandler mi.CheckedChanged, Sub(s, e)
-                                              Select Case flag
-                                                  Case "bg" : Ctl_cut1._is_show_cut_bg = mi.Checked
-                                                  Case "img" : Ctl_cut1._is_show_cut_img = mi.Checked
-                                                  Case "data_table" : Ctl_cut1._is_show_cut_data_table = mi.Checked
-                                                  Case "control" : Ctl_cut1._is_show_cut_control = mi.Checked
-                                                  Case "field" : Ctl_cut1._is_show_cut_field = mi.Checked
-                                              End Select
-                                              Ctl_cut1.PictureBox1.Refresh()
-                                          End Sub
-        Next
+        show_only(m, "Only backgrounds", Sub(v) Ctl_cut1._is_show_cut_bg = v)
+        show_only(m, "Only images", Sub(v) Ctl_cut1._is_show_cut_img = v)
+        show_only(m, "Only data tables", Sub(v) Ctl_cut1._is_show_cut_data_table = v)
+        show_only(m, "Only controls", Sub(v) Ctl_cut1._is_show_cut_control = v)
+        show_only(m, "Only fields", Sub(v) Ctl_cut1._is_show_cut_field = v)
         Dim lang As ToolStripMenuItem = item(m, "Interface language", Nothing)
         item(lang, "English", Sub(s, e) LanguageHelper.SetLanguage("en", Me))
         item(lang, "中文", Sub(s, e) LanguageHelper.SetLanguage("zh-CN", Me))
@@ -185,6 +175,16 @@ Public Class frm_main
                                f.Controls.Add(New uc_memberAdd With {.Dock = DockStyle.Fill})
                                f.ShowDialog()
                            End Sub)
+    End Sub
+
+    ' A check item of the View menu: the canvas shows only the slices of that kind while it is checked.
+    Private Sub show_only(ByVal parent As ToolStripMenuItem, ByVal text As String, ByVal show As Action(Of Boolean))
+        Dim mi As ToolStripMenuItem = item(parent, text, Nothing)
+        mi.CheckOnClick = True
+        AddHandler mi.CheckedChanged, Sub(s, e)
+                                          show(mi.Checked)
+                                          Ctl_cut1.PictureBox1.Refresh()
+                                      End Sub
     End Sub
 
     ' The command runs, then the tree is built anew and the canvas redrawn.
