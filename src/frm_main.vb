@@ -199,16 +199,22 @@ Public Class frm_main
         TabControl1.SelectedTab = TabPage代码
     End Sub
 
+    ' The first selected slice's row, or Nothing while nothing is selected (flag_select_id ",").
+    Private Function selected_row() As DataRow
+        If flag_select_id = "," Then Return Nothing
+        Return dt.Select("id in (" & flag_select_id.Substring(1, flag_select_id.Length - 2) & ")")(0)
+    End Function
+
     Private Function selected_size(ByVal field As String) As Integer
-        If flag_select_id = "," Then Return 0
-        Return GetDataTableFromDataTable(dt, "id in (" & flag_select_id.Substring(1, flag_select_id.Length - 2) & ")", "").Rows(0)(field)
+        Dim dr As DataRow = selected_row()
+        Return If(dr Is Nothing, 0, CInt(dr(field)))
     End Function
 
     ' The selected slice's part of the picture is split: by its frame (cut.autoDrawSubDiv) or by
     ' image analysis (pic_Distinguish.auto_split_div).
     Private Sub split_selected(ByVal by_analysis As Boolean)
-        If newImage Is Nothing Or flag_select_id = "," Then Exit Sub
-        Dim dr As DataRow = dt.Select("id in (" & flag_select_id.Substring(1, flag_select_id.Length - 2) & ")")(0)
+        Dim dr As DataRow = selected_row()
+        If newImage Is Nothing Or dr Is Nothing Then Exit Sub
         Dim part As New Bitmap(CInt(dr("w")), CInt(dr("h")))
         Using g As Graphics = Graphics.FromImage(part)
             g.DrawImage(newImage, New Rectangle(0, 0, part.Width, part.Height), New Rectangle(dr("x"), dr("y"), part.Width, part.Height), GraphicsUnit.Pixel)
