@@ -26,6 +26,15 @@ Public Class frm_main
         Uc_property1 = Uc_div_edit1.Uc_property1
         lbl_tip = Uc_property1.lbl_tip
         AddHandler Ctl_cut1._import_pic, AddressOf Ctl_cut1__import_pic
+        ' The main canvas starts at 100%, shows its guides and takes dropped picture files. Mono's
+        ' tool strip lays a text box out at its text's width, so each gets its designed width.
+        Ctl_cut1.view_percent = 100
+        Ctl_cut1.show_help_line = True
+        Ctl_cut1.PictureBox1.AllowDrop = True
+        file_name.TextBox.MinimumSize = New Size(120, 0)
+        Ctl_cut1.tsb_pic_file.TextBox.MinimumSize = New Size(300, 0)
+        Ctl_cut1.ts_show.Size = Ctl_cut1.ts_show.GetPreferredSize(Size.Empty)
+        AddHandler Application.Idle, AddressOf enable_after_modal
         init_menu()
 
         ' Start-up: lib.ini, the name, sprite and undo tables, pending update archives, the trial
@@ -70,8 +79,13 @@ Public Class frm_main
                                 open_design(Me, TreeView1, Ctl_cut1, lbl_tip, SaveFileDialog1, SaveFileDialog2, FolderBrowserDialog1, TextBox1, rtb_css, file_name, file_ext)
                                 init_history()
                             End Sub)
+        ' The history menus follow the design that is open now and the versions beside it.
+        AddHandler m.DropDownOpening, Sub(s, e) init_history()
         rc.mLastFile = item(m, "Recent files", Nothing)
-        item(m, "Clear recent files", Sub(s, e) rc.ClearRecentFiles())
+        item(m, "Clear recent files", Sub(s, e)
+                                          rc.ClearRecentFiles()
+                                          rc.ReadRecentFiles()
+                                      End Sub)
         rc1.mLastFile = item(m, "History versions", Nothing)
         rc2.mLastFile = item(m, "History versions (more)", Nothing)
         item(m, "&Save", Sub(s, e)
@@ -79,6 +93,12 @@ Public Class frm_main
                              If design_file_name = Application.StartupPath & "\resouce.gl.xml" Then save_design(Me) Else save_dt1()
                          End Sub)
         item(m, "Save &As...", Sub(s, e) save_design(Me))
+        item(m, "Save history version", Sub(s, e)
+                                            ' <design name>_<date-time>.gl beside the design, written as Save writes it.
+                                            Dim fn As String = design_file_name.Substring(0, design_file_name.LastIndexOf(".gl")) & "_" & Now.ToString("yyyyMMddHHmmss") & ".gl"
+                                            ds.WriteXml(fn, XmlWriteMode.WriteSchema)
+                                            XMLEncrypt.EncryptFile(fn, "NewDataSet")
+                                        End Sub)
         item(m, "E&xit", Sub(s, e) Me.Close())
 
         m = top_menu("&Edit")
@@ -220,7 +240,10 @@ Public Class frm_main
             g.DrawImage(newImage, New Rectangle(0, 0, part.Width, part.Height), New Rectangle(dr("x"), dr("y"), part.Width, part.Height), GraphicsUnit.Pixel)
         End Using
         If by_analysis Then
-            Call New pic_Distinguish().auto_split_div(dr, Ctl_cut1, part, cut.SetBitMapToBlackAndWhite(part), dr("x"), dr("y"))
+            ' Set up as its other callers do: the picture, then init, which reads the part's pixels.
+            Dim pd As New pic_Distinguish With {.bmp = part}
+            pd.init()
+            pd.auto_split_div(dr, Ctl_cut1, part, pd.bmp_2_color, dr("x"), dr("y"))
         Else
             cut.autoDrawSubDiv(Ctl_cut1, cut.SetBitMapToBlackAndWhite(part), dr("x"), dr("y"))
         End If
@@ -277,8 +300,31 @@ Public Class frm_main
             key_deal(Me, Ctl_cut1, TreeView1, e, file_name, Uc_property1, TextBox1)
             init_old_position()
             If flag_select = "单选" Then Uc_div_edit1.update_property_panel()
+            ' Keys that delete, undo or redo slices leave the tree as the Edit menu does.
+            Select Case e.KeyCode
+                Case Keys.Delete, Keys.Back, Keys.Z, Keys.Y : Uc_div_edit1.refresh_tree()
+            End Select
         End If
         Ctl_cut1.PictureBox1.Refresh()
+    End Sub
+
+    ' Under Mono the arrow keys never reach KeyDown (the focused control takes them): over the
+    ' canvas they go to key_deal, which moves the selected slices.
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        Select Case keyData
+            Case Keys.Up, Keys.Down, Keys.Left, Keys.Right
+                If Ctl_cut1.is_in_selected Then
+                    frm_main_KeyDown(Me, New KeyEventArgs(keyData))
+                    Return True
+                End If
+        End Select
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
+    ' Under Mono a modal dialog that ends by Hide leaves the window that showed it disabled: once
+    ' no modal dialog is shown, the main window takes input again.
+    Private Sub enable_after_modal(ByVal sender As Object, ByVal e As EventArgs)
+        If Not Enabled AndAlso Not Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal AndAlso f.Visible) Then Enabled = True
     End Sub
 
     Private Sub frm_main_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
@@ -295,5 +341,6 @@ Public Class frm_main
             End Select
         End If
         cut.clear_tmpfile()
+        RemoveHandler Application.Idle, AddressOf enable_after_modal
     End Sub
 End Class

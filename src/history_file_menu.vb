@@ -45,6 +45,7 @@ Public Class history_file_menu
                     newMenuItem.Tag = filename
                     AddHandler newMenuItem.Click, AddressOf Me.ToolStripMenuItem_Click
                     mLastFile.DropDownItems.Add(newMenuItem)
+                    i += 1
                 End If
             Catch ex As Exception
 

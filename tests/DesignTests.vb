@@ -60,4 +60,51 @@ Public Class DesignTests
         Assert.Equal("120", power.dt.Rows(0)("w").ToString)
         Assert.Equal(2, Field(Of uc_div_edit)(w, "Uc_div_edit1").TreeView1.Nodes(0).Nodes.Count)
     End Sub
+
+    <Fact>
+    Public Sub A_history_version_is_listed_and_choosing_it_opens_it()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        power.add(Cut1(w), 20, 30, 200, 40, "0", "", "")
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "history_versions")
+        If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
+        IO.Directory.CreateDirectory(folder)
+        power.design_file_name = IO.Path.Combine(folder, "page.gl")
+        Command(w, "File", "Save")
+        Command(w, "File", "Save history version")
+        power.add(Cut1(w), 20, 80, 90, 50, "0", "", "")
+        ' The File menu is opened as a user opens it; its history menu lists the version.
+        Dim file As ToolStripMenuItem = Field(Of MenuStrip)(w, "MenuStrip1").Items.Cast(Of ToolStripMenuItem)().First(Function(x) x.Text = "&File")
+        file.ShowDropDown()
+        file.HideDropDown()
+        Dim history As ToolStripMenuItem = power.rc1.mLastFile
+        Assert.Equal(1, history.DropDownItems.Count)
+        Assert.Matches("^&1 .*page_\d{14}\.gl$", history.DropDownItems(0).Text)
+        WithDialogs(Sub() history.DropDownItems(0).PerformClick(), Sub(f) Click(f, "Yes", "OK"))
+        Assert.Equal(history.DropDownItems(0).Tag.ToString, power.design_file_name)
+        Assert.Equal(1, power.dt.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Split_by_image_analysis_adds_slices_at_the_dark_block()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        Dim pic As String = IO.Path.Combine(IO.Path.GetTempPath(), "split_block.png")
+        Using b As New Bitmap(400, 300), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Black, 100, 80, 150, 60)
+            g.FillRectangle(Brushes.Black, 100, 180, 150, 60)
+            b.Save(pic, Imaging.ImageFormat.Png)
+        End Using
+        Cut1(w).import_pic(pic, Cut1(w))
+        power.add(Cut1(w), Cut1(w)._x + 50, Cut1(w)._y + 50, 300, 220, "0", "", "")
+        Dim tree As TreeView = Field(Of uc_div_edit)(w, "Uc_div_edit1").TreeView1
+        Field(Of uc_div_edit)(w, "Uc_div_edit1").refresh_tree()
+        tree.SelectedNode = tree.Nodes(0).Nodes(0)
+        Command(w, "Slices", "Split the selected slice by image analysis")
+        Assert.Equal(4, power.dt.Rows.Count)
+        ' The first new slice starts at the blocks' left edge, the third at the lower block's top.
+        Assert.Equal("100", power.dt.Rows(1)("x").ToString)
+        Assert.Equal("179", power.dt.Rows(3)("y").ToString)
+    End Sub
 End Class
