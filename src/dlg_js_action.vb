@@ -287,7 +287,7 @@ Public Class dlg_js_action
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim form_select_layer As New dlg_goto_url
         If form_select_layer.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            add_item("Go to URL:" + form_select_layer.TextBox1.Text + " Parameter:" + form_select_layer.TextBox2.Text, "1" + "₭" + form_select_layer.TextBox1.Text + "₭" + form_select_layer.TextBox2.Text)
+            add_item("Go to URL:" + form_select_layer.TextBox1.Text + " Parameter:" + form_select_layer.TextBox2.Text, "19" + "₭" + form_select_layer.TextBox1.Text + "₭" + form_select_layer.TextBox2.Text)
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         End If
     End Sub

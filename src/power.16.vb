@@ -90,7 +90,7 @@ Partial Public Module power
 
         Dim psi As System.Diagnostics.ProcessStartInfo
         psi = New System.Diagnostics.ProcessStartInfo(soft)
-        psi.Arguments = " -i " + """" + filename
+        psi.Arguments = " -i " + """" + filename + """"
 
         RunPicEdit(psi)
 

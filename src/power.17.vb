@@ -32,7 +32,7 @@ Partial Public Module power
 
         ' This first pass only counts the selected rows and builds a default file name. The name
         ' left at the end belongs to the last selected row, and it is used only when exactly one
-        ' row is selected. file_name2 is set only for png.
+        ' row is selected.
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("select") = True Then
                 sele = True
@@ -44,7 +44,6 @@ Partial Public Module power
                         file_name = div_name & "_" & dt.Rows(i)("name").ToString & ".gif"
                     Case "png"
                         file_name = div_name & "_" & dt.Rows(i)("name").ToString & ".png"
-                        file_name2 = div_name & "_" & dt.Rows(i)("name").ToString & "_.png"
 
                 End Select
             End If
@@ -191,9 +190,10 @@ Partial Public Module power
                             file_name = file_name_.Substring(file_name_.LastIndexOfAny("\/".ToCharArray()))
 
 
-                            ' The raw image goes to an intermediate file whose name has a trailing
-                            ' underscore and comes from the slice name, for example
-                            ' "top_logo_.png". deal_png then writes the final file from it.
+                            ' The raw image goes to an intermediate file whose name is the chosen
+                            ' name with a trailing underscore, for example "top_logo_.png". deal_png
+                            ' then writes the final file from it.
+                            file_name2 = file_name.Substring(0, file_name.Length - 4) & "_.png"
                             bmpResized.Save(os_path(fullpath_filename & file_name2), Drawing.Imaging.ImageFormat.Png)
                             deal_png(fullpath_filename & file_name2, fullpath_filename & file_name)
                             If is_edit = True Then

@@ -122,7 +122,7 @@ Partial Public Class systemSet
         OpenFileDialog1.Filter = filter
         OpenFileDialog1.InitialDirectory = power.site_path
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Return OpenFileDialog1.FileName.Replace(power.site_path & "\", "").Replace("\", "/")
+            Return OpenFileDialog1.FileName.Replace(os_path(power.site_path & "\"), "").Replace("\", "/")
         End If
         Return Nothing
     End Function
@@ -167,10 +167,17 @@ Partial Public Class systemSet
     End Sub
 
     ''' <summary>
-    ''' The output format and the hand-edited CSS texts are taken by Confirm; a change needs nothing
-    ''' more here.
+    ''' The JPG output format and the hand-edited CSS texts go where Confirm writes them; while Load
+    ''' fills the controls (init still False) nothing is written.
     ''' </summary>
     Private Sub options_changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rb_jpg.CheckedChanged, css_body.TextChanged, css_links.TextChanged
+        If Not init Then Return
+        If rb_jpg.Checked Then cut.out_format = "jpg"
+        cut.css_body = css_body.Text
+        cut.css_links = css_links.Text
+        set_system_set("out_format", cut.out_format)
+        set_system_set("css_body", cut.css_body)
+        set_system_set("css_links", cut.css_links)
     End Sub
 
 End Class

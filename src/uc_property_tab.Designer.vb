@@ -133,12 +133,12 @@ Partial Class uc_property_tab
         Me.is_html_tab.Name = "is_html_tab"
         Me.is_html_tab.Size = New System.Drawing.Size(62, 19)
         Me.is_html_tab.TabIndex = 0
-        Me.is_html_tab.Text = "滑动门"
+        Me.is_html_tab.Text = "Sliding Door"
         Me.is_html_tab.UseVisualStyleBackColor = True
         '
         'is_html_tab_caption_pre_height
         '
-        Me.is_html_tab_caption_pre_height.Location = New System.Drawing.Point(68, 44)
+        Me.is_html_tab_caption_pre_height.Location = New System.Drawing.Point(101, 44)
         Me.is_html_tab_caption_pre_height.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_caption_pre_height.Name = "is_html_tab_caption_pre_height"
         Me.is_html_tab_caption_pre_height.Size = New System.Drawing.Size(44, 21)
@@ -148,7 +148,7 @@ Partial Class uc_property_tab
         '
         'is_html_tab_captions_total_width
         '
-        Me.is_html_tab_captions_total_width.Location = New System.Drawing.Point(49, 61)
+        Me.is_html_tab_captions_total_width.Location = New System.Drawing.Point(114, 61)
         Me.is_html_tab_captions_total_width.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_captions_total_width.Name = "is_html_tab_captions_total_width"
         Me.is_html_tab_captions_total_width.Size = New System.Drawing.Size(61, 21)
@@ -166,19 +166,19 @@ Partial Class uc_property_tab
         Me.GroupBox15.Controls.Add(Me.Label79)
         Me.GroupBox15.Controls.Add(Me.Label76)
         Me.GroupBox15.Controls.Add(Me.is_html_tab_caption_selected_font_bold)
-        Me.GroupBox15.Location = New System.Drawing.Point(695, 0)
+        Me.GroupBox15.Location = New System.Drawing.Point(952, 0)
         Me.GroupBox15.Name = "GroupBox15"
-        Me.GroupBox15.Size = New System.Drawing.Size(244, 85)
+        Me.GroupBox15.Size = New System.Drawing.Size(343, 85)
         Me.GroupBox15.TabIndex = 120
         Me.GroupBox15.TabStop = False
-        Me.GroupBox15.Text = "选中项样式"
+        Me.GroupBox15.Text = "Selected Item Style"
         '
         'is_html_tab_caption_selected_bg_color
         '
         Me.is_html_tab_caption_selected_bg_color.AutoSize = True
         Me.is_html_tab_caption_selected_bg_color.color = ""
         Me.is_html_tab_caption_selected_bg_color.Font = New System.Drawing.Font("Arial", 9.0!)
-        Me.is_html_tab_caption_selected_bg_color.Location = New System.Drawing.Point(49, 60)
+        Me.is_html_tab_caption_selected_bg_color.Location = New System.Drawing.Point(116, 60)
         Me.is_html_tab_caption_selected_bg_color.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_selected_bg_color.Name = "is_html_tab_caption_selected_bg_color"
         Me.is_html_tab_caption_selected_bg_color.Size = New System.Drawing.Size(105, 21)
@@ -192,13 +192,13 @@ Partial Class uc_property_tab
         Me.Label132.Name = "Label132"
         Me.Label132.Size = New System.Drawing.Size(46, 15)
         Me.Label132.TabIndex = 75
-        Me.Label132.Text = "背景色:"
+        Me.Label132.Text = "Background Color:"
         '
         'is_html_tab_caption_selected_bg_img
         '
         Me.is_html_tab_caption_selected_bg_img.AutoSize = True
         Me.is_html_tab_caption_selected_bg_img.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(134, Byte))
-        Me.is_html_tab_caption_selected_bg_img.Location = New System.Drawing.Point(48, 37)
+        Me.is_html_tab_caption_selected_bg_img.Location = New System.Drawing.Point(116, 37)
         Me.is_html_tab_caption_selected_bg_img.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_selected_bg_img.Name = "is_html_tab_caption_selected_bg_img"
         Me.is_html_tab_caption_selected_bg_img.Size = New System.Drawing.Size(128, 22)
@@ -206,29 +206,29 @@ Partial Class uc_property_tab
         '
         'is_html_tab_caption_selected_font_size
         '
-        Me.is_html_tab_caption_selected_font_size.Location = New System.Drawing.Point(193, 16)
+        Me.is_html_tab_caption_selected_font_size.Location = New System.Drawing.Point(285, 16)
         Me.is_html_tab_caption_selected_font_size.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_caption_selected_font_size.Name = "is_html_tab_caption_selected_font_size"
         Me.is_html_tab_caption_selected_font_size.Size = New System.Drawing.Size(37, 21)
         Me.is_html_tab_caption_selected_font_size.TabIndex = 62
-        Me.ToolTip1.SetToolTip(Me.is_html_tab_caption_selected_font_size, "字体大小，单位px")
+        Me.ToolTip1.SetToolTip(Me.is_html_tab_caption_selected_font_size, "Font size in px")
         '
         'Label81
         '
         Me.Label81.AutoSize = True
         Me.Label81.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label81.Location = New System.Drawing.Point(159, 20)
+        Me.Label81.Location = New System.Drawing.Point(225, 20)
         Me.Label81.Name = "Label81"
         Me.Label81.Size = New System.Drawing.Size(34, 15)
         Me.Label81.TabIndex = 58
-        Me.Label81.Text = "字号:"
+        Me.Label81.Text = "Font Size:"
         '
         'is_html_tab_caption_selected_font_color
         '
         Me.is_html_tab_caption_selected_font_color.AutoSize = True
         Me.is_html_tab_caption_selected_font_color.color = ""
         Me.is_html_tab_caption_selected_font_color.Font = New System.Drawing.Font("Arial", 9.0!)
-        Me.is_html_tab_caption_selected_font_color.Location = New System.Drawing.Point(49, 16)
+        Me.is_html_tab_caption_selected_font_color.Location = New System.Drawing.Point(116, 16)
         Me.is_html_tab_caption_selected_font_color.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_selected_font_color.Name = "is_html_tab_caption_selected_font_color"
         Me.is_html_tab_caption_selected_font_color.Size = New System.Drawing.Size(104, 21)
@@ -242,27 +242,27 @@ Partial Class uc_property_tab
         Me.Label79.Name = "Label79"
         Me.Label79.Size = New System.Drawing.Size(46, 15)
         Me.Label79.TabIndex = 70
-        Me.Label79.Text = "背景图:"
+        Me.Label79.Text = "Background Image:"
         '
         'Label76
         '
         Me.Label76.AutoSize = True
         Me.Label76.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label76.Location = New System.Drawing.Point(17, 20)
+        Me.Label76.Location = New System.Drawing.Point(5, 20)
         Me.Label76.Name = "Label76"
         Me.Label76.Size = New System.Drawing.Size(34, 15)
         Me.Label76.TabIndex = 59
-        Me.Label76.Text = "颜色:"
+        Me.Label76.Text = "Color:"
         '
         'is_html_tab_caption_selected_font_bold
         '
         Me.is_html_tab_caption_selected_font_bold.AutoSize = True
         Me.is_html_tab_caption_selected_font_bold.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.is_html_tab_caption_selected_font_bold.Location = New System.Drawing.Point(194, 40)
+        Me.is_html_tab_caption_selected_font_bold.Location = New System.Drawing.Point(285, 40)
         Me.is_html_tab_caption_selected_font_bold.Name = "is_html_tab_caption_selected_font_bold"
         Me.is_html_tab_caption_selected_font_bold.Size = New System.Drawing.Size(50, 19)
         Me.is_html_tab_caption_selected_font_bold.TabIndex = 63
-        Me.is_html_tab_caption_selected_font_bold.Text = "粗体"
+        Me.is_html_tab_caption_selected_font_bold.Text = "Bold"
         Me.is_html_tab_caption_selected_font_bold.UseVisualStyleBackColor = True
         '
         'GroupBox13
@@ -274,29 +274,29 @@ Partial Class uc_property_tab
         Me.GroupBox13.Controls.Add(Me.Label133)
         Me.GroupBox13.Controls.Add(Me.is_html_tab_caption_bg)
         Me.GroupBox13.Controls.Add(Me.Label91)
-        Me.GroupBox13.Location = New System.Drawing.Point(162, 0)
+        Me.GroupBox13.Location = New System.Drawing.Point(220, 0)
         Me.GroupBox13.Name = "GroupBox13"
-        Me.GroupBox13.Size = New System.Drawing.Size(156, 85)
+        Me.GroupBox13.Size = New System.Drawing.Size(222, 85)
         Me.GroupBox13.TabIndex = 124
         Me.GroupBox13.TabStop = False
-        Me.GroupBox13.Text = "标题栏"
+        Me.GroupBox13.Text = "Title Bar"
         '
         'Label137
         '
         Me.Label137.AutoSize = True
         Me.Label137.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label137.Location = New System.Drawing.Point(13, 64)
+        Me.Label137.Location = New System.Drawing.Point(3, 64)
         Me.Label137.Name = "Label137"
         Me.Label137.Size = New System.Drawing.Size(34, 15)
         Me.Label137.TabIndex = 82
-        Me.Label137.Text = "宽度:"
+        Me.Label137.Text = "Width:"
         '
         'is_html_tab_caption_bg_color
         '
         Me.is_html_tab_caption_bg_color.AutoSize = True
         Me.is_html_tab_caption_bg_color.color = ""
         Me.is_html_tab_caption_bg_color.Font = New System.Drawing.Font("Arial", 9.0!)
-        Me.is_html_tab_caption_bg_color.Location = New System.Drawing.Point(49, 37)
+        Me.is_html_tab_caption_bg_color.Location = New System.Drawing.Point(114, 37)
         Me.is_html_tab_caption_bg_color.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_bg_color.Name = "is_html_tab_caption_bg_color"
         Me.is_html_tab_caption_bg_color.Size = New System.Drawing.Size(105, 21)
@@ -310,13 +310,13 @@ Partial Class uc_property_tab
         Me.Label133.Name = "Label133"
         Me.Label133.Size = New System.Drawing.Size(46, 15)
         Me.Label133.TabIndex = 80
-        Me.Label133.Text = "背景色:"
+        Me.Label133.Text = "Background Color:"
         '
         'is_html_tab_caption_bg
         '
         Me.is_html_tab_caption_bg.AutoSize = True
         Me.is_html_tab_caption_bg.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(134, Byte))
-        Me.is_html_tab_caption_bg.Location = New System.Drawing.Point(48, 14)
+        Me.is_html_tab_caption_bg.Location = New System.Drawing.Point(114, 14)
         Me.is_html_tab_caption_bg.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_bg.Name = "is_html_tab_caption_bg"
         Me.is_html_tab_caption_bg.Size = New System.Drawing.Size(106, 22)
@@ -330,21 +330,21 @@ Partial Class uc_property_tab
         Me.Label91.Name = "Label91"
         Me.Label91.Size = New System.Drawing.Size(46, 15)
         Me.Label91.TabIndex = 78
-        Me.Label91.Text = "背景图:"
+        Me.Label91.Text = "Background Image:"
         '
         'Label89
         '
         Me.Label89.AutoSize = True
         Me.Label89.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label89.Location = New System.Drawing.Point(10, 24)
+        Me.Label89.Location = New System.Drawing.Point(9, 24)
         Me.Label89.Name = "Label89"
         Me.Label89.Size = New System.Drawing.Size(58, 15)
         Me.Label89.TabIndex = 126
-        Me.Label89.Text = "前导宽度:"
+        Me.Label89.Text = "Leading Width:"
         '
         'is_html_tab_caption_pre_width
         '
-        Me.is_html_tab_caption_pre_width.Location = New System.Drawing.Point(68, 20)
+        Me.is_html_tab_caption_pre_width.Location = New System.Drawing.Point(101, 20)
         Me.is_html_tab_caption_pre_width.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_caption_pre_width.Name = "is_html_tab_caption_pre_width"
         Me.is_html_tab_caption_pre_width.Size = New System.Drawing.Size(44, 21)
@@ -356,7 +356,7 @@ Partial Class uc_property_tab
         Me.is_html_tab_caption_not_selected_bg_color.AutoSize = True
         Me.is_html_tab_caption_not_selected_bg_color.color = ""
         Me.is_html_tab_caption_not_selected_bg_color.Font = New System.Drawing.Font("Arial", 9.0!)
-        Me.is_html_tab_caption_not_selected_bg_color.Location = New System.Drawing.Point(50, 58)
+        Me.is_html_tab_caption_not_selected_bg_color.Location = New System.Drawing.Point(115, 58)
         Me.is_html_tab_caption_not_selected_bg_color.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_not_selected_bg_color.Name = "is_html_tab_caption_not_selected_bg_color"
         Me.is_html_tab_caption_not_selected_bg_color.Size = New System.Drawing.Size(105, 21)
@@ -370,29 +370,29 @@ Partial Class uc_property_tab
         Me.Label130.Name = "Label130"
         Me.Label130.Size = New System.Drawing.Size(46, 15)
         Me.Label130.TabIndex = 73
-        Me.Label130.Text = "背景色:"
+        Me.Label130.Text = "Background Color:"
         '
         'is_html_tab_caption_not_selected_font_size
         '
-        Me.is_html_tab_caption_not_selected_font_size.Location = New System.Drawing.Point(190, 16)
+        Me.is_html_tab_caption_not_selected_font_size.Location = New System.Drawing.Point(284, 16)
         Me.is_html_tab_caption_not_selected_font_size.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_caption_not_selected_font_size.Name = "is_html_tab_caption_not_selected_font_size"
         Me.is_html_tab_caption_not_selected_font_size.Size = New System.Drawing.Size(34, 21)
         Me.is_html_tab_caption_not_selected_font_size.TabIndex = 62
-        Me.ToolTip1.SetToolTip(Me.is_html_tab_caption_not_selected_font_size, "字体大小，单位px")
+        Me.ToolTip1.SetToolTip(Me.is_html_tab_caption_not_selected_font_size, "Font size in px")
         '
         'Label131
         '
         Me.Label131.AutoSize = True
-        Me.Label131.Location = New System.Drawing.Point(27, 58)
+        Me.Label131.Location = New System.Drawing.Point(3, 58)
         Me.Label131.Name = "Label131"
         Me.Label131.Size = New System.Drawing.Size(34, 15)
         Me.Label131.TabIndex = 132
-        Me.Label131.Text = "方向:"
+        Me.Label131.Text = "Direction:"
         '
         'is_html_tab_caption_last_content
         '
-        Me.is_html_tab_caption_last_content.Location = New System.Drawing.Point(56, 62)
+        Me.is_html_tab_caption_last_content.Location = New System.Drawing.Point(118, 62)
         Me.is_html_tab_caption_last_content.Name = "is_html_tab_caption_last_content"
         Me.is_html_tab_caption_last_content.Size = New System.Drawing.Size(73, 21)
         Me.is_html_tab_caption_last_content.TabIndex = 115
@@ -409,17 +409,17 @@ Partial Class uc_property_tab
         Me.GroupBox2.Controls.Add(Me.Label1)
         Me.GroupBox2.Location = New System.Drawing.Point(3, 88)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(260, 88)
+        Me.GroupBox2.Size = New System.Drawing.Size(323, 88)
         Me.GroupBox2.TabIndex = 135
         Me.GroupBox2.TabStop = False
-        Me.GroupBox2.Text = "标题栏右侧"
+        Me.GroupBox2.Text = "Title Bar Right"
         '
         'is_html_tab_caption_last_align
         '
         Me.is_html_tab_caption_last_align.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.is_html_tab_caption_last_align.FormattingEnabled = True
         Me.is_html_tab_caption_last_align.Items.AddRange(New Object() {"", "左对齐", "居中", "右对齐"})
-        Me.is_html_tab_caption_last_align.Location = New System.Drawing.Point(171, 62)
+        Me.is_html_tab_caption_last_align.Location = New System.Drawing.Point(234, 62)
         Me.is_html_tab_caption_last_align.Name = "is_html_tab_caption_last_align"
         Me.is_html_tab_caption_last_align.Size = New System.Drawing.Size(81, 23)
         Me.is_html_tab_caption_last_align.TabIndex = 119
@@ -427,18 +427,18 @@ Partial Class uc_property_tab
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(135, 66)
+        Me.Label2.Location = New System.Drawing.Point(197, 66)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(34, 15)
         Me.Label2.TabIndex = 118
-        Me.Label2.Text = "对齐:"
+        Me.Label2.Text = "Align:"
         '
         'is_html_tab_caption_last_bg_color
         '
         Me.is_html_tab_caption_last_bg_color.AutoSize = True
         Me.is_html_tab_caption_last_bg_color.color = ""
         Me.is_html_tab_caption_last_bg_color.Font = New System.Drawing.Font("Arial", 9.0!)
-        Me.is_html_tab_caption_last_bg_color.Location = New System.Drawing.Point(55, 38)
+        Me.is_html_tab_caption_last_bg_color.Location = New System.Drawing.Point(118, 38)
         Me.is_html_tab_caption_last_bg_color.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_last_bg_color.Name = "is_html_tab_caption_last_bg_color"
         Me.is_html_tab_caption_last_bg_color.Size = New System.Drawing.Size(105, 21)
@@ -448,17 +448,17 @@ Partial Class uc_property_tab
         '
         Me.Label135.AutoSize = True
         Me.Label135.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label135.Location = New System.Drawing.Point(9, 42)
+        Me.Label135.Location = New System.Drawing.Point(7, 42)
         Me.Label135.Name = "Label135"
         Me.Label135.Size = New System.Drawing.Size(46, 15)
         Me.Label135.TabIndex = 111
-        Me.Label135.Text = "背景色:"
+        Me.Label135.Text = "Background Color:"
         '
         'is_html_tab_caption_last_bg
         '
         Me.is_html_tab_caption_last_bg.AutoSize = True
         Me.is_html_tab_caption_last_bg.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(134, Byte))
-        Me.is_html_tab_caption_last_bg.Location = New System.Drawing.Point(53, 13)
+        Me.is_html_tab_caption_last_bg.Location = New System.Drawing.Point(118, 13)
         Me.is_html_tab_caption_last_bg.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_last_bg.Name = "is_html_tab_caption_last_bg"
         Me.is_html_tab_caption_last_bg.Size = New System.Drawing.Size(132, 22)
@@ -472,23 +472,23 @@ Partial Class uc_property_tab
         Me.Label98.Name = "Label98"
         Me.Label98.Size = New System.Drawing.Size(46, 15)
         Me.Label98.TabIndex = 107
-        Me.Label98.Text = "背景图:"
+        Me.Label98.Text = "Background Image:"
         '
         'Label1
         '
         Me.Label1.AutoSize = True
         Me.Label1.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label1.Location = New System.Drawing.Point(22, 66)
+        Me.Label1.Location = New System.Drawing.Point(7, 66)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(34, 15)
         Me.Label1.TabIndex = 117
-        Me.Label1.Text = "内容:"
+        Me.Label1.Text = "Content:"
         '
         'is_html_tab_bg
         '
         Me.is_html_tab_bg.AutoSize = True
         Me.is_html_tab_bg.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(134, Byte))
-        Me.is_html_tab_bg.Location = New System.Drawing.Point(62, 26)
+        Me.is_html_tab_bg.Location = New System.Drawing.Point(120, 26)
         Me.is_html_tab_bg.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_bg.Name = "is_html_tab_bg"
         Me.is_html_tab_bg.Size = New System.Drawing.Size(95, 22)
@@ -499,7 +499,7 @@ Partial Class uc_property_tab
         '
         'is_html_tab_caption_height
         '
-        Me.is_html_tab_caption_height.Location = New System.Drawing.Point(53, 38)
+        Me.is_html_tab_caption_height.Location = New System.Drawing.Point(84, 38)
         Me.is_html_tab_caption_height.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_caption_height.Name = "is_html_tab_caption_height"
         Me.is_html_tab_caption_height.Size = New System.Drawing.Size(49, 21)
@@ -508,7 +508,7 @@ Partial Class uc_property_tab
         '
         'is_html_tab_caption_padding_up
         '
-        Me.is_html_tab_caption_padding_up.Location = New System.Drawing.Point(53, 59)
+        Me.is_html_tab_caption_padding_up.Location = New System.Drawing.Point(84, 59)
         Me.is_html_tab_caption_padding_up.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_caption_padding_up.Name = "is_html_tab_caption_padding_up"
         Me.is_html_tab_caption_padding_up.Size = New System.Drawing.Size(49, 21)
@@ -517,7 +517,7 @@ Partial Class uc_property_tab
         '
         'is_html_tab_caption_width
         '
-        Me.is_html_tab_caption_width.Location = New System.Drawing.Point(53, 16)
+        Me.is_html_tab_caption_width.Location = New System.Drawing.Point(84, 16)
         Me.is_html_tab_caption_width.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_caption_width.Name = "is_html_tab_caption_width"
         Me.is_html_tab_caption_width.Size = New System.Drawing.Size(49, 21)
@@ -526,7 +526,7 @@ Partial Class uc_property_tab
         '
         'is_html_tab_content_margin_top
         '
-        Me.is_html_tab_content_margin_top.Location = New System.Drawing.Point(56, 16)
+        Me.is_html_tab_content_margin_top.Location = New System.Drawing.Point(120, 16)
         Me.is_html_tab_content_margin_top.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_content_margin_top.Name = "is_html_tab_content_margin_top"
         Me.is_html_tab_content_margin_top.Size = New System.Drawing.Size(44, 21)
@@ -535,7 +535,7 @@ Partial Class uc_property_tab
         '
         'is_html_tab_content_margin_left
         '
-        Me.is_html_tab_content_margin_left.Location = New System.Drawing.Point(220, 16)
+        Me.is_html_tab_content_margin_left.Location = New System.Drawing.Point(339, 16)
         Me.is_html_tab_content_margin_left.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_content_margin_left.Name = "is_html_tab_content_margin_left"
         Me.is_html_tab_content_margin_left.Size = New System.Drawing.Size(44, 21)
@@ -544,7 +544,7 @@ Partial Class uc_property_tab
         '
         'is_html_tab_caption_space_height
         '
-        Me.is_html_tab_caption_space_height.Location = New System.Drawing.Point(116, 18)
+        Me.is_html_tab_caption_space_height.Location = New System.Drawing.Point(197, 18)
         Me.is_html_tab_caption_space_height.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_caption_space_height.Name = "is_html_tab_caption_space_height"
         Me.is_html_tab_caption_space_height.Size = New System.Drawing.Size(34, 21)
@@ -553,7 +553,7 @@ Partial Class uc_property_tab
         '
         'is_html_tab_caption_space_width
         '
-        Me.is_html_tab_caption_space_width.Location = New System.Drawing.Point(51, 18)
+        Me.is_html_tab_caption_space_width.Location = New System.Drawing.Point(112, 18)
         Me.is_html_tab_caption_space_width.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.is_html_tab_caption_space_width.Name = "is_html_tab_caption_space_width"
         Me.is_html_tab_caption_space_width.Size = New System.Drawing.Size(34, 21)
@@ -568,13 +568,13 @@ Partial Class uc_property_tab
         Me.Label90.Name = "Label90"
         Me.Label90.Size = New System.Drawing.Size(58, 15)
         Me.Label90.TabIndex = 127
-        Me.Label90.Text = "总体背景:"
+        Me.Label90.Text = "Overall Background:"
         '
         'is_html_tab_caption_not_selected_bg_img
         '
         Me.is_html_tab_caption_not_selected_bg_img.AutoSize = True
         Me.is_html_tab_caption_not_selected_bg_img.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(134, Byte))
-        Me.is_html_tab_caption_not_selected_bg_img.Location = New System.Drawing.Point(49, 35)
+        Me.is_html_tab_caption_not_selected_bg_img.Location = New System.Drawing.Point(115, 35)
         Me.is_html_tab_caption_not_selected_bg_img.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_not_selected_bg_img.Name = "is_html_tab_caption_not_selected_bg_img"
         Me.is_html_tab_caption_not_selected_bg_img.Size = New System.Drawing.Size(131, 22)
@@ -585,7 +585,7 @@ Partial Class uc_property_tab
         Me.is_html_tab_content_bg_color.AutoSize = True
         Me.is_html_tab_content_bg_color.color = ""
         Me.is_html_tab_content_bg_color.Font = New System.Drawing.Font("Arial", 9.0!)
-        Me.is_html_tab_content_bg_color.Location = New System.Drawing.Point(220, 40)
+        Me.is_html_tab_content_bg_color.Location = New System.Drawing.Point(339, 40)
         Me.is_html_tab_content_bg_color.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_content_bg_color.Name = "is_html_tab_content_bg_color"
         Me.is_html_tab_content_bg_color.Size = New System.Drawing.Size(105, 21)
@@ -603,17 +603,17 @@ Partial Class uc_property_tab
         Me.GroupBox16.Controls.Add(Me.is_html_tab_caption_width)
         Me.GroupBox16.Controls.Add(Me.Label78)
         Me.GroupBox16.Controls.Add(Me.Label83)
-        Me.GroupBox16.Location = New System.Drawing.Point(322, 0)
+        Me.GroupBox16.Location = New System.Drawing.Point(446, 0)
         Me.GroupBox16.Name = "GroupBox16"
-        Me.GroupBox16.Size = New System.Drawing.Size(125, 85)
+        Me.GroupBox16.Size = New System.Drawing.Size(156, 85)
         Me.GroupBox16.TabIndex = 125
         Me.GroupBox16.TabStop = False
-        Me.GroupBox16.Text = "标题项"
+        Me.GroupBox16.Text = "Title Item"
         '
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(102, 63)
+        Me.Label10.Location = New System.Drawing.Point(133, 63)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(19, 15)
         Me.Label10.TabIndex = 140
@@ -622,7 +622,7 @@ Partial Class uc_property_tab
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(102, 42)
+        Me.Label8.Location = New System.Drawing.Point(133, 42)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(19, 15)
         Me.Label8.TabIndex = 139
@@ -631,7 +631,7 @@ Partial Class uc_property_tab
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(102, 20)
+        Me.Label9.Location = New System.Drawing.Point(133, 20)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(19, 15)
         Me.Label9.TabIndex = 138
@@ -641,11 +641,11 @@ Partial Class uc_property_tab
         '
         Me.Label85.AutoSize = True
         Me.Label85.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label85.Location = New System.Drawing.Point(19, 42)
+        Me.Label85.Location = New System.Drawing.Point(6, 42)
         Me.Label85.Name = "Label85"
         Me.Label85.Size = New System.Drawing.Size(34, 15)
         Me.Label85.TabIndex = 62
-        Me.Label85.Text = "高度:"
+        Me.Label85.Text = "Height:"
         '
         'Label78
         '
@@ -655,43 +655,43 @@ Partial Class uc_property_tab
         Me.Label78.Name = "Label78"
         Me.Label78.Size = New System.Drawing.Size(46, 15)
         Me.Label78.TabIndex = 62
-        Me.Label78.Text = "上边距:"
+        Me.Label78.Text = "Top Padding:"
         '
         'Label83
         '
         Me.Label83.AutoSize = True
         Me.Label83.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label83.Location = New System.Drawing.Point(19, 20)
+        Me.Label83.Location = New System.Drawing.Point(6, 20)
         Me.Label83.Name = "Label83"
         Me.Label83.Size = New System.Drawing.Size(34, 15)
         Me.Label83.TabIndex = 75
-        Me.Label83.Text = "宽度:"
+        Me.Label83.Text = "Width:"
         '
         'Label33
         '
         Me.Label33.AutoSize = True
         Me.Label33.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label33.Location = New System.Drawing.Point(174, 44)
+        Me.Label33.Location = New System.Drawing.Point(232, 44)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(46, 15)
         Me.Label33.TabIndex = 93
-        Me.Label33.Text = "背景色:"
+        Me.Label33.Text = "Background Color:"
         '
         'Label96
         '
         Me.Label96.AutoSize = True
         Me.Label96.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label96.Location = New System.Drawing.Point(12, 44)
+        Me.Label96.Location = New System.Drawing.Point(9, 44)
         Me.Label96.Name = "Label96"
         Me.Label96.Size = New System.Drawing.Size(46, 15)
         Me.Label96.TabIndex = 91
-        Me.Label96.Text = "背景图:"
+        Me.Label96.Text = "Background Image:"
         '
         'is_html_tab_content_bg
         '
         Me.is_html_tab_content_bg.AutoSize = True
         Me.is_html_tab_content_bg.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(134, Byte))
-        Me.is_html_tab_content_bg.Location = New System.Drawing.Point(57, 40)
+        Me.is_html_tab_content_bg.Location = New System.Drawing.Point(120, 40)
         Me.is_html_tab_content_bg.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_content_bg.Name = "is_html_tab_content_bg"
         Me.is_html_tab_content_bg.Size = New System.Drawing.Size(106, 22)
@@ -709,29 +709,29 @@ Partial Class uc_property_tab
         Me.GroupBox3.Controls.Add(Me.Label74)
         Me.GroupBox3.Controls.Add(Me.Label75)
         Me.GroupBox3.Controls.Add(Me.is_html_tab_caption_not_selected_font_bold)
-        Me.GroupBox3.Location = New System.Drawing.Point(451, 0)
+        Me.GroupBox3.Location = New System.Drawing.Point(606, 0)
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Size = New System.Drawing.Size(240, 85)
+        Me.GroupBox3.Size = New System.Drawing.Size(342, 85)
         Me.GroupBox3.TabIndex = 122
         Me.GroupBox3.TabStop = False
-        Me.GroupBox3.Text = "未选中样式"
+        Me.GroupBox3.Text = "Unselected Style"
         '
         'Label35
         '
         Me.Label35.AutoSize = True
         Me.Label35.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label35.Location = New System.Drawing.Point(157, 20)
+        Me.Label35.Location = New System.Drawing.Point(224, 20)
         Me.Label35.Name = "Label35"
         Me.Label35.Size = New System.Drawing.Size(34, 15)
         Me.Label35.TabIndex = 58
-        Me.Label35.Text = "字号:"
+        Me.Label35.Text = "Font Size:"
         '
         'is_html_tab_caption_not_selected_font_color
         '
         Me.is_html_tab_caption_not_selected_font_color.AutoSize = True
         Me.is_html_tab_caption_not_selected_font_color.color = ""
         Me.is_html_tab_caption_not_selected_font_color.Font = New System.Drawing.Font("Arial", 9.0!)
-        Me.is_html_tab_caption_not_selected_font_color.Location = New System.Drawing.Point(50, 14)
+        Me.is_html_tab_caption_not_selected_font_color.Location = New System.Drawing.Point(115, 14)
         Me.is_html_tab_caption_not_selected_font_color.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_not_selected_font_color.Name = "is_html_tab_caption_not_selected_font_color"
         Me.is_html_tab_caption_not_selected_font_color.Size = New System.Drawing.Size(105, 21)
@@ -745,27 +745,27 @@ Partial Class uc_property_tab
         Me.Label74.Name = "Label74"
         Me.Label74.Size = New System.Drawing.Size(46, 15)
         Me.Label74.TabIndex = 70
-        Me.Label74.Text = "背景图:"
+        Me.Label74.Text = "Background Image:"
         '
         'Label75
         '
         Me.Label75.AutoSize = True
         Me.Label75.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label75.Location = New System.Drawing.Point(16, 20)
+        Me.Label75.Location = New System.Drawing.Point(4, 20)
         Me.Label75.Name = "Label75"
         Me.Label75.Size = New System.Drawing.Size(34, 15)
         Me.Label75.TabIndex = 59
-        Me.Label75.Text = "颜色:"
+        Me.Label75.Text = "Color:"
         '
         'is_html_tab_caption_not_selected_font_bold
         '
         Me.is_html_tab_caption_not_selected_font_bold.AutoSize = True
         Me.is_html_tab_caption_not_selected_font_bold.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.is_html_tab_caption_not_selected_font_bold.Location = New System.Drawing.Point(191, 38)
+        Me.is_html_tab_caption_not_selected_font_bold.Location = New System.Drawing.Point(284, 38)
         Me.is_html_tab_caption_not_selected_font_bold.Name = "is_html_tab_caption_not_selected_font_bold"
         Me.is_html_tab_caption_not_selected_font_bold.Size = New System.Drawing.Size(50, 19)
         Me.is_html_tab_caption_not_selected_font_bold.TabIndex = 63
-        Me.is_html_tab_caption_not_selected_font_bold.Text = "粗体"
+        Me.is_html_tab_caption_not_selected_font_bold.Text = "Bold"
         Me.is_html_tab_caption_not_selected_font_bold.UseVisualStyleBackColor = True
         '
         'Label95
@@ -776,17 +776,17 @@ Partial Class uc_property_tab
         Me.Label95.Name = "Label95"
         Me.Label95.Size = New System.Drawing.Size(46, 15)
         Me.Label95.TabIndex = 88
-        Me.Label95.Text = "顶边距:"
+        Me.Label95.Text = "Top Margin:"
         '
         'Label93
         '
         Me.Label93.AutoSize = True
         Me.Label93.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label93.Location = New System.Drawing.Point(173, 20)
+        Me.Label93.Location = New System.Drawing.Point(232, 20)
         Me.Label93.Name = "Label93"
         Me.Label93.Size = New System.Drawing.Size(46, 15)
         Me.Label93.TabIndex = 85
-        Me.Label93.Text = "底边距:"
+        Me.Label93.Text = "Bottom Margin:"
         '
         'Label139
         '
@@ -796,7 +796,7 @@ Partial Class uc_property_tab
         Me.Label139.Name = "Label139"
         Me.Label139.Size = New System.Drawing.Size(58, 15)
         Me.Label139.TabIndex = 133
-        Me.Label139.Text = "前导高度:"
+        Me.Label139.Text = "Leading Height:"
         Me.Label139.Visible = False
         '
         'is_html_tab_captions_position
@@ -804,7 +804,7 @@ Partial Class uc_property_tab
         Me.is_html_tab_captions_position.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.is_html_tab_captions_position.FormattingEnabled = True
         Me.is_html_tab_captions_position.Items.AddRange(New Object() {"Title Bar on the Top", "Title Bar on the Bottom", "Title Bar on the Left", "Title Bar on the Right"})
-        Me.is_html_tab_captions_position.Location = New System.Drawing.Point(62, 54)
+        Me.is_html_tab_captions_position.Location = New System.Drawing.Point(120, 54)
         Me.is_html_tab_captions_position.Name = "is_html_tab_captions_position"
         Me.is_html_tab_captions_position.Size = New System.Drawing.Size(95, 23)
         Me.is_html_tab_captions_position.TabIndex = 131
@@ -817,14 +817,14 @@ Partial Class uc_property_tab
         Me.Label134.Name = "Label134"
         Me.Label134.Size = New System.Drawing.Size(46, 15)
         Me.Label134.TabIndex = 82
-        Me.Label134.Text = "背景色:"
+        Me.Label134.Text = "Background Color:"
         '
         'is_html_tab_caption_space_bg_color
         '
         Me.is_html_tab_caption_space_bg_color.AutoSize = True
         Me.is_html_tab_caption_space_bg_color.color = ""
         Me.is_html_tab_caption_space_bg_color.Font = New System.Drawing.Font("Arial", 9.0!)
-        Me.is_html_tab_caption_space_bg_color.Location = New System.Drawing.Point(51, 61)
+        Me.is_html_tab_caption_space_bg_color.Location = New System.Drawing.Point(112, 61)
         Me.is_html_tab_caption_space_bg_color.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_space_bg_color.Name = "is_html_tab_caption_space_bg_color"
         Me.is_html_tab_caption_space_bg_color.Size = New System.Drawing.Size(105, 21)
@@ -834,11 +834,11 @@ Partial Class uc_property_tab
         '
         Me.Label141.AutoSize = True
         Me.Label141.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label141.Location = New System.Drawing.Point(92, 22)
+        Me.Label141.Location = New System.Drawing.Point(152, 22)
         Me.Label141.Name = "Label141"
         Me.Label141.Size = New System.Drawing.Size(22, 15)
         Me.Label141.TabIndex = 84
-        Me.Label141.Text = "高:"
+        Me.Label141.Text = "Height:"
         '
         'is_html_tab_content_have
         '
@@ -847,27 +847,27 @@ Partial Class uc_property_tab
         Me.is_html_tab_content_have.Name = "is_html_tab_content_have"
         Me.is_html_tab_content_have.Size = New System.Drawing.Size(154, 19)
         Me.is_html_tab_content_have.TabIndex = 87
-        Me.is_html_tab_content_have.Text = "无需内容(适用于导航条)"
+        Me.is_html_tab_content_have.Text = "No Content (for Navigation Bars)"
         Me.is_html_tab_content_have.UseVisualStyleBackColor = True
         '
         'Label87
         '
         Me.Label87.AutoSize = True
         Me.Label87.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label87.Location = New System.Drawing.Point(27, 22)
+        Me.Label87.Location = New System.Drawing.Point(5, 22)
         Me.Label87.Name = "Label87"
         Me.Label87.Size = New System.Drawing.Size(22, 15)
         Me.Label87.TabIndex = 78
-        Me.Label87.Text = "宽:"
+        Me.Label87.Text = "Width:"
         '
         'Button20
         '
         Me.Button20.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Button20.Location = New System.Drawing.Point(220, 62)
+        Me.Button20.Location = New System.Drawing.Point(339, 62)
         Me.Button20.Name = "Button20"
         Me.Button20.Size = New System.Drawing.Size(105, 22)
         Me.Button20.TabIndex = 0
-        Me.Button20.Text = "设置"
+        Me.Button20.Text = "Settings"
         Me.Button20.UseVisualStyleBackColor = True
         '
         'GroupBox1
@@ -885,17 +885,17 @@ Partial Class uc_property_tab
         Me.GroupBox1.Controls.Add(Me.Label96)
         Me.GroupBox1.Controls.Add(Me.Label95)
         Me.GroupBox1.Controls.Add(Me.Label93)
-        Me.GroupBox1.Location = New System.Drawing.Point(268, 88)
+        Me.GroupBox1.Location = New System.Drawing.Point(331, 88)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(334, 88)
+        Me.GroupBox1.Size = New System.Drawing.Size(453, 88)
         Me.GroupBox1.TabIndex = 123
         Me.GroupBox1.TabStop = False
-        Me.GroupBox1.Text = "内容管理"
+        Me.GroupBox1.Text = "Content Management"
         '
         'Label18
         '
         Me.Label18.AutoSize = True
-        Me.Label18.Location = New System.Drawing.Point(264, 20)
+        Me.Label18.Location = New System.Drawing.Point(383, 20)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(19, 15)
         Me.Label18.TabIndex = 141
@@ -904,7 +904,7 @@ Partial Class uc_property_tab
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(100, 20)
+        Me.Label15.Location = New System.Drawing.Point(164, 20)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(19, 15)
         Me.Label15.TabIndex = 139
@@ -921,18 +921,18 @@ Partial Class uc_property_tab
         Me.GroupBox14.Controls.Add(Me.Label87)
         Me.GroupBox14.Controls.Add(Me.is_html_tab_caption_space_bg)
         Me.GroupBox14.Controls.Add(Me.Label34)
-        Me.GroupBox14.Location = New System.Drawing.Point(943, 0)
+        Me.GroupBox14.Location = New System.Drawing.Point(1299, 0)
         Me.GroupBox14.Name = "GroupBox14"
-        Me.GroupBox14.Size = New System.Drawing.Size(161, 85)
+        Me.GroupBox14.Size = New System.Drawing.Size(242, 85)
         Me.GroupBox14.TabIndex = 121
         Me.GroupBox14.TabStop = False
-        Me.GroupBox14.Text = "间隔样式"
+        Me.GroupBox14.Text = "Spacer Style"
         '
         'is_html_tab_caption_space_bg
         '
         Me.is_html_tab_caption_space_bg.AutoSize = True
         Me.is_html_tab_caption_space_bg.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(134, Byte))
-        Me.is_html_tab_caption_space_bg.Location = New System.Drawing.Point(50, 40)
+        Me.is_html_tab_caption_space_bg.Location = New System.Drawing.Point(112, 40)
         Me.is_html_tab_caption_space_bg.Margin = New System.Windows.Forms.Padding(0)
         Me.is_html_tab_caption_space_bg.Name = "is_html_tab_caption_space_bg"
         Me.is_html_tab_caption_space_bg.Size = New System.Drawing.Size(106, 22)
@@ -942,11 +942,11 @@ Partial Class uc_property_tab
         '
         Me.Label34.AutoSize = True
         Me.Label34.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label34.Location = New System.Drawing.Point(15, 45)
+        Me.Label34.Location = New System.Drawing.Point(5, 45)
         Me.Label34.Name = "Label34"
         Me.Label34.Size = New System.Drawing.Size(34, 15)
         Me.Label34.TabIndex = 72
-        Me.Label34.Text = "图片:"
+        Me.Label34.Text = "Image:"
         '
         'GroupBox4
         '
@@ -956,17 +956,17 @@ Partial Class uc_property_tab
         Me.GroupBox4.Controls.Add(Me.is_html_tab_caption_pre_height)
         Me.GroupBox4.Controls.Add(Me.Label89)
         Me.GroupBox4.Controls.Add(Me.Label139)
-        Me.GroupBox4.Location = New System.Drawing.Point(1108, 0)
+        Me.GroupBox4.Location = New System.Drawing.Point(1545, 0)
         Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Size = New System.Drawing.Size(140, 85)
+        Me.GroupBox4.Size = New System.Drawing.Size(173, 85)
         Me.GroupBox4.TabIndex = 136
         Me.GroupBox4.TabStop = False
-        Me.GroupBox4.Text = "标题栏左侧"
+        Me.GroupBox4.Text = "Title Bar Left"
         '
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(115, 49)
+        Me.Label6.Location = New System.Drawing.Point(148, 49)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(19, 15)
         Me.Label6.TabIndex = 137
@@ -975,7 +975,7 @@ Partial Class uc_property_tab
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(115, 25)
+        Me.Label5.Location = New System.Drawing.Point(148, 25)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(19, 15)
         Me.Label5.TabIndex = 136
@@ -999,7 +999,7 @@ Partial Class uc_property_tab
         Me.Controls.Add(Me.GroupBox4)
         Me.Font = New System.Drawing.Font("Arial", 9.0!)
         Me.Name = "uc_property_tab"
-        Me.Size = New System.Drawing.Size(1362, 178)
+        Me.Size = New System.Drawing.Size(1832, 178)
         CType(Me.is_html_tab_caption_pre_height, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.is_html_tab_captions_total_width, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.is_html_tab_caption_selected_font_size, System.ComponentModel.ISupportInitialize).EndInit()

@@ -45,7 +45,7 @@ Public Class uc_property_tab
         If p IsNot Nothing Then CType(p, uc_property).save_property(CType(sender, Control).Name)
     End Sub
 
-    ' 内容管理: the tab editor for the selected slice (the first one when several are selected).
+    ' Content Management: the tab editor for the selected slice (the first one when several are selected).
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         Dim ids() As String = power.flag_select_index.Split(","c)
         If ids.Length < 2 OrElse ids(1) = "" Then Exit Sub

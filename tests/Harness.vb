@@ -62,8 +62,8 @@ Public Module Harness
 
     ''' <summary>Answers Mono's file dialog: the path goes into its file-name box, then Open or Save.</summary>
     Public Sub ChooseFile(ByVal f As Form, ByVal path As String)
-        ' The file-name box is the plain, empty combo box.
-        AllControls(f).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = path
+        ' The file-name box is the plain combo box one can type in (a Save dialog fills it in).
+        AllControls(f).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList).Text = path
         f.BeginInvoke(Sub() Click(f, "Open", "Save", "OK"))
     End Sub
 

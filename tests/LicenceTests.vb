@@ -31,9 +31,12 @@ Public Class LicenceTests
     Public Sub Slice_export_is_refused_after_ten_unregistered_uses()
         Dim w = MainWindow()
         Command(w, "File", "New")
+        Dim uses As Integer = reg.use_time
         reg.use_time = 10
         Dim ok As Boolean = True
         Dim seen = WithDialogs(Sub() ok = power.out_pic(power.dt, Field(Of uc_div_edit)(w, "Uc_div_edit1").Ctl_cut1, "home", False), Sub(d) Click(d, "OK", "Cancel"))
+        ' Back to the count this start read, for the tests that export after this one.
+        reg.use_time = uses
         Assert.False(ok)
         Assert.Contains("unregistered version cannot be used to export image slice", String.Join(" ", seen))
     End Sub

@@ -109,6 +109,25 @@ Public Class PanelTests
         Assert.Equal("88", power.dt.Rows(0)("is_html_tab_caption_width").ToString)
         Assert.Equal("#00ff00", power.dt.Rows(0)("is_html_tab_caption_selected_font_color"))
     End Sub
+
+    ''' <summary>JavaScript tab › Add › Go to URL, then Generate: the click goes to the address.</summary>
+    <Fact>
+    Public Sub Go_to_URL_action_reaches_the_page_as_location_href()
+        Dim js As uc_javascrpt_action = NewSlices(1).Uc_javascrpt_action1
+        ShowTab(js)
+        WithDialogs(Sub() js.Button42.PerformClick(),
+                    Sub(f)
+                        If TypeOf f Is dlg_goto_url Then
+                            CType(f, dlg_goto_url).TextBox1.Text = "news.html"
+                            Click(f, "Confirm")
+                        Else
+                            ' Later, so this answer returns and the address dialog is answered in turn.
+                            f.BeginInvoke(Sub() CType(f, dlg_js_action).Button6.PerformClick())
+                        End If
+                    End Sub)
+        WithDialogs(Sub() Command(MainWindow(), "Generate", "Generate page (F5)"), Sub(f) Click(f, "No", "OK"))
+        Assert.Contains("location.href='news.html';", Field(Of ScintillaNet.Scintilla)(MainWindow(), "TextBox1").Text)
+    End Sub
 End Class
 
 ''' <summary>The form region's submit actions, saved as Text☂Tag♣ and shown again from the row.</summary>

@@ -44,4 +44,25 @@ Public Class PictureTests
         WithDialogs(Sub() DivEdit().文字识别ToolStripMenuItem.PerformClick(), Sub(f) Click(f, "OK"))
         Assert.Contains("WELCOME 2026", power.dt.Rows(0)("word").ToString)
     End Sub
+
+    ''' <summary>The canvas's Export with one slice selected, saved under a .png name while Options says JPG.</summary>
+    <Fact>
+    Public Sub One_slice_exports_as_png_under_the_jpg_setting()
+        Dim cut1 = DivEdit().Ctl_cut1
+        Command(MainWindow(), "File", "New")
+        cut1.import_pic(TinyPsd(), cut1)
+        power.add(cut1, cut1._x, cut1._y, 2, 1, "0", "", "")
+        DivEdit().refresh_tree()
+        SelectRow(0)
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "one_slice.png")
+        IO.File.Delete(file)
+        Dim format As String = cut.out_format
+        cut.out_format = "jpg"
+        WithDialogs(Sub() cut1.ToolStripButton3.PerformClick(), Sub(f) ChooseFile(f, file))
+        cut.out_format = format
+        Using b As New Bitmap(file)
+            Assert.Equal(2, b.Width)
+            Assert.Equal(Color.FromArgb(255, 0, 0).ToArgb, b.GetPixel(0, 0).ToArgb)
+        End Using
+    End Sub
 End Class
