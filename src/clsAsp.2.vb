@@ -19,7 +19,7 @@ Partial Public Class clsAsp
         js_provincefield = ""
         js_cityfield = ""
         tmpstr = ""
-        createFormCode &= "<form name=pub_topic method=post action='' ID=pub_topic onbt_submit='return saveIt();'>" & vbCrLf
+        createFormCode &= "<form name=pub_topic method=post action='' ID=pub_topic onsubmit='return saveIt();'>" & vbCrLf
 
         createFormCode &= "<table align='center'>" & vbCrLf
         For i As Integer = 0 To dt.Rows.Count - 1

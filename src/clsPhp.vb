@@ -228,7 +228,7 @@ Public Class clsPhp
     Function createForm(ByVal modFlag As Boolean) As String
         Dim router As String = ""
         Dim i As Integer
-        router = router & "<form name=pub_topic method=post action='' ID=pub_topic onbt_submit='return saveIt();'>" & vbCrLf
+        router = router & "<form name=pub_topic method=post action='' ID=pub_topic onsubmit='return saveIt();'>" & vbCrLf
         router = router & "<table align='center'>" & vbCrLf
         Dim tmpstr As String = ""
         Dim rowtmpstr As String

@@ -88,7 +88,7 @@ Public Module data_all
                 con.Close()
                 Return dt
             End If
-            If _data_type = "Oracle" Then
+            If _data_type = "oracle" Then
                 ' Oracle takes the data source from _data_base, and _data_ip is not used here.
                 Dim conn As New Oracle.DataAccess.Client.OracleConnection( _
                "Data Source=" + _data_base + ";user id=" + _data_username + ";password=" + _data_password)

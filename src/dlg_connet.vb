@@ -136,7 +136,8 @@ Public Class dlg_connet
         End If
 
 
-        ' Runs once, after both the schema load and any language dsInit.
+        ' Runs once, after both the schema load and any language dsInit, as Open data design does.
+        all.compareFields(data_all.ds_data)
         all.update_maxlen()
         Me.Cursor = Cursors.Default
         ' Setting DialogResult on a dialog shown modally closes it with OK.

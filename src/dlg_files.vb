@@ -12,7 +12,7 @@ Public Class dlg_files
     End Sub
 
     ''' <summary>
-    ''' _data_type is matched case-sensitively ("Oracle" capitalised, the rest lower case). Any
+    ''' _data_type is matched case-sensitively (all lower case). Any
     ''' other value, or an error, returns Nothing after the message box.
     ''' </summary>
     Public Function Query(ByVal sql As String, ByVal tableName As String) As DataTable
@@ -65,7 +65,7 @@ Public Class dlg_files
                 command.Fill(ds)
                 cnn.Close()
                 Return ds
-            ElseIf data_all._data_type = "Oracle" Then
+            ElseIf data_all._data_type = "oracle" Then
                 Dim connetionString1 As String
                 ' For Oracle, _data_base is used as the Data Source.
                 connetionString1 = "Data Source=" & data_all._data_base & ";user id=" & _

@@ -71,7 +71,7 @@ Partial Class dlg_set_subject
         Me.data_order_field.Name = "data_order_field"
         Me.data_order_field.Size = New System.Drawing.Size(120, 22)
         Me.data_order_field.TabIndex = 4
-        Me.data_order_field.Text = "-Select-"
+        Me.data_order_field.Text = ""
         Me.data_order_by.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.data_order_by.Items.AddRange(New Object() {"Ascending", "Descending"})
         Me.data_order_by.SelectedIndex = 0

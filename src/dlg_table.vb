@@ -82,7 +82,7 @@ Public Class dlg_table
                 da.Fill(mDataTable)
                 conn.Close()
                 Return mDataTable
-            ElseIf _data_type = "Oracle" Then
+            ElseIf _data_type = "oracle" Then
                 ' For Oracle, _data_base is the data source, and no server address is used.
                 Dim conn As New OracleConnection("Data Source=" & _data_base & ";user id=" & _data_username & ";password=" & _data_password)
                 Dim da As New OracleDataAdapter(sql, conn)

@@ -46,4 +46,18 @@ Partial Public Class frm_main
         End Try
         MessageBox.Show("The data code of " & table & " is in " & folder, "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
+
+    ''' <summary>
+    ''' Database ▸ Field settings: the field rows of one ds_data table (caption, add/edit/view,
+    ''' orderby, seekby, dataListShow, EditType, js*, …) in a grid bound to that table, so that the
+    ''' edits are what Save data design writes and the generators read.
+    ''' </summary>
+    Private Sub field_settings(ByVal table As String)
+        If ds_data.Tables(table) Is Nothing Then Exit Sub
+        Dim grid As New DataGridView With {.Dock = DockStyle.Fill, .DataSource = ds_data.Tables(table)}
+        Dim f As New Form With {.Text = "Field settings: " & table, .Size = New Size(900, 500)}
+        f.Controls.Add(grid)
+        f.ShowDialog()
+        grid.EndEdit()
+    End Sub
 End Class

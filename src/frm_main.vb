@@ -163,6 +163,7 @@ Public Class frm_main
                                               If t.TableName <> "Tables" And t.TableName <> "DataSet" Then data_table_pick.Items.Add(t.TableName)
                                           Next
                                       End Sub
+        item(m, "Field settings...", Sub(s, e) field_settings(data_table_pick.Text))
         item(m, "Generate data code...", Sub(s, e) generate_data_code(data_table_pick.Text))
         item(m, "Code library...", Sub(s, e) Call New dlg_code_select().ShowDialog())
 

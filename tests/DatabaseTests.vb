@@ -10,13 +10,13 @@ Public Class DatabaseTests
     ''' database is chosen from the list the box loads when clicked; else it is typed. Every other
     ''' dialog that opens is answered Yes/OK. Returns the texts of the dialogs seen.
     ''' </summary>
-    Private Shared Function ConnectDialog(ByVal button As String, Optional ByVal pwd As String = "welvidor", Optional ByVal pick As Boolean = True, Optional ByVal fill As Boolean = True) As List(Of String)
+    Private Shared Function ConnectDialog(ByVal button As String, Optional ByVal pwd As String = "welvidor", Optional ByVal pick As Boolean = True, Optional ByVal fill As Boolean = True, Optional ByVal code As String = "caspnet") As List(Of String)
         Return WithDialogs(Sub() Command(MainWindow(), "Database", "Connect..."),
             Sub(f)
                 Dim d = TryCast(f, dlg_connet)
                 If d Is Nothing Then Click(f, "Yes", "OK") : Exit Sub
                 If fill Then
-                    d.mysql.Checked = True : d.caspnet.Checked = True
+                    d.mysql.Checked = True : Field(Of RadioButton)(d, code).Checked = True
                     d.ip.Text = "127.0.0.1" : d.username.Text = "welvidor" : d.password.Text = pwd
                     If pick Then
                         GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d.database, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
@@ -63,6 +63,49 @@ Public Class DatabaseTests
         Assert.DoesNotContain("{tablename}", page)
         Assert.True(IO.File.Exists(IO.Path.Combine(power.site_path, "news_view.aspx.cs")))
         power.site_path = ""
+    End Sub
+
+    ' Database ▸ Field settings: title marked searchable and id sortable in the grid give a php list
+    ' page whose cells print the rows; the add page's form validates on submit.
+    <Fact>
+    Public Sub Php_list_page_from_fields_marked_in_the_field_settings()
+        data_all.ds_data = New DataSet
+        ConnectDialog("Connect", code:="php")
+        Dim w = MainWindow()
+        Field(Of ToolStripComboBox)(w, "data_table_pick").Text = "news"
+        WithDialogs(Sub() Command(w, "Database", "Field settings..."),
+                    Sub(f)
+                        Dim grid = AllControls(f).OfType(Of DataGridView).First()
+                        grid.Rows(1).Cells("seekby").Value = True
+                        grid.Rows(0).Cells("orderby").Value = True
+                        f.Close()
+                    End Sub)
+        power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_php")
+        IO.Directory.CreateDirectory(power.site_path)
+        WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
+        Dim list As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_list.php"))
+        Assert.Contains("<option value='title'", list)
+        Assert.Contains(" order by id desc", list)
+        Assert.Contains("while ($r = mysql_fetch_array($result))", list)
+        Assert.Contains("echo $r['title']", list)
+        Assert.Contains("onsubmit='return saveIt();'", IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_add.php")))
+        power.site_path = ""
+    End Sub
+
+    <Fact>
+    Public Sub Jsp_list_add_page_after_Connect_holds_the_table_code()
+        data_all.ds_data = New DataSet
+        ConnectDialog("Connect", code:="jsp")
+        Dim w = MainWindow()
+        Field(Of ToolStripComboBox)(w, "data_table_pick").Text = "news"
+        Dim ext As ToolStripComboBox = Field(Of ToolStripComboBox)(w, "file_ext")
+        Dim old As String = ext.Text
+        ext.Text = ".jsp"
+        Dim seen = WithDialogs(Sub() Command(w, "Generate", "JSP list / add page"), Sub(f) Click(f, "No", "OK"))
+        ext.Text = old
+        Assert.DoesNotContain(seen, Function(s) s.Contains("js_condition"))
+        Dim code As String = Field(Of ScintillaNet.Scintilla)(w, "TextBox1").Text
+        Assert.Contains("f_title=cls_db.filterHtml(request.getParameter(""txt_title""));", code)
     End Sub
 
     <Fact>

@@ -24,9 +24,9 @@ $result = mysql_query("select * from {tablename}" . $tj . "{orderby}");
 <table width="100%" border="1" cellspacing="0" cellpadding="2">
 <tr>
 {columnTitle}<td>&nbsp;</td></tr>
-<?php while ($rs = mysql_fetch_array($result)) { ?>
+<?php while ($r = mysql_fetch_array($result)) { ?>
 <tr>
-{columnValue}<td><a href="{phpModifyFile}?flag=mod&{primaryKey}=<?php echo $rs["{primaryKey}"]; ?>">Edit</a> <a href="{phpfile}?action=del&{primaryKey}=<?php echo $rs["{primaryKey}"]; ?>">Delete</a></td></tr>
+{columnValue}<td><a href="{phpModifyFile}?flag=mod&{primaryKey}=<?php echo $r["{primaryKey}"]; ?>">Edit</a> <a href="{phpfile}?action=del&{primaryKey}=<?php echo $r["{primaryKey}"]; ?>">Delete</a></td></tr>
 <?php } ?>
 </table>
 </body>
