@@ -58,10 +58,13 @@ Partial Class frm_main
         Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TabControl1.Name = "TabControl1"
         Me.TabPage设计.Controls.Add(Me.Uc_div_edit1)
+        Me.TabPage设计.Name = "TabPage设计"
         Me.TabPage设计.Text = "Design"
         Me.TabPage代码.Controls.Add(Me.TextBox1)
+        Me.TabPage代码.Name = "TabPage代码"
         Me.TabPage代码.Text = "Page code"
         Me.TabPage样式.Controls.Add(Me.rtb_css)
+        Me.TabPage样式.Name = "TabPage样式"
         Me.TabPage样式.Text = "CSS"
         Me.Uc_div_edit1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Uc_div_edit1.Name = "Uc_div_edit1"

@@ -10,13 +10,13 @@ Public Class frm_main
     Private lbl_tip As Label
     Private data_table_pick As New ToolStripComboBox
 
-    Private Function top_menu(ByVal text As String) As ToolStripMenuItem
-        top_menu = New ToolStripMenuItem(text)
+    Private Function top_menu(ByVal name As String, ByVal text As String) As ToolStripMenuItem
+        top_menu = New ToolStripMenuItem(text, Nothing, Nothing, name)
         MenuStrip1.Items.Add(top_menu)
     End Function
 
-    Private Function item(ByVal parent As ToolStripMenuItem, ByVal text As String, ByVal h As EventHandler) As ToolStripMenuItem
-        item = New ToolStripMenuItem(text, Nothing, h)
+    Private Function item(ByVal parent As ToolStripMenuItem, ByVal name As String, ByVal text As String, ByVal h As EventHandler) As ToolStripMenuItem
+        item = New ToolStripMenuItem(text, Nothing, h, name)
         parent.DropDownItems.Add(item)
     End Function
 
@@ -61,101 +61,101 @@ Public Class frm_main
     End Sub
 
     Private Sub init_menu()
-        Dim m As ToolStripMenuItem = top_menu("&File")
-        item(m, "&New", Sub(s, e)
+        Dim m As ToolStripMenuItem = top_menu("mnu_file", "&File")
+        item(m, "mnu_new", "&New", Sub(s, e)
                             new_design(Ctl_cut1, TreeView1)
                             Me.Text = design_file_name
                         End Sub)
-        item(m, "&Open...", Sub(s, e)
+        item(m, "mnu_open", "&Open...", Sub(s, e)
                                 open_design(Me, TreeView1, Ctl_cut1, lbl_tip, SaveFileDialog1, SaveFileDialog2, FolderBrowserDialog1, TextBox1, rtb_css, file_name, file_ext)
                                 init_history()
                             End Sub)
-        rc.mLastFile = item(m, "Recent files", Nothing)
-        item(m, "Clear recent files", Sub(s, e) rc.ClearRecentFiles())
-        rc1.mLastFile = item(m, "History versions", Nothing)
-        rc2.mLastFile = item(m, "History versions (more)", Nothing)
-        item(m, "&Save", Sub(s, e)
+        rc.mLastFile = item(m, "mnu_recent", "Recent files", Nothing)
+        item(m, "mnu_clear_recent", "Clear recent files", Sub(s, e) rc.ClearRecentFiles())
+        rc1.mLastFile = item(m, "mnu_history", "History versions", Nothing)
+        rc2.mLastFile = item(m, "mnu_history_more", "History versions (more)", Nothing)
+        item(m, "mnu_save", "&Save", Sub(s, e)
                              ' The blank design beside the program is a template: it is saved under a new name.
                              If design_file_name = Application.StartupPath & "\resouce.gl.xml" Then save_design(Me) Else save_dt1()
                          End Sub)
-        item(m, "Save &As...", Sub(s, e) save_design(Me))
-        item(m, "E&xit", Sub(s, e) Me.Close())
+        item(m, "mnu_save_as", "Save &As...", Sub(s, e) save_design(Me))
+        item(m, "mnu_exit", "E&xit", Sub(s, e) Me.Close())
 
-        m = top_menu("&Edit")
-        item(m, "&Undo", Sub(s, e) edit(Sub() repeater.go_pre("cut")))
-        item(m, "&Redo", Sub(s, e) edit(Sub() repeater.go_next(Ctl_cut1, "cut")))
-        item(m, "&Copy slices", Sub(s, e) copyDiv())
-        item(m, "Cu&t slices", Sub(s, e) edit(Sub() cutDiv()))
-        item(m, "&Paste slices", Sub(s, e) edit(Sub() PasteDiv(Ctl_cut1)))
-        item(m, "&Delete branch", Sub(s, e) edit(Sub() DeleteTreeDiv(TreeView1)))
-        item(m, "&Find and replace...", Sub(s, e) edit(Sub() Call New dlg_find_replace().ShowDialog()))
-        item(m, "Add &text to slices...", Sub(s, e) edit(Sub() Call New dlg_add_text().ShowDialog()))
+        m = top_menu("mnu_edit", "&Edit")
+        item(m, "mnu_undo", "&Undo", Sub(s, e) edit(Sub() repeater.go_pre("cut")))
+        item(m, "mnu_redo", "&Redo", Sub(s, e) edit(Sub() repeater.go_next(Ctl_cut1, "cut")))
+        item(m, "mnu_copy", "&Copy slices", Sub(s, e) copyDiv())
+        item(m, "mnu_cut", "Cu&t slices", Sub(s, e) edit(Sub() cutDiv()))
+        item(m, "mnu_paste", "&Paste slices", Sub(s, e) edit(Sub() PasteDiv(Ctl_cut1)))
+        item(m, "mnu_delete_branch", "&Delete branch", Sub(s, e) edit(Sub() DeleteTreeDiv(TreeView1)))
+        item(m, "mnu_find_replace", "&Find and replace...", Sub(s, e) edit(Sub() Call New dlg_find_replace().ShowDialog()))
+        item(m, "mnu_add_text", "Add &text to slices...", Sub(s, e) edit(Sub() Call New dlg_add_text().ShowDialog()))
 
-        m = top_menu("&View")
-        show_only(m, "Only backgrounds", Sub(v) Ctl_cut1._is_show_cut_bg = v)
-        show_only(m, "Only images", Sub(v) Ctl_cut1._is_show_cut_img = v)
-        show_only(m, "Only data tables", Sub(v) Ctl_cut1._is_show_cut_data_table = v)
-        show_only(m, "Only controls", Sub(v) Ctl_cut1._is_show_cut_control = v)
-        show_only(m, "Only fields", Sub(v) Ctl_cut1._is_show_cut_field = v)
-        Dim lang As ToolStripMenuItem = item(m, "Interface language", Nothing)
-        item(lang, "English", Sub(s, e) LanguageHelper.SetLanguage("en", Me))
-        item(lang, "中文", Sub(s, e) LanguageHelper.SetLanguage("zh-CN", Me))
-        item(m, "&Preview", Sub(s, e) open_path(preview_file_name))
-        item(m, "Open site folder", Sub(s, e) open_path(site_path))
+        m = top_menu("mnu_view", "&View")
+        show_only(m, "mnu_only_bg", "Only backgrounds", Sub(v) Ctl_cut1._is_show_cut_bg = v)
+        show_only(m, "mnu_only_img", "Only images", Sub(v) Ctl_cut1._is_show_cut_img = v)
+        show_only(m, "mnu_only_data_table", "Only data tables", Sub(v) Ctl_cut1._is_show_cut_data_table = v)
+        show_only(m, "mnu_only_control", "Only controls", Sub(v) Ctl_cut1._is_show_cut_control = v)
+        show_only(m, "mnu_only_field", "Only fields", Sub(v) Ctl_cut1._is_show_cut_field = v)
+        Dim lang As ToolStripMenuItem = item(m, "mnu_language", "Interface language", Nothing)
+        item(lang, "mnu_english", "English", Sub(s, e) LanguageHelper.SetLanguage("en", Me))
+        item(lang, "mnu_chinese", "中文", Sub(s, e) LanguageHelper.SetLanguage("zh-CN", Me))
+        item(m, "mnu_preview", "&Preview", Sub(s, e) open_path(preview_file_name))
+        item(m, "mnu_site_folder", "Open site folder", Sub(s, e) open_path(site_path))
 
-        m = top_menu("&Slices")
-        item(m, "Auto-slice the whole picture", Sub(s, e)
+        m = top_menu("mnu_slices", "&Slices")
+        item(m, "mnu_auto_slice", "Auto-slice the whole picture", Sub(s, e)
                                                     If newImage Is Nothing Then Exit Sub
                                                     cut.autoDraw1(Ctl_cut1, newImage, cut.SetBitMapToBlackAndWhite(New Bitmap(newImage)), 0, 0, True)
                                                     edit(Nothing)
                                                 End Sub)
-        item(m, "Split the selected frame", Sub(s, e) split_selected(False))
-        item(m, "Split the selected slice by image analysis", Sub(s, e) split_selected(True))
-        item(m, "Top / middle / bottom...", Sub(s, e)
+        item(m, "mnu_split_frame", "Split the selected frame", Sub(s, e) split_selected(False))
+        item(m, "mnu_split_analysis", "Split the selected slice by image analysis", Sub(s, e) split_selected(True))
+        item(m, "mnu_top_middle_bottom", "Top / middle / bottom...", Sub(s, e)
                                                 Dim dlg As New dlg_auto_set
                                                 dlg.Ctl_cut1 = Ctl_cut1
                                                 edit(Sub() dlg.ShowDialog())
                                             End Sub)
-        item(m, "Equal slices across...", Sub(s, e)
+        item(m, "mnu_equal_across", "Equal slices across...", Sub(s, e)
                                               _dlg_create_cut.Ctl_cut1 = Ctl_cut1
                                               _dlg_create_cut.old_w = selected_size("w")
                                               edit(Sub() _dlg_create_cut.ShowDialog())
                                           End Sub)
-        item(m, "Equal slices down...", Sub(s, e)
+        item(m, "mnu_equal_down", "Equal slices down...", Sub(s, e)
                                             _dlg_create_cut_h.Ctl_cut1 = Ctl_cut1
                                             _dlg_create_cut_h.old_h = selected_size("h")
                                             edit(Sub() _dlg_create_cut_h.ShowDialog())
                                         End Sub)
-        item(m, "Add ASP.NET form region", Sub(s, e) edit(Sub() add_aspnet_form(Ctl_cut1)))
-        item(m, "Rebuild nesting", Sub(s, e) edit(Sub() refresh_structure()))
+        item(m, "mnu_aspnet_form", "Add ASP.NET form region", Sub(s, e) edit(Sub() add_aspnet_form(Ctl_cut1)))
+        item(m, "mnu_rebuild_nesting", "Rebuild nesting", Sub(s, e) edit(Sub() refresh_structure()))
 
-        m = top_menu("&Generate")
-        item(m, "Generate page (F5)", Sub(s, e) generate())
-        item(m, "Static page and program files", Sub(s, e)
+        m = top_menu("mnu_generate", "&Generate")
+        item(m, "mnu_generate_page", "Generate page (F5)", Sub(s, e) generate())
+        item(m, "mnu_static", "Static page and program files", Sub(s, e)
                                                      is_create_static = True
                                                      generate()
                                                      is_create_static = False
                                                  End Sub)
-        item(m, "Batch inner pages...", Sub(s, e)
+        item(m, "mnu_batch_inner", "Batch inner pages...", Sub(s, e)
                                             If _dlg_out_all.ShowDialog() <> DialogResult.OK Then Exit Sub
                                             _is_out_all = True
                                             generate()
                                         End Sub)
-        item(m, "JSP list / add page", Sub(s, e)
+        item(m, "mnu_jsp_list_add", "JSP list / add page", Sub(s, e)
                                            all.nowTable = data_table_pick.Text
                                            is_create_edit_code = True
                                            generate()
                                        End Sub)
-        item(m, "Data banner admin", Sub(s, e)
+        item(m, "mnu_banner_admin", "Data banner admin", Sub(s, e)
                                          is_create_data_banner_admin = True
                                          generate()
                                      End Sub)
-        item(m, "Export slices", Sub(s, e) out_pic(dt, Ctl_cut1, div_name, False))
+        item(m, "mnu_export_slices", "Export slices", Sub(s, e) out_pic(dt, Ctl_cut1, div_name, False))
 
-        m = top_menu("&Database")
-        item(m, "&Connect...", Sub(s, e) Call New dlg_connet().ShowDialog())
-        item(m, "Save data design", Sub(s, e) autoSave())
-        item(m, "Open data design...", Sub(s, e) open_data_design())
+        m = top_menu("mnu_database", "&Database")
+        item(m, "mnu_connect", "&Connect...", Sub(s, e) Call New dlg_connet().ShowDialog())
+        item(m, "mnu_save_data_design", "Save data design", Sub(s, e) autoSave())
+        item(m, "mnu_open_data_design", "Open data design...", Sub(s, e) open_data_design())
         m.DropDownItems.Add(data_table_pick)
         AddHandler m.DropDownOpening, Sub(s, e)
                                           data_table_pick.Items.Clear()
@@ -163,13 +163,13 @@ Public Class frm_main
                                               If t.TableName <> "Tables" And t.TableName <> "DataSet" Then data_table_pick.Items.Add(t.TableName)
                                           Next
                                       End Sub
-        item(m, "Generate data code...", Sub(s, e) generate_data_code(data_table_pick.Text))
-        item(m, "Code library...", Sub(s, e) Call New dlg_code_select().ShowDialog())
+        item(m, "mnu_data_code", "Generate data code...", Sub(s, e) generate_data_code(data_table_pick.Text))
+        item(m, "mnu_code_library", "Code library...", Sub(s, e) Call New dlg_code_select().ShowDialog())
 
-        m = top_menu("&Tools")
-        item(m, "&Options...", Sub(s, e) Call New systemSet().ShowDialog())
-        item(m, "&Register...", Sub(s, e) Call New login().ShowDialog())
-        item(m, "&Buy...", Sub(s, e)
+        m = top_menu("mnu_tools", "&Tools")
+        item(m, "mnu_options", "&Options...", Sub(s, e) Call New systemSet().ShowDialog())
+        item(m, "mnu_register", "&Register...", Sub(s, e) Call New login().ShowDialog())
+        item(m, "mnu_buy", "&Buy...", Sub(s, e)
                                Dim f As New Form
                                f.Size = New Size(720, 560)
                                f.Controls.Add(New uc_memberAdd With {.Dock = DockStyle.Fill})
@@ -178,8 +178,8 @@ Public Class frm_main
     End Sub
 
     ' A check item of the View menu: the canvas shows only the slices of that kind while it is checked.
-    Private Sub show_only(ByVal parent As ToolStripMenuItem, ByVal text As String, ByVal show As Action(Of Boolean))
-        Dim mi As ToolStripMenuItem = item(parent, text, Nothing)
+    Private Sub show_only(ByVal parent As ToolStripMenuItem, ByVal name As String, ByVal text As String, ByVal show As Action(Of Boolean))
+        Dim mi As ToolStripMenuItem = item(parent, name, text, Nothing)
         mi.CheckOnClick = True
         AddHandler mi.CheckedChanged, Sub(s, e)
                                           show(mi.Checked)

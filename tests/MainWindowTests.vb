@@ -89,3 +89,33 @@ Public Class ExportTests
         cut.out_format = format
     End Sub
 End Class
+
+''' <summary>View ▸ Interface language: the main window's texts from its resources.</summary>
+Public Class LanguageTests
+    <Fact>
+    Public Sub Chinese_and_back_to_English_through_the_View_menu()
+        Dim w = MainWindow()
+        Dim ui = Threading.Thread.CurrentThread.CurrentUICulture, ci = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Choose(w, "View", "Interface language", "中文")
+            Assert.Equal("视图(&V)", w.MainMenuStrip.Items(2).Text)
+            Assert.Equal("设计", Field(Of TabPage)(w, "TabPage设计").Text)
+            Choose(w, "视图(V)", "界面语言", "English")
+            Assert.Equal("&View", w.MainMenuStrip.Items(2).Text)
+        Finally
+            LanguageHelper.SetLanguage("en", w)
+            Threading.Thread.CurrentThread.CurrentUICulture = ui : Threading.Thread.CurrentThread.CurrentCulture = ci
+        End Try
+    End Sub
+
+    ' Clicks the menu item at the end of this path of texts, from the main menu down.
+    Private Sub Choose(ByVal w As frm_main, ByVal ParamArray path() As String)
+        Dim items As ToolStripItemCollection = w.MainMenuStrip.Items
+        Dim mi As ToolStripMenuItem = Nothing
+        For Each t As String In path
+            mi = items.OfType(Of ToolStripMenuItem)().First(Function(x) x.Text.Replace("&", "") = t)
+            items = mi.DropDownItems
+        Next
+        mi.PerformClick()
+    End Sub
+End Class
