@@ -34,7 +34,8 @@ Public Module Harness
         Dim t As New Timer With {.Interval = 150}
         AddHandler t.Tick, Sub(s, e)
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f.GetHashCode() & "") Then
+                                   ' The progress window of a generation closes itself when its work is done.
+                                   If f.Modal AndAlso f.Visible AndAlso Not TypeOf f Is dlg_progress AndAlso Not seen.Contains(f.GetHashCode() & "") Then
                                        seen.Add(f.GetHashCode() & "")
                                        ' A message box draws its text: it is read from the form's own field.
                                        Dim msg = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
