@@ -38,7 +38,7 @@ Public Class frm_main
         init_menu()
 
         ' Start-up: lib.ini, the name, sprite and undo tables, pending update archives, the trial
-        ' count, the recent and history menus, then the blank design.
+        ' count, the recent files menu, then the blank design.
         If IO.File.Exists(all.iniPath) Then
             For Each line As String In IO.File.ReadAllLines(all.iniPath)
                 If line.StartsWith("pic_edit_soft=") Then pic_edit_soft = line.Substring(14)
@@ -56,7 +56,6 @@ Public Class frm_main
         Next
         rc.init()
         open_design1(design_file_name, Me, TreeView1, Ctl_cut1, lbl_tip, SaveFileDialog1, SaveFileDialog2, FolderBrowserDialog1, TextBox1, rtb_css, file_name, file_ext)
-        init_history()
         operation_flag = "select"
         node_select_status = True
         init_ok = True
@@ -75,11 +74,9 @@ Public Class frm_main
                             new_design(Ctl_cut1, TreeView1)
                             Me.Text = design_file_name
                         End Sub)
-        item(m, "mnu_open", "&Open...", Sub(s, e)
-                                open_design(Me, TreeView1, Ctl_cut1, lbl_tip, SaveFileDialog1, SaveFileDialog2, FolderBrowserDialog1, TextBox1, rtb_css, file_name, file_ext)
-                                init_history()
-                            End Sub)
-        ' The history menus follow the design that is open now and the versions beside it.
+        item(m, "mnu_open", "&Open...", Sub(s, e) open_design(Me, TreeView1, Ctl_cut1, lbl_tip, SaveFileDialog1, SaveFileDialog2, FolderBrowserDialog1, TextBox1, rtb_css, file_name, file_ext))
+        ' The history menus are built as File opens, from the design open then (whichever way it
+        ' was opened or saved) and the versions beside it.
         AddHandler m.DropDownOpening, Sub(s, e) init_history()
         rc.mLastFile = item(m, "mnu_recent", "Recent files", Nothing)
         item(m, "mnu_clear_recent", "Clear recent files", Sub(s, e)
