@@ -654,7 +654,9 @@ Partial Public Class ctl_cut
         ' With no site directory set, the settings dialog opens, but the site is not opened after
         ' it closes; the button must be clicked again.
         If site_path <> "" Then
-            System.Diagnostics.Process.Start(site_path)
+            ' Windows' shell opens a folder given to Process.Start; Mono (6.6 on) can't, so there
+            ' the folder goes to the desktop's opener, xdg-open.
+            If IO.Path.DirectorySeparatorChar = "\"c Then System.Diagnostics.Process.Start(site_path) Else System.Diagnostics.Process.Start("xdg-open", site_path)
         Else
             MessageBox.Show("Please Firstly Set the Directory for Your Website!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Dim fm As New systemSet

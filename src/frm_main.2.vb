@@ -54,7 +54,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub field_settings(ByVal table As String)
         If ds_data.Tables(table) Is Nothing Then Exit Sub
-        Dim grid As New DataGridView With {.Dock = DockStyle.Fill, .DataSource = ds_data.Tables(table)}
+        Dim grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .DataSource = ds_data.Tables(table)}
         Dim f As New Form With {.Text = "Field settings: " & table, .Size = New Size(900, 500)}
         f.Controls.Add(grid)
         f.ShowDialog()

@@ -118,7 +118,7 @@ Public Class frm_main
         item(lang, "mnu_english", "English", Sub(s, e) LanguageHelper.SetLanguage("en", Me))
         item(lang, "mnu_chinese", "中文", Sub(s, e) LanguageHelper.SetLanguage("zh-CN", Me))
         item(m, "mnu_preview", "&Preview", Sub(s, e) open_path(preview_file_name))
-        item(m, "mnu_site_folder", "Open site folder", Sub(s, e) open_path(site_path))
+        item(m, "mnu_site_folder", "Open site folder", Sub(s, e) Ctl_cut1.ToolStripButton1.PerformClick())
 
         m = top_menu("mnu_slices", "&Slices")
         item(m, "mnu_auto_slice", "Auto-slice the whole picture", Sub(s, e)

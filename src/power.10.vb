@@ -347,6 +347,7 @@ Partial Public Module power
             If out_css_in = "3" Then
                 CreateTextFile(file_path & "\css\" & tmp & ".css")
                 writeText(file_path & "\css\" & tmp & ".css", 1, css)
+                If Directory.Exists(copy_path & "\css") = False Then Directory.CreateDirectory(copy_path & "\css")
                 FileCopy(file_path & "\css\" & tmp & ".css", copy_path & "\css\" & tmp & ".css")
             End If
         End If

@@ -134,7 +134,8 @@ Partial Public Class uc_property
         is_password.CheckedChanged, is_radio.CheckedChanged, is_substring.CheckedChanged,
         is_swf_switch.CheckedChanged, is_textarea.CheckedChanged, is_textbox.CheckedChanged,
         is_txt_to_html.CheckedChanged, no_html.CheckedChanged, pre_load_pic.CheckedChanged,
-        w_100.CheckedChanged, w_auto.CheckedChanged, is_menu_space_bg_height.MouseUp
+        w_100.CheckedChanged, w_auto.CheckedChanged, is_menu_space_bg_height.MouseUp,
+        link_normal.ColorChange, link_visited.ColorChange, link_hover.ColorChange, link_active.ColorChange
         If Not power.property_ok Then Exit Sub
         save_property(CType(sender, Control).Name)
     End Sub
@@ -145,6 +146,28 @@ Partial Public Class uc_property
         If e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Or e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9 Then
             save_property(CType(sender, Control).Name)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono a number box raises no KeyUp of its own and keeps a typed number in its Text
+    ''' until Return. Each number box of the panel makes the typed number its Value as it is typed,
+    ''' so that its ValueChanged saves it, as the spin arrows do.
+    ''' </summary>
+    Private Sub uc_property_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        add_number_typed(Me)
+    End Sub
+
+    Private Sub add_number_typed(ByVal c As Control)
+        For Each x As Control In c.Controls
+            If TypeOf x Is NumericUpDown Then AddHandler x.TextChanged, AddressOf number_TextChanged
+            add_number_typed(x)
+        Next
+    End Sub
+
+    Private Sub number_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Dim n As NumericUpDown = CType(sender, NumericUpDown)
+        Dim v As Decimal
+        If Decimal.TryParse(n.Text, v) AndAlso v >= n.Minimum AndAlso v <= n.Maximum AndAlso v <> n.Value Then n.Value = v
     End Sub
 
     ''' <summary>The data-field boxes get their lists when they are opened.</summary>

@@ -88,6 +88,36 @@ Public Class ExportTests
         Next
         cut.out_format = format
     End Sub
+
+    ''' <summary>Generate ▸ Static page and program files, the CSS in its css folder, copied to a folder made for it.</summary>
+    <Fact>
+    Public Sub Static_export_copies_its_css_into_a_new_copy_folder()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        power.add(Field(Of uc_div_edit)(w, "Uc_div_edit1").Ctl_cut1, 50, 50, 100, 60, "0", "", "")
+        Field(Of ToolStripTextBox)(w, "file_name").Text = "about"
+        Field(Of ToolStripComboBox)(w, "file_ext").Text = ".html"
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_static")
+        Dim copy As String = IO.Path.Combine(dir, "copy")
+        If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+        IO.Directory.CreateDirectory(dir)
+        Dim css_in As String = power.out_css_in
+        power.out_css_in = "3"
+        Try
+            WithDialogs(Sub() Command(w, "Generate", "Static page and program files"),
+                        Sub(f)
+                            If TypeOf f Is dlg_out_set1 Then
+                                Dim d = CType(f, dlg_out_set1)
+                                d.txt_site_path.Text = dir : d.txt_code_path.Text = dir : d.txt_copy_path.Text = copy
+                                d.out_pic.Checked = False : d.out_css1.Checked = True
+                            End If
+                            Click(f, "Yes", "OK", "Confirm")
+                        End Sub)
+        Finally
+            power.out_css_in = css_in
+        End Try
+        Assert.Contains("#about_" & power.dt.Rows(0)("name").ToString, IO.File.ReadAllText(IO.Path.Combine(copy, "css", "about.css")))
+    End Sub
 End Class
 
 ''' <summary>View ▸ Interface language: the main window's texts from its resources.</summary>

@@ -63,6 +63,26 @@ Public Class PanelTests
         Assert.Equal("#ff0000", power.dt.Rows(0)("back_ground_color"))
     End Sub
 
+    ''' <summary>Link tab: the hover colour picked for a link slice, then Generate: the page's CSS has it.</summary>
+    <Fact>
+    Public Sub Link_colour_picked_on_a_slice_reaches_the_css()
+        Dim p = NewSlices(1)
+        Field(Of ToolStripMenuItem)(DivEdit(), "AToolStripMenuItem").PerformClick()
+        ShowTab(p.link_hover)
+        p.link_hover.color = "#ff0000"
+        WithDialogs(Sub() Command(MainWindow(), "Generate", "Generate page (F5)"), Sub(f) Click(f, "No", "OK"))
+        Assert.Matches(":hover\{[^}]*color:#ff0000;", Field(Of ScintillaNet.Scintilla)(MainWindow(), "TextBox1").Text)
+    End Sub
+
+    ''' <summary>A number typed into a number box (no Return, no spin arrows) is saved.</summary>
+    <Fact>
+    Public Sub Number_typed_in_a_number_box_is_saved()
+        Dim p = NewSlices(1)
+        ShowTab(p.data_top_num)
+        p.data_top_num.Controls(1).Text = "3"
+        Assert.Equal("3", power.dt.Rows(0)("data_top_num").ToString)
+    End Sub
+
     <Fact>
     Public Sub Checking_image_mode_clears_the_background_mode()
         Dim p = NewSlices(1)
