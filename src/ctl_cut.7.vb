@@ -655,8 +655,8 @@ Partial Public Class ctl_cut
         ' it closes; the button must be clicked again.
         If site_path <> "" Then
             ' Windows' shell opens a folder given to Process.Start; Mono (6.6 on) can't, so there
-            ' the folder goes to the desktop's opener, xdg-open.
-            If IO.Path.DirectorySeparatorChar = "\"c Then System.Diagnostics.Process.Start(site_path) Else System.Diagnostics.Process.Start("xdg-open", site_path)
+            ' the folder goes to the desktop's opener, xdg-open, quoted as one argument.
+            If IO.Path.DirectorySeparatorChar = "\"c Then System.Diagnostics.Process.Start(site_path) Else System.Diagnostics.Process.Start("xdg-open", """" & site_path & """")
         Else
             MessageBox.Show("Please Firstly Set the Directory for Your Website!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Dim fm As New systemSet

@@ -1,4 +1,4 @@
-Imports System.Drawing.Drawing2D
+﻿Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Data
 Imports System.Text
@@ -165,10 +165,11 @@ Partial Public Module power
             End Select
         End If
         If is_out_css Then
-            ' A value of "2" writes style.css into the images folder for tmp, and expects that
-            ' folder to exist already. A value of "3" writes tmp.css under a css folder. Any other
+            ' A value of "2" writes style.css into the images folder for tmp, made here if the
+            ' images were not exported. A value of "3" writes tmp.css under a css folder. Any other
             ' value writes no CSS.
             If out_css_in = "2" Then
+                If Directory.Exists(file_path & "\images\" & tmp) = False Then Directory.CreateDirectory(file_path & "\images\" & tmp)
                 CreateTextFile(file_path & "\images\" & tmp & "\style.css")
                 writeText(file_path & "\images\" & tmp & "\style.css", 1, css)
             End If
@@ -236,6 +237,7 @@ Partial Public Module power
         End If
         If dlg.out_css.Checked Then
             If out_css_in = "2" Then
+                If Directory.Exists(file_path & "\images\" & tmp) = False Then Directory.CreateDirectory(file_path & "\images\" & tmp)
                 CreateTextFile(file_path & "\images\" & tmp & "\style.css")
                 writeText(file_path & "\images\" & tmp & "\style.css", 1, css)
             End If
@@ -342,6 +344,7 @@ Partial Public Module power
         End If
         If dlg.out_css1.Checked Then
             If out_css_in = "2" Then
+                If Directory.Exists(copy_path & "\images") = False Then Directory.CreateDirectory(copy_path & "\images")
                 FileCopy(file_path & "\images\" & tmp & "\style.css", copy_path & "\images\style.css")
             End If
             If out_css_in = "3" Then

@@ -545,6 +545,10 @@ Public Class uc_div_edit
                     Uc_property1.is_password.Checked = False
                 End If
                 Uc_property1.text_decoration.Text = dt.Rows(s_i).Item("text_decoration").ToString
+                Uc_property1.link_normal.color = dt.Rows(s_i).Item("link_normal").ToString
+                Uc_property1.link_visited.color = dt.Rows(s_i).Item("link_visited").ToString
+                Uc_property1.link_hover.color = dt.Rows(s_i).Item("link_hover").ToString
+                Uc_property1.link_active.color = dt.Rows(s_i).Item("link_active").ToString
                 ' Empty padding columns fall back to 0 instead of reaching CType.
                 If dt.Rows(s_i).Item("padding").ToString <> "" Then
                     Uc_property1._padding.Value = CType(dt.Rows(s_i).Item("padding").ToString, Decimal)

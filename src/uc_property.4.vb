@@ -167,7 +167,10 @@ Partial Public Class uc_property
     Private Sub number_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
         Dim n As NumericUpDown = CType(sender, NumericUpDown)
         Dim v As Decimal
-        If Decimal.TryParse(n.Text, v) AndAlso v >= n.Minimum AndAlso v <= n.Maximum AndAlso v <> n.Value Then n.Value = v
+        If Not Decimal.TryParse(n.Text, v) Then Exit Sub
+        ' A number above the Maximum ends as the Maximum, shown and saved.
+        If v > n.Maximum Then v = n.Maximum : n.Text = v.ToString()
+        If v >= n.Minimum AndAlso v <> n.Value Then n.Value = v
     End Sub
 
     ''' <summary>The data-field boxes get their lists when they are opened.</summary>

@@ -92,6 +92,20 @@ Public Class ExportTests
     ''' <summary>Generate ▸ Static page and program files, the CSS in its css folder, copied to a folder made for it.</summary>
     <Fact>
     Public Sub Static_export_copies_its_css_into_a_new_copy_folder()
+        Dim copy As String = StaticExport("3")
+        Assert.Contains("#about_" & power.dt.Rows(0)("name").ToString, IO.File.ReadAllText(IO.Path.Combine(copy, "css", "about.css")))
+    End Sub
+
+    ''' <summary>The CSS in the image folder, with no images exported: both image folders are made for style.css.</summary>
+    <Fact>
+    Public Sub Static_export_writes_its_css_in_the_image_folders_without_images()
+        Dim copy As String = StaticExport("2")
+        Assert.Contains("#about_", IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(copy), "images", "about", "style.css")))
+        Assert.Contains("#about_", IO.File.ReadAllText(IO.Path.Combine(copy, "images", "style.css")))
+    End Sub
+
+    ''' <summary>A one-slice page "about" exported with Copy CSS and no images into empty folders; returns the copy folder.</summary>
+    Private Function StaticExport(ByVal css_in As String) As String
         Dim w = MainWindow()
         Command(w, "File", "New")
         power.add(Field(Of uc_div_edit)(w, "Uc_div_edit1").Ctl_cut1, 50, 50, 100, 60, "0", "", "")
@@ -101,8 +115,8 @@ Public Class ExportTests
         Dim copy As String = IO.Path.Combine(dir, "copy")
         If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
         IO.Directory.CreateDirectory(dir)
-        Dim css_in As String = power.out_css_in
-        power.out_css_in = "3"
+        Dim old_css_in As String = power.out_css_in
+        power.out_css_in = css_in
         Try
             WithDialogs(Sub() Command(w, "Generate", "Static page and program files"),
                         Sub(f)
@@ -114,10 +128,10 @@ Public Class ExportTests
                             Click(f, "Yes", "OK", "Confirm")
                         End Sub)
         Finally
-            power.out_css_in = css_in
+            power.out_css_in = old_css_in
         End Try
-        Assert.Contains("#about_" & power.dt.Rows(0)("name").ToString, IO.File.ReadAllText(IO.Path.Combine(copy, "css", "about.css")))
-    End Sub
+        Return copy
+    End Function
 End Class
 
 ''' <summary>View ▸ Interface language: the main window's texts from its resources.</summary>

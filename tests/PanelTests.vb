@@ -66,12 +66,17 @@ Public Class PanelTests
     ''' <summary>Link tab: the hover colour picked for a link slice, then Generate: the page's CSS has it.</summary>
     <Fact>
     Public Sub Link_colour_picked_on_a_slice_reaches_the_css()
-        Dim p = NewSlices(1)
+        Dim p = NewSlices(2)
         Field(Of ToolStripMenuItem)(DivEdit(), "AToolStripMenuItem").PerformClick()
         ShowTab(p.link_hover)
         p.link_hover.color = "#ff0000"
         WithDialogs(Sub() Command(MainWindow(), "Generate", "Generate page (F5)"), Sub(f) Click(f, "No", "OK"))
         Assert.Matches(":hover\{[^}]*color:#ff0000;", Field(Of ScintillaNet.Scintilla)(MainWindow(), "TextBox1").Text)
+        ' Each slice shows its own colour when it is selected again.
+        SelectRow(0)
+        Assert.Equal("", p.link_hover.color)
+        SelectRow(1)
+        Assert.Equal("#ff0000", p.link_hover.color)
     End Sub
 
     ''' <summary>A number typed into a number box (no Return, no spin arrows) is saved.</summary>
@@ -81,6 +86,10 @@ Public Class PanelTests
         ShowTab(p.data_top_num)
         p.data_top_num.Controls(1).Text = "3"
         Assert.Equal("3", power.dt.Rows(0)("data_top_num").ToString)
+        ' A number above the Maximum ends as the Maximum.
+        p.data_top_num.Controls(1).Text = (p.data_top_num.Maximum * 10).ToString()
+        Assert.Equal(p.data_top_num.Maximum.ToString(), p.data_top_num.Text)
+        Assert.Equal(p.data_top_num.Maximum.ToString(), power.dt.Rows(0)("data_top_num").ToString)
     End Sub
 
     <Fact>
