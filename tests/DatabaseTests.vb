@@ -29,6 +29,15 @@ Public Class DatabaseTests
             End Sub)
     End Function
 
+    ''' <summary>A fresh connection to the test database, with its news table picked in the main window, which is returned.</summary>
+    Private Shared Function NewsAfterConnect(Optional ByVal code As String = "caspnet") As frm_main
+        data_all.ds_data = New DataSet
+        ConnectDialog("Connect", code:=code)
+        Dim w = MainWindow()
+        Field(Of ToolStripComboBox)(w, "data_table_pick").Text = "news"
+        Return w
+    End Function
+
     Private Shared Function Fields(ByVal t As DataTable) As String
         Return String.Join(",", t.Rows.Cast(Of DataRow).Select(Function(r) r("Field").ToString))
     End Function
@@ -51,10 +60,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub Generate_data_code_writes_the_table_pages_of_the_connected_code_type()
-        data_all.ds_data = New DataSet
-        ConnectDialog("Connect")
-        Dim w = MainWindow()
-        Field(Of ToolStripComboBox)(w, "data_table_pick").Text = "news"
+        Dim w = NewsAfterConnect()
         power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_code")
         IO.Directory.CreateDirectory(power.site_path)
         WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
@@ -69,10 +75,7 @@ Public Class DatabaseTests
     ' page whose cells print the rows; the add page's form validates on submit.
     <Fact>
     Public Sub Php_list_page_from_fields_marked_in_the_field_settings()
-        data_all.ds_data = New DataSet
-        ConnectDialog("Connect", code:="php")
-        Dim w = MainWindow()
-        Field(Of ToolStripComboBox)(w, "data_table_pick").Text = "news"
+        Dim w = NewsAfterConnect("php")
         WithDialogs(Sub() Command(w, "Database", "Field settings..."),
                     Sub(f)
                         Dim grid = AllControls(f).OfType(Of DataGridView).First()
@@ -94,10 +97,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub Jsp_list_add_page_after_Connect_holds_the_table_code()
-        data_all.ds_data = New DataSet
-        ConnectDialog("Connect", code:="jsp")
-        Dim w = MainWindow()
-        Field(Of ToolStripComboBox)(w, "data_table_pick").Text = "news"
+        Dim w = NewsAfterConnect("jsp")
         Dim ext As ToolStripComboBox = Field(Of ToolStripComboBox)(w, "file_ext")
         Dim old As String = ext.Text
         ext.Text = ".jsp"

@@ -93,6 +93,18 @@ Public Module Harness
         Next
         Return r
     End Function
+
+    ''' <summary>A 300×200 design picture with two blocks (navy 120×60 at 20,20; maroon 200×50 at 20,120); returns its path.</summary>
+    Public Function TwoBlocksPicture() As String
+        Dim pic As String = IO.Path.Combine(IO.Path.GetTempPath(), "two_blocks.png")
+        Using b As New Bitmap(300, 200), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Navy, 20, 20, 120, 60)
+            g.FillRectangle(Brushes.Maroon, 20, 120, 200, 50)
+            b.Save(pic, Imaging.ImageFormat.Png)
+        End Using
+        Return pic
+    End Function
 End Module
 
 Public Module MenuHelper

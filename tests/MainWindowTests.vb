@@ -49,13 +49,7 @@ Public Class ExportTests
     Public Sub Exported_page_writes_its_background_and_image_slices()
         Dim w = MainWindow()
         Dim cut1 As ctl_cut = Field(Of uc_div_edit)(w, "Uc_div_edit1").Ctl_cut1
-        Dim pic As String = IO.Path.Combine(IO.Path.GetTempPath(), "two_blocks.png")
-        Using b As New Bitmap(300, 200), g As Graphics = Graphics.FromImage(b)
-            g.Clear(Color.White)
-            g.FillRectangle(Brushes.Navy, 20, 20, 120, 60)
-            g.FillRectangle(Brushes.Maroon, 20, 120, 200, 50)
-            b.Save(pic, Imaging.ImageFormat.Png)
-        End Using
+        Dim pic As String = TwoBlocksPicture()
         Dim format As String = cut.out_format
         For Each fmt As String In {"png", "gif"}
             Command(w, "File", "New")
