@@ -1,4 +1,4 @@
-﻿Imports System.Drawing.Drawing2D
+Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Data
 Imports System.Text
@@ -344,8 +344,8 @@ Partial Public Module power
         End If
         If dlg.out_css1.Checked Then
             If out_css_in = "2" Then
-                If Directory.Exists(copy_path & "\images") = False Then Directory.CreateDirectory(copy_path & "\images")
-                FileCopy(file_path & "\images\" & tmp & "\style.css", copy_path & "\images\style.css")
+                If Directory.Exists(copy_path & "\images\" & tmp) = False Then Directory.CreateDirectory(copy_path & "\images\" & tmp)
+                FileCopy(file_path & "\images\" & tmp & "\style.css", copy_path & "\images\" & tmp & "\style.css")
             End If
             If out_css_in = "3" Then
                 CreateTextFile(file_path & "\css\" & tmp & ".css")

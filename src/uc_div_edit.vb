@@ -549,6 +549,10 @@ Public Class uc_div_edit
                 Uc_property1.link_visited.color = dt.Rows(s_i).Item("link_visited").ToString
                 Uc_property1.link_hover.color = dt.Rows(s_i).Item("link_hover").ToString
                 Uc_property1.link_active.color = dt.Rows(s_i).Item("link_active").ToString
+                Uc_property1.link_normal_other_css.Text = dt.Rows(s_i).Item("link_normal_other_css").ToString
+                Uc_property1.link_visited_other_css.Text = dt.Rows(s_i).Item("link_visited_other_css").ToString
+                Uc_property1.link_hover_other_css.Text = dt.Rows(s_i).Item("link_hover_other_css").ToString
+                Uc_property1.link_active_other_css.Text = dt.Rows(s_i).Item("link_active_other_css").ToString
                 ' Empty padding columns fall back to 0 instead of reaching CType.
                 If dt.Rows(s_i).Item("padding").ToString <> "" Then
                     Uc_property1._padding.Value = CType(dt.Rows(s_i).Item("padding").ToString, Decimal)

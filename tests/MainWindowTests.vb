@@ -95,7 +95,7 @@ Public Class ExportTests
     Public Sub Static_export_writes_its_css_in_the_image_folders_without_images()
         Dim copy As String = StaticExport("2")
         Assert.Contains("#about_", IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(copy), "images", "about", "style.css")))
-        Assert.Contains("#about_", IO.File.ReadAllText(IO.Path.Combine(copy, "images", "style.css")))
+        Assert.Contains("#about_", IO.File.ReadAllText(IO.Path.Combine(copy, "images", "about", "style.css")))
     End Sub
 
     ''' <summary>A one-slice page "about" exported with Copy CSS and no images into empty folders; returns the copy folder.</summary>

@@ -70,13 +70,31 @@ Public Class PanelTests
         Field(Of ToolStripMenuItem)(DivEdit(), "AToolStripMenuItem").PerformClick()
         ShowTab(p.link_hover)
         p.link_hover.color = "#ff0000"
+        WithDialogs(Sub() Field(Of Button)(p, "Button2").PerformClick(),
+                    Sub(f)
+                        CType(f, dlg_linkcss).link_hover_other_css.Text = "font-weight:bold;"
+                        Click(f, "Confirm")
+                    End Sub)
         WithDialogs(Sub() Command(MainWindow(), "Generate", "Generate page (F5)"), Sub(f) Click(f, "No", "OK"))
         Assert.Matches(":hover\{[^}]*color:#ff0000;", Field(Of ScintillaNet.Scintilla)(MainWindow(), "TextBox1").Text)
-        ' Each slice shows its own colour when it is selected again.
+        ' Each slice shows its own colour and Advance Setting text when it is selected again.
+        Dim hover_shown As String = Nothing
+        Dim advance = Sub()
+                          ShowTab(p.link_hover)
+                          WithDialogs(Sub() Field(Of Button)(p, "Button2").PerformClick(),
+                                      Sub(f)
+                                          hover_shown = CType(f, dlg_linkcss).link_hover_other_css.Text
+                                          Click(f, "Cancel")
+                                      End Sub)
+                      End Sub
         SelectRow(0)
         Assert.Equal("", p.link_hover.color)
+        advance()
+        Assert.Equal("", hover_shown)
         SelectRow(1)
         Assert.Equal("#ff0000", p.link_hover.color)
+        advance()
+        Assert.Equal("font-weight:bold;", hover_shown)
     End Sub
 
     ''' <summary>A number typed into a number box (no Return, no spin arrows) is saved.</summary>
