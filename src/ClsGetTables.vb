@@ -14,13 +14,14 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetAllTables() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         ' For the Tables rowset the four restrictions are catalog, schema, table name and table
         ' type; Nothing leaves a restriction unfiltered, so every kind of table is returned.
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -29,13 +30,14 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetSystemTables() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         ' Only the fourth restriction is set, filtering on the table type column; the user table
         ' and view methods below follow the same pattern.
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "SYSTEM TABLE"})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -44,11 +46,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetUserTables() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "TABLE"})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -57,11 +60,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetSystemViews() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "SYSTEM VIEW"})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -70,11 +74,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetUserViews() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "VIEW"})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -83,11 +88,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetStoredProcedures() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Procedures, New Object() {Nothing, Nothing, Nothing, Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -96,13 +102,14 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetDataTypes() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         ' A one-element array restricts only the first column of the rowset, and Nothing there
         ' leaves it unfiltered, so all rows come back.
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Provider_Types, New Object() {Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -113,7 +120,7 @@ Public Class ClsGetTables
     ''' 对结果集按ORDINAL_POSITION排序
     ''' </remarks>
     Public Function GetTableColumns(ByVal My_Tablename As String) As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         ' A blank or whitespace name becomes Nothing, which returns the columns of every table;
         ' passing Nothing itself fails at Trim.
@@ -134,6 +141,7 @@ Public Class ClsGetTables
 
         cn.Close()
         Return dtTemp
+        End Using
     End Function
 
     ''' <summary>
@@ -142,11 +150,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetDbname() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Catalogs, New Object() {Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -155,11 +164,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetColumn_Privileges() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Column_Privileges, New Object() {Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -168,11 +178,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetIndexes() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Indexes, New Object() {Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -181,11 +192,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetPrimary_Keys() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Primary_Keys, New Object() {Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -194,7 +206,7 @@ Public Class ClsGetTables
     ''' <returns>Boolean</returns>
     ''' <remarks></remarks>
     Public Function IsPrimary_Keys(ByVal tableName As String, ByVal fieldName As String) As Boolean
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         Dim rtn As Boolean = False
         cn.Open()
         ' Every primary key row in the database is read here and then scanned, rather than being
@@ -212,6 +224,7 @@ Public Class ClsGetTables
 
         cn.Close()
         Return rtn
+        End Using
     End Function
 
     ''' <summary>
@@ -220,11 +233,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetProcedure_Parameters() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Procedure_Parameters, New Object() {Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -233,11 +247,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetSchemata() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Schemata, New Object() {Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -246,11 +261,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetStatistics() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Statistics, New Object() {Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -259,11 +275,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetTable_Statistics() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Table_Statistics, New Object() {Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
     ''' <summary>
@@ -272,11 +289,12 @@ Public Class ClsGetTables
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Public Function GetTables_Info() As DataTable
-        Dim cn As New OleDb.OleDbConnection(CnStr)
+        Using cn As New OleDb.OleDbConnection(CnStr)
         cn.Open()
         Dim d As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables_Info, New Object() {Nothing})
         cn.Close()
         Return d
+        End Using
     End Function
 
 
