@@ -109,7 +109,7 @@ Public Class picFlash
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        Dim dg As New dlg_flash_filesource
+        Using dg As New dlg_flash_filesource
 
         ' Indexes follow the Items order "From File", "From Database". With no selection (-1)
         ' neither panel is set.
@@ -126,6 +126,7 @@ Public Class picFlash
             is_swf_files = dg.filenames
             save_property("is_swf_files")
         End If
+        End Using
     End Sub
 
     Private Sub GroupBox2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox2.Enter
