@@ -24,7 +24,7 @@ Public Class LanguageHelper
             res.ApplyResources(component, component.Name)
             ApplyResouce(component, res)
 
-            If component.GetType().IsSubclassOf(GetType(ToolStrip)) Then
+            If TypeOf component Is ToolStrip Then
                 ApplyResouce(DirectCast(component, ToolStrip), res)
             End If
         Next
