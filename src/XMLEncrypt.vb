@@ -111,13 +111,14 @@ Public Class XMLEncrypt
     End Sub
 
     Private Shared Sub DecryptNodes(ByVal Doc As XmlDocument, ByVal Alg As SymmetricAlgorithm)
-        ' Matches elements by the qualified name "EncryptedData". The loop runs backwards for the
-        ' same reason as in encryption.
+        ' Matches elements by the qualified name "EncryptedData". The loop repeats until none are
+        ' left, so nested ones that appear after their outer one is decrypted are handled too.
         Dim encryptedElements As XmlNodeList = Doc.GetElementsByTagName("EncryptedData")
 
         Dim i As Integer
 
-        For i = encryptedElements.Count - 1 To 0 Step -1
+        Do While encryptedElements.Count > 0
+            i = encryptedElements.Count - 1
             Dim ed As New EncryptedData()
             Dim element As XmlElement = TryCast(encryptedElements(i), XmlElement)
 
@@ -129,7 +130,7 @@ Public Class XMLEncrypt
             ' Parses the decrypted bytes as XML and puts them in place of the EncryptedData
             ' element.
             eXml.ReplaceData(element, rgbOutput)
-        Next
+        Loop
     End Sub
 
     #End Region
