@@ -147,8 +147,8 @@ Public Module all
                 ' caption is filled from the column's DESCRIPTION in the schema.
                 row("caption") = r.Rows(i).Item("DESCRIPTION")
                 row("Field") = r.Rows(i).Item("COLUMN_NAME")
-                ' Len takes the octet length, while the char(n) in Type uses the character length.
-                row("Len") = r.Rows(i).Item("CHARACTER_OCTET_LENGTH")
+                ' Len takes the character length, the same as the char(n) in Type.
+                row("Len") = r.Rows(i).Item("CHARACTER_MAXIMUM_LENGTH")
 
                 ' Every column without a character length is reported as "int", whatever its real
                 ' type. As a result, datatypeStr is reached only for columns that have a length.
@@ -240,7 +240,7 @@ Public Module all
             End If
         Next
 
-        If flag = "up" Then
+        If flag = "up" AndAlso i > 0 Then
             dt.Rows.RemoveAt(i)
             ' The values are copied into a fresh row before removal, because a removed DataRow is
             ' detached from the table. The insert index counts positions after that removal.
@@ -756,7 +756,7 @@ Public Module all
                     tmpColumn = New DataColumn
                     tmpColumn.ColumnName = "Len"
                     tmpColumn.DataType = System.Type.GetType("System.String")
-                    tmpColumn.DefaultValue = "textbox"
+                    tmpColumn.DefaultValue = ""
 
 
                     ds_tmp.Tables(i).Columns.Add(tmpColumn)
