@@ -35,9 +35,9 @@ Partial Public Class clsAsp
         td = "   '''--下面是save语句start--" & vbNewLine
         If ArringName(0) <> "无" Then
             If ArringName(1) = "1" Then
-                td = td & "   sql = ""select top 1 * from " & dt.TableName & " where " & ArringName(0) & "='""&" & ArringName(0) & "&""'""" & vbNewLine
+                td = td & "   sql = ""select top 1 * from " & dt.TableName & " where " & ArringName(0) & "='""&replace(" & ArringName(0) & ",""'"",""''"")&""'""" & vbNewLine
             Else
-                td = td & "   sql = ""select top 1 * from " & dt.TableName & " where " & ArringName(0) & "=""&" & ArringName(0) & vbNewLine
+                td = td & "   sql = ""select top 1 * from " & dt.TableName & " where " & ArringName(0) & "=""&clng(" & ArringName(0) & ")" & vbNewLine
             End If
         Else
             td = td & "   sql = ""select top 1 * from " & dt.TableName & """" & vbNewLine
@@ -61,9 +61,9 @@ Partial Public Class clsAsp
         td = "   '''--下面是del语句start--" & vbNewLine
         If ArringName(0) <> "无" Then
             If ArringName(1) = "1" Then
-                td = td & "   sql = ""select  * from " & dt.TableName & " where " & ArringName(0) & "='""&" & ArringName(0) & "&""'""" & vbNewLine
+                td = td & "   sql = ""select  * from " & dt.TableName & " where " & ArringName(0) & "='""&replace(" & ArringName(0) & ",""'"",""''"")&""'""" & vbNewLine
             Else
-                td = td & "   sql = ""select  * from " & dt.TableName & " where " & ArringName(0) & "=""&" & ArringName(0) & vbNewLine
+                td = td & "   sql = ""select  * from " & dt.TableName & " where " & ArringName(0) & "=""&clng(" & ArringName(0) & ")" & vbNewLine
             End If
         Else
             td = td & "   sql = ""select top 1 * from " & dt.TableName & """" & vbNewLine
@@ -108,7 +108,7 @@ Partial Public Class clsAsp
                 If LCase(dt.Rows(m).Item("Type")) Like "*text*" Or LCase(dt.Rows(m).Item("Type")) Like "*char*" Then
                     td = td & "   sql=""select * from " & dt.TableName & " where " & dt.Rows(m).Item("Field") & "='"" & " & dt.Rows(m).Item("Field") & "&""'""" & vbNewLine
                 Else
-                    td = td & "   sql=""select * from " & dt.TableName & " where " & dt.Rows(m).Item("Field") & "="" & " & dt.Rows(m).Item("Field") & "&""" & vbNewLine
+                    td = td & "   sql=""select * from " & dt.TableName & " where " & dt.Rows(m).Item("Field") & "="" & " & dt.Rows(m).Item("Field") & vbNewLine
                 End If
                 td = td & "   rs.open sql, conn, 1, 1" & vbNewLine
                 td = td & "   If Not rs.eof Then" & vbNewLine
@@ -160,8 +160,10 @@ Partial Public Class clsAsp
                 End If
             End If
         Next
-        strs = strs.Substring(0, strs.Length - 1)
-        strvalue = strvalue.Substring(0, strvalue.Length - 1)
+        If strs.Length > 0 Then
+            strs = strs.Substring(0, strs.Length - 1)
+            strvalue = strvalue.Substring(0, strvalue.Length - 1)
+        End If
         td = td & "sql=""insert into " & dt.TableName & "(" & strs & ") values (" & strvalue & ")""" & vbNewLine
         td = td & "'''--下面是insert语句end--" & vbNewLine & vbNewLine
         Return td
@@ -172,7 +174,7 @@ Partial Public Class clsAsp
         Dim strs As String = "sql=""update " & dt.TableName & " set "
         For m As Integer = 0 To dt.Rows.Count - 1
             If dt.Rows(m).Item("edit") = True Then
-                If dt.Rows(m).Item("Type") Like "*varchar*" Or dt.Rows(m).Item("Type") Like "*char*" Then
+                If LCase(dt.Rows(m).Item("Type")) Like "*char*" Or LCase(dt.Rows(m).Item("Type")) Like "*text*" Then
                     strs = strs & dt.Rows(m).Item("Field") & "='""+" & dt.Rows(m).Item("Field") & "+""',"
                 Else
                     strs = strs & dt.Rows(m).Item("Field") & "=""+" & dt.Rows(m).Item("Field") & "+"","

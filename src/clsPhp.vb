@@ -506,8 +506,10 @@ Public Class clsPhp
                 End If
             End If
         Next
-        tmp1 = tmp1.Substring(0, tmp1.Length - 1)
-        tmp2 = tmp2.Substring(0, tmp2.Length - 1)
+        If tmp1.Length > 0 Then
+            tmp1 = tmp1.Substring(0, tmp1.Length - 1)
+            tmp2 = tmp2.Substring(0, tmp2.Length - 1)
+        End If
         router = router & "$sql=""insert into " & dt.TableName & " (" & tmp1 & ") values (" & tmp2 & ")"";" & vbCrLf
         router = router & "//--下面是insert语句end--" & vbCrLf & vbCrLf
         Return router
@@ -887,10 +889,10 @@ Public Class clsPhp
                     If dt.Rows(i)("Caption") <> "" Then
                         tmp = tmp & "          <TD ALIGN=""center"" BGCOLOR=""#799AE1""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Caption") & "</FONT> </td>" & vbCrLf
                     Else
-                        tmp = tmp & "          <TD ALIGN=""center"" BGCOLOR=""#799AE1""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("caption") & "</FONT> </td>" & vbCrLf
+                        tmp = tmp & "          <TD ALIGN=""center"" BGCOLOR=""#799AE1""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Field") & "</FONT> </td>" & vbCrLf
                     End If
                 Else
-                    tmp = tmp & "          <TD ALIGN=""center"" BGCOLOR=""#799AE1""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("caption") & "</FONT> </td>" & vbCrLf
+                    tmp = tmp & "          <TD ALIGN=""center"" BGCOLOR=""#799AE1""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Field") & "</FONT> </td>" & vbCrLf
                 End If
 
             End If
