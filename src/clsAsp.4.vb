@@ -187,7 +187,7 @@ Partial Public Class clsAsp
         str = str & "   rs.open sql,conn,1,1" & vbCrLf
         str = str & "   tmp=""mod""" & vbCrLf
         For i = 0 To dt.Rows.Count - 1
-            If dt.Rows(i)("add") = True Or dt.Rows(i)("edit") = True Then
+            If dt.Rows(i)("add") = True Or dt.Rows(i)("edit") = True Or dt.Rows(i)("EditType") = "showValue" Then
                 str += "   " + dt.Rows(i)("Field") + "=rs(""" + dt.Rows(i)("Field") + """)" + vbCrLf
             End If
         Next
