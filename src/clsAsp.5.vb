@@ -51,10 +51,10 @@ Partial Public Class clsAsp
                     If dt.Rows(i)("Caption") <> "" Then
                         columnTitle = columnTitle & "<TD ALIGN=""center"" BGCOLOR=""#F5F5F5"">" & dt.Rows(i)("Caption") & " </td>" & vbCrLf
                     Else
-                        columnTitle = columnTitle & "<TD ALIGN=""center"" BGCOLOR=""#F5F5F5"">" & dt.Rows(i)("caption") & " </td>" & vbCrLf
+                        columnTitle = columnTitle & "<TD ALIGN=""center"" BGCOLOR=""#F5F5F5"">" & dt.Rows(i)("Field") & " </td>" & vbCrLf
                     End If
                 Else
-                    columnTitle = columnTitle & "<TD ALIGN=""center"" BGCOLOR=""#F5F5F5"">" & dt.Rows(i)("caption") & " </td>" & vbCrLf
+                    columnTitle = columnTitle & "<TD ALIGN=""center"" BGCOLOR=""#F5F5F5"">" & dt.Rows(i)("Field") & " </td>" & vbCrLf
                 End If
             End If
         Next
@@ -237,10 +237,10 @@ Partial Public Class clsAsp
                     If dt.Rows(i)("Caption") <> "" Then
                         columnTitle = columnTitle & "<TD ALIGN=""center"" BGCOLOR=""#F5F5F5"">" & dt.Rows(i)("Caption") & " </td>" & vbCrLf
                     Else
-                        columnTitle = columnTitle & "<TD ALIGN=""center"" BGCOLOR=""#F5F5F5"">" & dt.Rows(i)("caption") & " </td>" & vbCrLf
+                        columnTitle = columnTitle & "<TD ALIGN=""center"" BGCOLOR=""#F5F5F5"">" & dt.Rows(i)("Field") & " </td>" & vbCrLf
                     End If
                 Else
-                    columnTitle = columnTitle & "<TD ALIGN=""center"" BGCOLOR=""#F5F5F5"">" & dt.Rows(i)("caption") & " </td>" & vbCrLf
+                    columnTitle = columnTitle & "<TD ALIGN=""center"" BGCOLOR=""#F5F5F5"">" & dt.Rows(i)("Field") & " </td>" & vbCrLf
                 End If
             End If
         Next
