@@ -54,24 +54,21 @@ Partial Public Class clsAsp
 
                         End If
                         '用于做搜索提交
-                        seek_combox_code += "if request(""" & dt.Rows(i)("field") & """)<>"""" then tj=tj&""and " & dt.Rows(i)("field") & " like '%""&replace(request(""" & dt.Rows(i)("field") & """),""'"",""''"")&""%'""" & vbNewLine
+                        seek_combox_code += "if request(""" & dt.Rows(i)("field") & """)<>"""" then tj=tj&""and " & dt.Rows(i)("field") & " like '""&replace(request(""" & dt.Rows(i)("field") & """),""'"",""''"")&""'""" & vbNewLine
                         '用于做分页提交
                         page_combox += dt.Rows(i)("field") & "=<%=Server.URLEncode(request(""" & dt.Rows(i)("field") & """))%>&"
                         page_combox_control += "<input type=""hidden"" name=""" & dt.Rows(i)("field") & """ value=""<%=Server.HTMLEncode(request(""" & dt.Rows(i)("field") & """))%>"">" & vbNewLine
 
                     Case "textbox"
-                        seek_code = seek_code + "if keyword <> """" Then" + vbNewLine
-                        seek_code += "  tj=tj&""and " & dt.Rows(i)("field") & " like '%""&keyword&""%'""" & vbNewLine
-                        seek_code = seek_code + "end if" + vbNewLine
+                        seek_code += " or " & dt.Rows(i)("field") & " like '%""&keyword&""%'"
                     Case Else
-                        seek_code = seek_code + "If keyword <> """" Then" + vbNewLine
-                        seek_code += "  tj=tj&""and " & dt.Rows(i)("field") & " like '%""&keyword&""%'""" & vbNewLine
-                        seek_code = seek_code + "End If" + vbNewLine
+                        seek_code += " or " & dt.Rows(i)("field") & " like '%""&keyword&""%'"
                 End Select
             End If
         Next
         content = content.Replace("{seek_combox}", seek_combox)
         content = content.Replace("{seek_combox_code}", seek_combox_code)
+        If seek_code <> "" Then seek_code = "if keyword <> """" Then" + vbNewLine + "  tj=tj&""and (" & seek_code.Substring(4) & ")""" + vbNewLine + "end if" + vbNewLine
         content = content.Replace("{seek_code}", seek_code)
         content = content.Replace("{page_combox}", page_combox)
         content = content.Replace("{page_combox_control}", page_combox_control)
@@ -93,10 +90,10 @@ Partial Public Class clsAsp
                     If dt.Rows(i)("Caption") <> "" Then
                         columnTitle = columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Caption") & "</FONT> </td>" & vbNewLine
                     Else
-                        columnTitle = columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("caption") & "</FONT> </td>" & vbNewLine
+                        columnTitle = columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Field") & "</FONT> </td>" & vbNewLine
                     End If
                 Else
-                    columnTitle = columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("caption") & "</FONT> </td>" & vbNewLine
+                    columnTitle = columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Field") & "</FONT> </td>" & vbNewLine
                 End If
             End If
         Next
