@@ -54,7 +54,7 @@ Partial Public Class clsAsp
         Next
         str += "%>" + vbCrLf
         str += "<%'''生成查看记录%>" + vbCrLf
-        str += "<table algin='center'>" + vbCrLf
+        str += "<table align='center'>" + vbCrLf
         str += "<%" + vbCrLf
         str += "sql=""select * from " + dt.TableName + " where id=""&id" + vbCrLf
         str += "rs.open sql,conn,1,1" + vbCrLf
