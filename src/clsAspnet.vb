@@ -103,7 +103,7 @@ Public Class clsAspnet
         Dim strArray, tmpArray(), tmpArray3(), tmpArray4(), tmpArray5(), tmpArray6() As String
         Dim comboName, comboValue As String
         strReturn = ""
-        strReturn = strReturn & "<form id=""Form1"" method=""post"" runat=""server"">" & vbCrLf
+        strReturn = strReturn & "<form name=""pub_topic"" id=""Form1"" method=""post"" runat=""server"" onsubmit=""return saveIt();"">" & vbCrLf
         For i = 0 To dt.Rows.Count - 1
             str = ""
             If dt.Rows(i).Item("FormShow") = True Then
@@ -111,20 +111,20 @@ Public Class clsAspnet
                     Case "textbox"
                         If dt.Rows(i).Item("multi") = True Then
                             If modFlag Then
-                                str = "<textarea name=" & dt.Rows(i).Item("Field") & " cols=" & dt.Rows(i).Item("minLen") & " rows=4 id=" & dt.Rows(i).Item("Field") & "><%=" & dt.Rows(i).Item("Field") & "%></textarea>" & vbCrLf
+                                str = "<textarea name=" & dt.Rows(i).Item("Field") & " cols=" & dt.Rows(i).Item("minLen") & " rows=4 id=" & dt.Rows(i).Item("Field") & "><%=Server.HTMLEncode(" & dt.Rows(i).Item("Field") & " & """")%></textarea>" & vbCrLf
                             Else
                                 str = "<textarea name=" & dt.Rows(i).Item("Field") & " cols=" & dt.Rows(i).Item("minLen") & " rows=4 id=" & dt.Rows(i).Item("Field") & "></textarea>" & vbCrLf
                             End If
                         Else
                             If dt.Rows(i).Item("html") = True Or dt.Rows(i).Item("htmlEditorMini") = True Then
                                 If modFlag Then
-                                    str = "<input type=""hidden"" name=" & dt.Rows(i).Item("Field") & " id=" & dt.Rows(i).Item("Field") & " value=""<%=" & dt.Rows(i).Item("Field") & "%>""/>" & vbCrLf
+                                    str = "<input type=""hidden"" name=" & dt.Rows(i).Item("Field") & " id=" & dt.Rows(i).Item("Field") & " value=""<%=Server.HTMLEncode(" & dt.Rows(i).Item("Field") & " & """")%>""/>" & vbCrLf
                                 Else
                                     str = "<input type=""hidden"" name=" & dt.Rows(i).Item("Field") & " id=" & dt.Rows(i).Item("Field") & " value=''/>" & vbCrLf
                                 End If
                             Else
                                 If modFlag Then
-                                    str = "<input  name=" & dt.Rows(i).Item("Field") & " id=" & dt.Rows(i).Item("Field") & " size=" & dt.Rows(i).Item("minLen") & " maxlength=" & dt.Rows(i).Item("maxLen") & "  value=""<%=" & dt.Rows(i).Item("Field") & "%>""/>" & vbCrLf
+                                    str = "<input  name=" & dt.Rows(i).Item("Field") & " id=" & dt.Rows(i).Item("Field") & " size=" & dt.Rows(i).Item("minLen") & " maxlength=" & dt.Rows(i).Item("maxLen") & "  value=""<%=Server.HTMLEncode(" & dt.Rows(i).Item("Field") & " & """")%>""/>" & vbCrLf
                                 Else
                                     str = "<input  name=" & dt.Rows(i).Item("Field") & " id=" & dt.Rows(i).Item("Field") & " size=" & dt.Rows(i).Item("minLen") & " maxlength=" & dt.Rows(i).Item("maxLen") & "  value=''/>" & vbCrLf
                                 End If
@@ -196,7 +196,7 @@ Public Class clsAspnet
                                     comboName = tmpArray5(1)
                                     comboValue = tmpArray5(0).Replace(vbLf, "")
                                     If modFlag Then
-                                        str = str & "<option value='" & comboValue & "'>"
+                                        str = str & "<option value='" & comboValue & "' <% if " & dt.Rows(i).Item("Field") & "=""" & comboValue & """ then response.write "" selected""%>>"
                                         str = str & comboName & "</option>" & vbCrLf
                                     Else
                                         str = str & "<option value='" & comboValue & "'>" & comboName & "</option>" & vbCrLf
@@ -336,9 +336,9 @@ Public Class clsAspnet
         tmp = "   '''--下面是save语句start--" & vbCrLf
         If key(0) <> "无" Then
             If key(1) = "1" Then
-                tmp = tmp & "   sql = ""select top 1 * from " & dt.TableName & " where " & key(0) & "='""&" & key(0) & "&""'""" & vbCrLf
+                tmp = tmp & "   sql = ""select top 1 * from " & dt.TableName & " where " & key(0) & "='""&replace(" & key(0) & ",""'"",""''"")&""'""" & vbCrLf
             Else
-                tmp = tmp & "   sql = ""select top 1 * from " & dt.TableName & " where " & key(0) & "=""&" & key(0) & vbCrLf
+                tmp = tmp & "   sql = ""select top 1 * from " & dt.TableName & " where " & key(0) & "=""&clng(" & key(0) & ")" & vbCrLf
             End If
         Else
             tmp = tmp & "   sql = ""select top 1 * from " & dt.TableName & """" & vbCrLf
@@ -379,20 +379,20 @@ Public Class clsAspnet
             If dt.Rows(i).Item("upload") = True Then
                 tmp = tmp & "         sFileName = Server.MapPath(""../uppic/"" & Trim(rsd(""" & dt.Rows(i).Item("Field") & """)))" & vbCrLf
                 tmp = tmp & "         '''删除图片" & vbCrLf
-                tmp = tmp & "         fdel = CreateObject(""Scripting.FileSystemObject"")" & vbCrLf
+                tmp = tmp & "         Set fdel = CreateObject(""Scripting.FileSystemObject"")" & vbCrLf
                 tmp = tmp & "         If fdel.FileExists(sFileName) Then" & vbCrLf
                 tmp = tmp & "         fdel.DeleteFile(sFileName)" & vbCrLf
                 tmp = tmp & "         End If" & vbCrLf
-                tmp = tmp & "         fdel = Nothing" & vbCrLf & vbCrLf
+                tmp = tmp & "         Set fdel = Nothing" & vbCrLf & vbCrLf
             End If
             If dt.Rows(i).Item("uploadVedio") = True Then
                 tmp = tmp & "         sFileName = Server.MapPath(""../Video/"" & Trim(rsd(""" & dt.Rows(i).Item("Field") & """)))" & vbCrLf
                 tmp = tmp & "         '''删除图片" & vbCrLf
-                tmp = tmp & "         fdel = CreateObject(""Scripting.FileSystemObject"")" & vbCrLf
+                tmp = tmp & "         Set fdel = CreateObject(""Scripting.FileSystemObject"")" & vbCrLf
                 tmp = tmp & "         If fdel.FileExists(sFileName) Then" & vbCrLf
                 tmp = tmp & "         fdel.DeleteFile(sFileName)" & vbCrLf
                 tmp = tmp & "         End If" & vbCrLf
-                tmp = tmp & "         fdel = Nothing" & vbCrLf & vbCrLf
+                tmp = tmp & "         Set fdel = Nothing" & vbCrLf & vbCrLf
             End If
         Next
         tmp = tmp & "    rsd.Delete()" & vbCrLf
@@ -414,7 +414,7 @@ Public Class clsAspnet
                 If LCase(dt.Rows(i).Item("Type")) Like "*text*" Or LCase(dt.Rows(i).Item("Type")) Like "*char*" Then
                     tmp = tmp & "   sql=""select * from " & dt.TableName & " where " & dt.Rows(i).Item("Field") & "='"" & " & dt.Rows(i).Item("Field") & "&""'""" & vbCrLf
                 Else
-                    tmp = tmp & "   sql=""select * from " & dt.TableName & " where " & dt.Rows(i).Item("Field") & "="" & " & dt.Rows(i).Item("Field") & "&""" & vbCrLf
+                    tmp = tmp & "   sql=""select * from " & dt.TableName & " where " & dt.Rows(i).Item("Field") & "="" & " & dt.Rows(i).Item("Field") & vbCrLf
                 End If
                 tmp = tmp & "   rs.open sql, conn, 1, 1" & vbCrLf
                 tmp = tmp & "   If Not rs.eof Then" & vbCrLf
@@ -468,8 +468,10 @@ Public Class clsAspnet
                 End If
             End If
         Next
-        FieldsAdd = FieldsAdd.Substring(0, FieldsAdd.Length - 1)
-        FieldsValueAdd = FieldsValueAdd.Substring(0, FieldsValueAdd.Length - 1)
+        If FieldsAdd.Length > 0 Then
+            FieldsAdd = FieldsAdd.Substring(0, FieldsAdd.Length - 1)
+            FieldsValueAdd = FieldsValueAdd.Substring(0, FieldsValueAdd.Length - 1)
+        End If
         tmp = tmp & "sql=""insert into " & dt.TableName & "(" & FieldsAdd & ") values (" & FieldsValueAdd & ")""" & vbCrLf
         tmp = tmp & "'''--下面是insert语句end--" & vbCrLf & vbCrLf
         Return tmp
@@ -704,7 +706,7 @@ Public Class clsAspnet
         Dim tmp As String
         tmp = ""
         tmp = tmp & "'''生成查看记录" & vbCrLf
-        tmp = tmp & "<table algin='center'>" & vbCrLf
+        tmp = tmp & "<table align='center'>" & vbCrLf
         tmp = tmp & "<%" & vbCrLf
         tmp = tmp & "sql=""select * from " & dt.TableName & " where id=""&id" & vbCrLf
         tmp = tmp & "rs.open sql,conn,1,1" & vbCrLf
