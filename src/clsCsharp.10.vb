@@ -90,7 +90,7 @@ Partial Public Class clsCsharp
             For i = 0 To dt.Rows.Count - 1
                 If dt.Rows(i)("addCheckExist") = True Then
                     i_checkExist += "            //检查是否重复" & vbCrLf
-                    i_checkExist += "            sql = ""select * from " + dt.TableName + " where " & dt.Rows(i)("field") & "='"" + f_" & dt.Rows(i)("field") & "+""'"";" & vbCrLf
+                    i_checkExist += "            sql = ""select * from " + dt.TableName + " where " & dt.Rows(i)("field") & "='"" + f_" & dt.Rows(i)("field") & ".Replace(""'"", ""''"")+""'"";" & vbCrLf
                     i_checkExist += "            dt = cls_db.GetDataTable(sql);" & vbCrLf
                     i_checkExist += vbCrLf
                     i_checkExist += "            if (dt.Rows.Count > 0){" & vbCrLf
@@ -105,7 +105,7 @@ Partial Public Class clsCsharp
             For i = 0 To dt.Rows.Count - 1
                 If dt.Rows(i)("editCheckExist") = True Then
                     i_checkExist += "            //检查是否重复" & vbCrLf
-                    i_checkExist += "            sql = ""select * from " + dt.TableName + " where id<> "" + id + "" and " & dt.Rows(i)("field") & "='"" + f_" & dt.Rows(i)("field") & "+""'"";" & vbCrLf
+                    i_checkExist += "            sql = ""select * from " + dt.TableName + " where id<> "" + id + "" and " & dt.Rows(i)("field") & "='"" + f_" & dt.Rows(i)("field") & ".Replace(""'"", ""''"")+""'"";" & vbCrLf
                     i_checkExist += "            dt = cls_db.GetDataTable(sql);" & vbCrLf
                     i_checkExist += vbCrLf
                     i_checkExist += "            if (dt.Rows.Count > 0){" & vbCrLf
@@ -175,7 +175,7 @@ Partial Public Class clsCsharp
                     If dt.Rows(i)("addValue") <> "" Then
                         strValue += "'" + dt.Rows(i)("addValue") + "',"
                     Else
-                        strValue += "'""+f_" + dt.Rows(i)("Field") + "+""',"
+                        strValue += "'""+f_" + dt.Rows(i)("Field") + ".Replace(""'"", ""''"")+""',"
                     End If
                 Else
                     Select Case databaseType
@@ -198,7 +198,7 @@ Partial Public Class clsCsharp
                                 If dt.Rows(i)("addValue") <> "" Then
                                     strValue += "" + dt.Rows(i)("addValue") + ","
                                 Else
-                                    strValue += "'""+f_" + dt.Rows(i)("Field") + "+""',"
+                                    strValue += "'""+f_" + dt.Rows(i)("Field") + ".Replace(""'"", ""''"")+""',"
                                 End If
                             Else
                                 If dt.Rows(i)("addValue") <> "" Then
@@ -212,7 +212,7 @@ Partial Public Class clsCsharp
                                 If dt.Rows(i)("addValue") <> "" Then
                                     strValue += "" + dt.Rows(i)("addValue") + ","
                                 Else
-                                    strValue += "'""+f_" + dt.Rows(i)("Field") + "+""',"
+                                    strValue += "'""+f_" + dt.Rows(i)("Field") + ".Replace(""'"", ""''"")+""',"
                                 End If
                             Else
                                 If dt.Rows(i)("addValue") <> "" Then
@@ -226,8 +226,8 @@ Partial Public Class clsCsharp
             End If
         Next
 
-        strField = strField.Substring(0, strField.Length - 1)
-        strValue = strValue.Substring(0, strValue.Length - 1)
+        If strField.Length > 0 Then strField = strField.Substring(0, strField.Length - 1)
+        If strValue.Length > 0 Then strValue = strValue.Substring(0, strValue.Length - 1)
 
         i_insert = i_insert + "sql=""insert into " + dt.TableName + "(" + strField + ") values (" + strValue + ")"";" & vbCrLf
         i_insert += "//--下面是insert语句end--" & vbCrLf & vbCrLf

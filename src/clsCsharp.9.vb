@@ -118,7 +118,7 @@ Partial Public Class clsCsharp
             For i = 0 To dt.Rows.Count - 1
                 If dt.Rows(i)("add") = True Then
                     If dt.Rows(i)("type").ToString.ToLower Like "*char*" Or dt.Rows(i)("type").ToString.ToLower Like "*text*" Or dt.Rows(i)("type").ToString.ToLower Like "*date*" Then
-                        get_insert_id_tj = get_insert_id_tj + " and " + dt.Rows(i)("field") + "='""+f_" + dt.Rows(i)("field") + "+""'"
+                        get_insert_id_tj = get_insert_id_tj + " and " + dt.Rows(i)("field") + "='""+f_" + dt.Rows(i)("field") + ".Replace(""'"", ""''"")+""'"
                     Else
                         get_insert_id_tj = get_insert_id_tj + " and " + dt.Rows(i)("field") + "=""+f_" + dt.Rows(i)("field") + "+"""
                     End If
