@@ -10,7 +10,7 @@ Partial Public Class clsCsharp
             If dt.Rows(i).Item("edit") = True Then
                 If databaseType = "access" Then
                     If LCase(dt.Rows(i).Item("Type").ToString) Like "*char*" Or LCase(dt.Rows(i).Item("Type").ToString) Like "*text*" Then
-                        tmp = tmp & dt.Rows(i).Item("Field") & "='""+f_" & dt.Rows(i).Item("Field") & "+""',"
+                        tmp = tmp & dt.Rows(i).Item("Field") & "='""+Convert.ToString(f_" & dt.Rows(i).Item("Field") & ").Replace(""'"",""''"")+""',"
                     ElseIf LCase(dt.Rows(i).Item("Type").ToString) Like "*date*" Then
                         tmp = tmp & dt.Rows(i).Item("Field") & "=#""+f_" & dt.Rows(i).Item("Field") & "+""#,"
                     Else
@@ -19,7 +19,7 @@ Partial Public Class clsCsharp
                 End If
                 If databaseType = "mssql" Or databaseType = "sql2005" Then
                     If LCase(dt.Rows(i).Item("Type").ToString) Like "*char*" Or LCase(dt.Rows(i).Item("Type").ToString) Like "*date*" Or LCase(dt.Rows(i).Item("Type").ToString) Like "*text*" Then
-                        tmp = tmp & dt.Rows(i).Item("Field") & "='""+f_" & dt.Rows(i).Item("Field") & "+""',"
+                        tmp = tmp & dt.Rows(i).Item("Field") & "='""+Convert.ToString(f_" & dt.Rows(i).Item("Field") & ").Replace(""'"",""''"")+""',"
                     Else
                         tmp = tmp & dt.Rows(i).Item("Field") & "=""+f_" & dt.Rows(i).Item("Field") & "+"","
                     End If
