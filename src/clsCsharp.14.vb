@@ -18,7 +18,7 @@ Partial Public Class clsCsharp
                 ' EditType is matched case-sensitively against exact strings. Any other value
                 ' falls through to the final Else and is read as Text through filterHtml.
                 If edittype = "MaskedBox" Then
-                    str += "        f_" + dt.Rows(i).Item("Field") + "=" + dt.Rows(i).Item("Field") + ".text.Trim();" & vbCrLf
+                    str += "        f_" + dt.Rows(i).Item("Field") + "=" + dt.Rows(i).Item("Field") + ".Text.Trim();" & vbCrLf
                 ElseIf edittype = "combox" Then
                     ' When comboxValue is set, the generated code reads the typed Text instead
                     ' of SelectedValue.
@@ -33,9 +33,9 @@ Partial Public Class clsCsharp
                         str += "        }" + vbCrLf
                     End If
                 ElseIf edittype = "numericupdown" Then
-                    str += "        f_" + dt.Rows(i).Item("Field") + "=" + dt.Rows(i).Item("Field") + ".value;" & vbCrLf
+                    str += "        f_" + dt.Rows(i).Item("Field") + "=" + dt.Rows(i).Item("Field") + ".Value;" & vbCrLf
                 ElseIf edittype = "datetimepicker" Then
-                    str += "        f_" + dt.Rows(i).Item("Field") + "=" + dt.Rows(i).Item("Field") + ".value;" & vbCrLf
+                    str += "        f_" + dt.Rows(i).Item("Field") + "=" + dt.Rows(i).Item("Field") + ".Value;" & vbCrLf
                 ElseIf edittype = "textbox" Then
                     If dt.Rows(i).Item("html") = True Then
                         str += "        f_" + dt.Rows(i).Item("Field") + "=cls_db.filterHtml(" + dt.Rows(i).Item("Field") + ".Value.Trim());" & vbCrLf
