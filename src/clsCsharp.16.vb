@@ -46,10 +46,10 @@ Partial Public Class clsCsharp
                     If dt.Rows(a)("Caption") <> "" Then
                         str = str & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(a)("Caption") & "</FONT>  </td>" & vbNewLine
                     Else
-                        str = str & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(a)("caption") & "</FONT>  </td>" & vbNewLine
+                        str = str & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(a)("Field") & "</FONT>  </td>" & vbNewLine
                     End If
                 Else
-                    str = str & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(a)("caption") & "</FONT>  </td>" & vbNewLine
+                    str = str & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(a)("Field") & "</FONT>  </td>" & vbNewLine
                 End If
             End If
         Next
@@ -93,8 +93,10 @@ Partial Public Class clsCsharp
             End If
             If dt.Rows(a)("EditType") = "optionbox" And dt.Rows(a)("optionValue") <> "" Then
                 str = str + "//生成函数" & dt.Rows(a)("caption") & vbNewLine
-                str = str + "function get_" & dt.Rows(a)("Field") & "(" & dt.Rows(a)("Field") & ")" & vbNewLine
-                str = str + "    Select Case " & dt.Rows(a)("Field") & vbNewLine
+                str = str + "public string get_" & dt.Rows(a)("Field") & "(object " & dt.Rows(a)("Field") & "){" & vbNewLine
+                str = str & "    string tt = """";" & vbNewLine
+                str = str + "    switch (" & dt.Rows(a)("Field") & ".ToString())" & vbNewLine
+                str = str + "    {" & vbNewLine
                 ss = dt.Rows(a)("optionValue")
                 Dim arr1() As String = ss.Split(vbNewLine)
                 For q As Integer = 0 To arr1.Length - 1
@@ -103,15 +105,17 @@ Partial Public Class clsCsharp
                         Dim arr2() As String = arr1(q).Split("|")
                         k3 = arr2(1)
                         tt = arr2(0).Replace(vbLf, "").Replace(vbLf, "")
-                        str = str & "    Case """ & tt & """:" & vbNewLine
-                        str = str + "        get_" & dt.Rows(a)("Field") & " = """ & k3 & """" & vbCrLf
+                        str = str & "    case """ & tt & """:" & vbNewLine
+                        str = str & "        tt= """ & k3 & """;" & vbNewLine
+                        str = str & "        break;" & vbNewLine
                     Else
                         MessageBox.Show("单选框" & dt.Rows(a)("Field") & "的值设置不正确！请用如:1|省 的格式", "Information", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End If
                 Next
-                str = str + "    End Select" & vbNewLine
-                str = str + "end function" & vbNewLine
-                dt.Rows(a)("viewValue") = "get_" & dt.Rows(a)("Field") & "(rs(""" & dt.Rows(a)("Field") & """))"
+                str = str & "    }" & vbNewLine
+                str = str & "    return tt;" & vbNewLine
+                str = str + "}" & vbNewLine
+                dt.Rows(a)("viewValue") = "get_" & dt.Rows(a)("Field") & "(dt.Rows[i][""" & dt.Rows(a)("Field") & """])"
             End If
         Next
         str_aspx_code = str_aspx_code.Replace("{aspfunction}", str)
@@ -191,7 +195,7 @@ Partial Public Class clsCsharp
                 code2 = code2 + "    }" & vbNewLine
                 code3 = code3 + "        if (" & dt.Rows(a)("Field") & ".SelectedValue != null && " + dt.Rows(a)("Field") & ".SelectedValue != """")//" & dt.Rows(a)("caption") & vbNewLine
                 code3 = code3 + "        {" & vbNewLine
-                code3 = code3 + "            tj += "" and " & dt.Rows(a)("Field") & " like '"" + " & dt.Rows(a)("Field") & ".SelectedValue+""'"";" & vbNewLine
+                code3 = code3 + "            tj += "" and " & dt.Rows(a)("Field") & " like '"" + " & dt.Rows(a)("Field") & ".SelectedValue.Replace(""'"", ""''"")+""'"";" & vbNewLine
                 code3 = code3 + "        }" & vbNewLine
 
             End If
@@ -280,7 +284,7 @@ Partial Public Class clsCsharp
                         save_define = save_define & "string f_" & dt.Rows(a)("field") & " = """";//" & dt.Rows(a)("caption") & vbNewLine
                         save_request = save_request & "f_" & dt.Rows(a)("field") & " = Request.Form[""" & dt.Rows(a)("field") & """ + id];" & vbNewLine
                         If dt.Rows(a)("type").ToString.ToLower Like "*char*" Or dt.Rows(a)("type").ToString.ToLower Like "*text*" Then
-                            save_update_sql = save_update_sql & dt.Rows(a)("field") & "='""+f_" & dt.Rows(a)("field") & "+""',"
+                            save_update_sql = save_update_sql & dt.Rows(a)("field") & "='""+f_" & dt.Rows(a)("field") & ".Replace(""'"", ""''"")+""',"
                         End If
                         If dt.Rows(a)("type").ToString.ToLower Like "*int*" Or dt.Rows(a)("type").ToString.ToLower Like "*decimal*" Or dt.Rows(a)("type").ToString.ToLower Like "*single*" Then
                             save_update_sql = save_update_sql & dt.Rows(a)("field") & "=""+f_" & dt.Rows(a)("field") & "+"","

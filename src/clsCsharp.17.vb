@@ -60,10 +60,10 @@ Partial Public Class clsCsharp
                     If dt.Rows(i)("Caption") <> "" Then
                         comboxText = comboxText + "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" + dt.Rows(i)("Caption") + "</FONT>  </td>" + vbCrLf
                     Else
-                        comboxText = comboxText + "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" + dt.Rows(i)("caption") + "</FONT>  </td>" + vbCrLf
+                        comboxText = comboxText + "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" + dt.Rows(i)("Field") + "</FONT>  </td>" + vbCrLf
                     End If
                 Else
-                    comboxText = comboxText + "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" + dt.Rows(i)("caption") + "</FONT>  </td>" + vbCrLf
+                    comboxText = comboxText + "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" + dt.Rows(i)("Field") + "</FONT>  </td>" + vbCrLf
                 End If
             End If
         Next
@@ -117,8 +117,10 @@ Partial Public Class clsCsharp
 
             If dt.Rows(i)("EditType") = "optionbox" And dt.Rows(i)("optionValue") <> "" Then
                 comboxText = comboxText + "//生成函数" + dt.Rows(i)("caption") + vbCrLf
-                comboxText = comboxText + "function get_" + dt.Rows(i)("Field") + "(" + dt.Rows(i)("Field") + ")" + vbCrLf
-                comboxText = comboxText + "    Select Case " + dt.Rows(i)("Field") + vbCrLf
+                comboxText = comboxText + "public string get_" + dt.Rows(i)("Field") + "(object " + dt.Rows(i)("Field") + "){" + vbCrLf
+                comboxText = comboxText + "    string tt = """";" + vbCrLf
+                comboxText = comboxText + "    switch (" + dt.Rows(i)("Field") + ".ToString())" + vbCrLf
+                comboxText = comboxText + "    {" + vbCrLf
                 Dim temp1 As String = dt.Rows(i)("optionValue")
                 Dim j As Integer
                 Dim te() As String = temp1.Split(Chr(13))
@@ -131,16 +133,18 @@ Partial Public Class clsCsharp
                         te1 = te(j).Split("|")
                         val = te1(1)
                         tag = te1(0).Replace(vbLf, "").Replace(vbLf, "")
-                        comboxText = comboxText + "    Case """ + tag + """:" + vbCrLf
-                        comboxText = comboxText + "        get_" + dt.Rows(i)("Field") + " = """ + val + """" + vbCrLf
+                        comboxText = comboxText + "    case """ + tag + """:" + vbCrLf
+                        comboxText = comboxText + "        tt= """ + val + """;" + vbCrLf
+                        comboxText = comboxText + "        break;" + vbCrLf
                     Else
                         MessageBox.Show("单选框" + dt.Rows(i)("Field") + "的值设置不正确！请用如:1|省 的格式", "Information",
                       MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End If
                 Next
-                comboxText = comboxText + "    End Select" + vbCrLf
-                comboxText = comboxText + "end function" + vbCrLf
-                dt.Rows(i)("viewValue") = "get_" + dt.Rows(i)("Field") + "(rs(""" + dt.Rows(i)("Field") + """))"
+                comboxText = comboxText + "    }" + vbCrLf
+                comboxText = comboxText + "    return tt;" + vbCrLf
+                comboxText = comboxText + "}" + vbCrLf
+                dt.Rows(i)("viewValue") = "get_" + dt.Rows(i)("Field") + "(dt.Rows[i][""" + dt.Rows(i)("Field") + """])"
             End If
         Next
 
@@ -285,10 +289,10 @@ Partial Public Class clsCsharp
             templetfilename = template_admin_list
 
             Dim reader11 As New System.IO.StreamReader(templetfilename, System.Text.Encoding.Default)
-            Dim reader22 As New System.IO.StreamReader(templetfilename + ".cs", System.Text.Encoding.Default)
 
             txt = reader11.ReadToEnd()
             reader11.Close()
+            Dim reader22 As New System.IO.StreamReader(templetfilename + ".cs", System.Text.Encoding.Default)
             txt = txt.Replace("{table_list}", aspfiletext)
             txt = txt.Replace("{table_code}", aspcodefiletext)
 

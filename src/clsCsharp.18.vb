@@ -58,10 +58,10 @@ Partial Public Class clsCsharp
                     If dt.Rows(i)("Caption") <> "" Then
                         columnTitle &= "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Caption") & "</FONT>  </td>" & vbCrLf
                     Else
-                        columnTitle &= "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("caption") & "</FONT>  </td>" & vbCrLf
+                        columnTitle &= "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Field") & "</FONT>  </td>" & vbCrLf
                     End If
                 Else
-                    columnTitle &= "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("caption") & "</FONT>  </td>" & vbCrLf
+                    columnTitle &= "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Field") & "</FONT>  </td>" & vbCrLf
                 End If
             End If
         Next
@@ -100,8 +100,10 @@ Partial Public Class clsCsharp
             End If
             If dt.Rows(i)("EditType") = "optionbox" And dt.Rows(i)("optionValue") <> "" Then
                 aspfunction += "//生成函数" & dt.Rows(i)("caption") & vbCrLf
-                aspfunction += "function get_" & dt.Rows(i)("Field") & "(" & dt.Rows(i)("Field") & ")" & vbCrLf
-                aspfunction += "    Select Case " & dt.Rows(i)("Field") & vbCrLf
+                aspfunction += "public string get_" & dt.Rows(i)("Field") & "(object " & dt.Rows(i)("Field") & "){" & vbCrLf
+                aspfunction += "    string tt = """";" & vbCrLf
+                aspfunction += "    switch (" & dt.Rows(i)("Field") & ".ToString())" & vbCrLf
+                aspfunction += "    {" & vbCrLf
                 Dim optionValue() As String = CStr(dt.Rows(i)("optionValue")).Split(vbCr)
                 For j = 0 To optionValue.Length - 1
                     If optionValue(j).IndexOf("|") > 0 Then
@@ -109,15 +111,17 @@ Partial Public Class clsCsharp
                         Dim kv() As String = optionValue(j).Split("|")
                         Dim v As String = kv(1)
                         Dim k As String = kv(0).Replace(vbLf, "").Replace(vbLf, "")
-                        aspfunction += "    Case """ & k & """:" & vbCrLf
-                        aspfunction += "        get_" & dt.Rows(i)("Field") & " = """ & v & """" & vbCrLf
+                        aspfunction += "    case """ & k & """:" & vbCrLf
+                        aspfunction += "        tt= """ & v & """;" & vbCrLf
+                        aspfunction += "        break;" & vbCrLf
                     Else
                         MessageBox.Show("单选框" & dt.Rows(i)("Field") & "的值设置不正确！请用如:1|省 的格式", "Information", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End If
                 Next
-                aspfunction += "    End Select" & vbCrLf
-                aspfunction += "end function" & vbCrLf
-                dt.Rows(i)("viewValue") = "get_" & dt.Rows(i)("Field") & "(rs(""" & dt.Rows(i)("Field") & """))"
+                aspfunction += "    }" & vbCrLf
+                aspfunction += "    return tt;" & vbCrLf
+                aspfunction += "}" & vbCrLf
+                dt.Rows(i)("viewValue") = "get_" & dt.Rows(i)("Field") & "(dt.Rows[i][""" & dt.Rows(i)("Field") & """])"
             End If
         Next
         listHTML = listHTML.Replace("{aspfunction}", aspfunction)
@@ -249,11 +253,11 @@ Partial Public Class clsCsharp
         If template_type = False Then
             text = template_list
             Dim sr_modify As New StreamReader(text, Encoding.Default)
-            Dim sr_modify_cs As New StreamReader(text + ".cs", Encoding.Default)
 
             '生成修改页面
             listModifyHTML = sr_modify.ReadToEnd()
             sr_modify.Close()
+            Dim sr_modify_cs As New StreamReader(text + ".cs", Encoding.Default)
             listModifyHTML = listModifyHTML.Replace("{table_list}", listHTML) '生成内容
             listModifyHTML = listModifyHTML.Replace("{table_code}", listCS) '生成代码
 

@@ -69,20 +69,20 @@ Partial Public Class clsCsharp
                         If dt.Rows(i)("Caption") <> "" Then
                             left_columnTitle = left_columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Caption") & "</FONT>  </td>" & Chr(13) & Chr(10)
                         Else
-                            left_columnTitle = left_columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("caption") & "</FONT>  </td>" & Chr(13) & Chr(10)
+                            left_columnTitle = left_columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Field") & "</FONT>  </td>" & Chr(13) & Chr(10)
                         End If
                     Else
-                        left_columnTitle = left_columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("caption") & "</FONT>  </td>" & Chr(13) & Chr(10)
+                        left_columnTitle = left_columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Field") & "</FONT>  </td>" & Chr(13) & Chr(10)
                     End If
                 Else
                     If Not IsDBNull(dt.Rows(i)("Caption")) Then
                         If dt.Rows(i)("Caption") <> "" Then
                             right_columnTitle = right_columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Caption") & "</FONT>  </td>" & Chr(13) & Chr(10)
                         Else
-                            right_columnTitle = right_columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("caption") & "</FONT>  </td>" & Chr(13) & Chr(10)
+                            right_columnTitle = right_columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Field") & "</FONT>  </td>" & Chr(13) & Chr(10)
                         End If
                     Else
-                        right_columnTitle = right_columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("caption") & "</FONT>  </td>" & Chr(13) & Chr(10)
+                        right_columnTitle = right_columnTitle & "          <TD ALIGN=""center"" BGCOLOR=""#009999""><FONT COLOR=""#FFFFFF"">" & dt.Rows(i)("Field") & "</FONT>  </td>" & Chr(13) & Chr(10)
                     End If
                 End If
             End If
@@ -113,7 +113,7 @@ Partial Public Class clsCsharp
                 Dim temp_arr() As String
                 temp_str = tmp_str.Split(Chr(13))
                 For j As Integer = 0 To temp_str.Length - 1
-                    If temp_str(j).IndexOf("|") > 0 Then
+                    If temp_str(j).Replace(Chr(10), "").IndexOf("|") > 0 Then
                         temp_str(j) = temp_str(j).Replace(Chr(13) + Chr(10), "")
                         temp_arr = temp_str(j).Split("|")
                         cc = temp_arr(1)
@@ -136,8 +136,10 @@ Partial Public Class clsCsharp
             End If
             If dt.Rows(i).Item("EditType") = "optionbox" And dt.Rows(i).Item("optionValue") <> "" Then
                 tj_str = tj_str + "//生成函数" & dt.Rows(i).Item("caption") & Chr(13) & Chr(10)
-                tj_str = tj_str + "function get_" & dt.Rows(i).Item("Field") & "(" & dt.Rows(i).Item("Field") & ")" & Chr(13) & Chr(10)
-                tj_str = tj_str + "    Select Case " & dt.Rows(i).Item("Field") & Chr(13) & Chr(10)
+                tj_str = tj_str + "public string get_" & dt.Rows(i).Item("Field") & "(object " & dt.Rows(i).Item("Field") & "){" & Chr(13) & Chr(10)
+                tj_str = tj_str + "    string tt = """";" + Chr(13) + Chr(10)
+                tj_str = tj_str + "    switch (" & dt.Rows(i).Item("Field") & ".ToString())" & Chr(13) & Chr(10)
+                tj_str = tj_str + "    {" + Chr(13) + Chr(10)
 
                 Dim tmp_str As String = dt.Rows(i).Item("optionValue")
                 Dim temp_str() As String
@@ -146,24 +148,26 @@ Partial Public Class clsCsharp
                 Dim temp_arr() As String
                 temp_str = tmp_str.Split(Chr(13))
                 For j As Integer = 0 To temp_str.Length - 1
-                    If temp_str(j).IndexOf("|") > 0 Then
+                    If temp_str(j).Replace(Chr(10), "").IndexOf("|") > 0 Then
                         temp_str(j) = temp_str(j).Replace(Chr(13) + Chr(10), "")
                         temp_arr = temp_str(j).Split("|")
                         cc = temp_arr(1)
                         aa = temp_arr(0).Replace(Chr(10), "").Replace(Chr(10), "")
 
-                        tj_str = tj_str & "    Case """ & aa & """:" & Chr(13) & Chr(10)
-                        tj_str = tj_str + "        get_" & dt.Rows(i).Item("Field") & " = """ & cc & """" & Chr(13) & Chr(10)
+                        tj_str = tj_str & "    case """ & aa & """:" & Chr(13) & Chr(10)
+                        tj_str = tj_str & "        tt= """ & cc & """;" & Chr(13) & Chr(10)
+                        tj_str = tj_str & "        break;" & Chr(13) & Chr(10)
                     Else
                         MessageBox.Show("单选框" & dt.Rows(i).Item("Field") & "的值设置不正确！请用如:1|省 的格式", "Information", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End If
                 Next
 
-                tj_str = tj_str + "    End Select" + Chr(13) + Chr(10)
-                tj_str = tj_str + "end function" + Chr(13) + Chr(10)
+                tj_str = tj_str + "    }" + Chr(13) + Chr(10)
+                tj_str = tj_str + "    return tt;" + Chr(13) + Chr(10)
+                tj_str = tj_str + "}" + Chr(13) + Chr(10)
 
 
-                dt.Rows(i).Item("viewValue") = "get_" & dt.Rows(i).Item("Field") & "(rs(""" & dt.Rows(i).Item("Field") & """))"
+                dt.Rows(i).Item("viewValue") = "get_" & dt.Rows(i).Item("Field") & "(dt.Rows[i][""" & dt.Rows(i).Item("Field") & """])"
             End If
         Next
 
@@ -204,6 +208,8 @@ Partial Public Class clsCsharp
                                 right_columnValue = right_columnValue & "          <td align=""left""> <%=dt.Rows[i][""" & dt.Rows(i)("Field") & """]%>  </td>" & Chr(13) & Chr(10)
                             Case "textbox"
                                 right_columnValue = right_columnValue & "          <td align=""left""> <%=dt.Rows[i][""" & dt.Rows(i)("Field") & """]%>  </td>" & Chr(13) & Chr(10)
+                            Case Else
+                                right_columnValue = right_columnValue & "          <td align=""left""> <%=dt.Rows[i][""" & dt.Rows(i)("Field") & """]%>  </td>" & Chr(13) & Chr(10)
                         End Select
                     End If
                 End If
@@ -242,7 +248,7 @@ Partial Public Class clsCsharp
                     temp_str = tmp_str.Split(Chr(13))
                     For j As Integer = 0 To temp_str.Length - 1
 
-                        If temp_str(j).IndexOf("|") > 0 Then
+                        If temp_str(j).Replace(Chr(10), "").IndexOf("|") > 0 Then
                             temp_str(j) = temp_str(j).Replace(Chr(13) + Chr(10), "")
                             temp_arr = temp_str(j).Split("|")
                             cc = temp_arr(1)
