@@ -70,7 +70,7 @@ Partial Public Class clsCsharp
                                 ' the pipe. "|x", a blank line or a line with no pipe shows a
                                 ' blocking warning, and that line is skipped. The remaining lines
                                 ' are still processed.
-                                If value2(j).IndexOf("|") > 0 Then
+                                If value2(j).Replace(vbLf, "").IndexOf("|") > 0 Then
                                     value2(j) = value2(j).Replace(vbCrLf, "")
                                     ' Only the first two pipe-separated parts are used. Anything
                                     ' after a second pipe is dropped.
@@ -88,14 +88,16 @@ Partial Public Class clsCsharp
                         If dt.Rows(i)("listTable") = "" Then
                             strTemp = vbCrLf & "<asp:ListBox ID=""" & dt.Rows(i)("Field") & """ runat=""server"">" & vbCrLf
                             str0 = dt.Rows(i)("listValue") : value2 = str0.Split(vbCr)
-                            ' Only the first line of listValue is turned into an item.
-                            If value2(0).IndexOf("|") > 0 Then
-                                value2(0) = value2(0).Replace(vbCrLf, "")
-                                value1 = value2(0).Split("|") : str1 = value1(1)
+                            ' Each line of listValue is turned into an item.
+                            For j = 0 To value2.Length - 1
+                            If value2(j).Replace(vbLf, "").IndexOf("|") > 0 Then
+                                value2(j) = value2(j).Replace(vbCrLf, "")
+                                value1 = value2(j).Split("|") : str1 = value1(1)
                                 str2 = value1(0).Replace(vbLf, "") : strTemp += "<asp:ListItem Value=""" & str2 & """>" & str1 & "</asp:ListItem>" & vbCrLf
                             Else
                                 MessageBox.Show("列表框" & dt.Rows(i)("Field") & "的值设置不正确！请用如:1|省 的格式", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             End If
+                            Next
                             strTemp += "</asp:ListBox>" & vbCrLf
                         Else
                             strTemp = "<asp:ListBox ID=""" & dt.Rows(i)("Field") & """ runat=""server"">" & vbCrLf
@@ -105,7 +107,7 @@ Partial Public Class clsCsharp
                         checkValue = dt.Rows(i)("optionValue") : cab = checkValue.Split(vbCr)
                         strTemp = "<asp:RadioButtonList ID=""" & dt.Rows(i)("Field") & """ runat=""server"">" & vbCrLf
                         For j = 0 To cab.GetUpperBound(0)
-                            If cab(j).IndexOf("|") > 0 Then
+                            If cab(j).Replace(vbLf, "").IndexOf("|") > 0 Then
                                 cab(j) = cab(j).Replace(vbCrLf, "")
                                 value1 = cab(j).Split("|") : str1 = value1(1)
                                 str2 = value1(0).Replace(vbLf, "") : strTemp += "<asp:ListItem Value=""" & str2 & """>" & str1 & "</asp:ListItem>"
@@ -122,7 +124,7 @@ Partial Public Class clsCsharp
                             checkValue = dt.Rows(i)("checkValue") : cab = checkValue.Split(vbCr)
                             strTemp = "<asp:CheckBoxList ID=""" & dt.Rows(i)("Field") & """ runat=""server""  RepeatColumns=""4"" RepeatDirection=""Horizontal"">" & vbCrLf
                             For j = 0 To cab.Length - 1
-                                If cab(j).IndexOf("|") > 0 Then
+                                If cab(j).Replace(vbLf, "").IndexOf("|") > 0 Then
                                     cab(j) = cab(j).Replace(vbCrLf, "")
                                     value1 = cab(j).Split("|") : str1 = value1(1)
                                     str2 = value1(0).Replace(vbLf, "") : strTemp += "<asp:ListItem Value=""" & str2 & """>" & str1 & "</asp:ListItem>" & vbCrLf
