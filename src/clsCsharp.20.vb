@@ -130,9 +130,9 @@ Partial Public Class clsCsharp
 
 
             srTemplateFile2 = New StreamReader(listFileAspx, System.Text.Encoding.Default)
-            srTemplateFile = New StreamReader(listFileAspx + ".cs", System.Text.Encoding.Default)
             tempTemplateFile2 = srTemplateFile2.ReadToEnd
             srTemplateFile2.Close()
+            srTemplateFile = New StreamReader(listFileAspx + ".cs", System.Text.Encoding.Default)
             ' Both wrapper files get both placeholders, so either wrapper may embed the page
             ' fragment or the code fragment.
             tempTemplateFile2 = tempTemplateFile2.Replace("{table_list}", sourceListFileAspx)
