@@ -64,7 +64,7 @@ Partial Public Class clsCsharp
                                 ' A line needs at least one character before the bar. Otherwise,
                                 ' including the empty piece after a trailing line break, a warning
                                 ' is shown, the line is skipped and generation goes on.
-                                If OptArr(j).IndexOf("|") > 0 Then
+                                If OptArr(j).Replace(vbLf, "").IndexOf("|") > 0 Then
                                     OptArr(j) = OptArr(j).Replace(vbCrLf, "")
                                     ' Only the first two parts are used; "1|A|x" gives value "1"
                                     ' and text "A".
@@ -89,16 +89,18 @@ Partial Public Class clsCsharp
                             Dim temp1 As String = dt.Rows(i).Item("listValue")
                             Dim OptArr() As String = temp1.Split(vbCrLf)
 
-                            If OptArr(0).IndexOf("|") > 0 Then
-                                OptArr(0) = OptArr(0).Replace(vbCrLf, "")
-                                Dim Optiontmp() As String = OptArr(0).Split("|")
-                                ov = Optiontmp(1)
-                                oVar = Optiontmp(0).Replace(vbLf, "")
+                            For j As Integer = 0 To OptArr.Length - 1
+                                If OptArr(j).Replace(vbLf, "").IndexOf("|") > 0 Then
+                                    OptArr(j) = OptArr(j).Replace(vbCrLf, "")
+                                    Dim Optiontmp() As String = OptArr(j).Split("|")
+                                    ov = Optiontmp(1)
+                                    oVar = Optiontmp(0).Replace(vbLf, "")
 
-                                FormHtm += "<asp:ListItem Value=""" + oVar + """>" + ov + "</asp:ListItem>" & vbCrLf
-                            Else
-                                System.Windows.Forms.MessageBox.Show("列表框" & dt.Rows(i).Item("Field") & "的值设置不正确！请用如:1|省 的格式", "Information", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
-                            End If
+                                    FormHtm += "<asp:ListItem Value=""" + oVar + """>" + ov + "</asp:ListItem>" & vbCrLf
+                                Else
+                                    System.Windows.Forms.MessageBox.Show("列表框" & dt.Rows(i).Item("Field") & "的值设置不正确！请用如:1|省 的格式", "Information", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
+                                End If
+                            Next
                             FormHtm += "</asp:ListBox>" & vbCrLf
                         Else
                             FormHtm = "<asp:ListBox ID=""" & dt.Rows(i).Item("Field") & """ runat=""server"">" & vbCrLf
@@ -114,7 +116,7 @@ Partial Public Class clsCsharp
                         Dim OptArr() As String = temp1.Split(vbCrLf)
                         FormHtm = "<asp:RadioButtonList ID=""" & dt.Rows(i).Item("Field") & """ runat=""server"">" & vbCrLf
                         For j As Integer = 0 To OptArr.GetUpperBound(0)
-                            If OptArr(j).IndexOf("|") > 0 Then
+                            If OptArr(j).Replace(vbLf, "").IndexOf("|") > 0 Then
                                 OptArr(j) = OptArr(j).Replace(vbCrLf, "")
                                 Dim Optiontmp() As String = OptArr(j).Split("|")
                                 ov = Optiontmp(1)
@@ -135,7 +137,7 @@ Partial Public Class clsCsharp
                         ' share Field as their name.
                         FormHtm = ""
                         For j As Integer = 0 To OptArr.Length - 1
-                            If OptArr(j).IndexOf("|") > 0 Then
+                            If OptArr(j).Replace(vbLf, "").IndexOf("|") > 0 Then
                                 OptArr(j) = OptArr(j).Replace(vbCrLf, "")
                                 Dim Optiontmp() As String = OptArr(j).Split("|")
                                 ov = Optiontmp(1)
