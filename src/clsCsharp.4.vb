@@ -125,7 +125,7 @@ Partial Public Class clsCsharp
                                     ' skipped with a warning and generation continues. Text after
                                     ' a second pipe is dropped, because only items(0) and items(1)
                                     ' are read.
-                                    If item(z).IndexOf("|") > 0 Then
+                                    If item(z).Replace(Chr(10), "").IndexOf("|") > 0 Then
                                         ' Because of how the split works, no item still contains a
                                         ' full CrLf, so this Replace never changes anything. The
                                         ' LF is removed from the value below instead.
@@ -164,15 +164,18 @@ Partial Public Class clsCsharp
                                 Dim value As String
                                 Dim showtext As String
                                 Dim items() As String
-                                If item(0).IndexOf("|") > 0 Then
-                                    item(0) = item(0).Replace(vbCrLf, "")
-                                    items = item(0).Split("|")
-                                    showtext = items(1)
-                                    value = items(0).Replace(Chr(10), "")
-                                    strtempForm = strtempForm & "<asp:ListItem Value=""" & value & """>" & showtext & "</asp:ListItem>" & vbCrLf
-                                Else
-                                    MessageBox.Show("列表框" & dt.Rows(i).Item("Field") & "的值设置不正确！请用如:1|省 的格式", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                End If
+                                Dim z As Integer
+                                For z = 0 To item.Length - 1
+                                    If item(z).Replace(Chr(10), "").IndexOf("|") > 0 Then
+                                        item(z) = item(z).Replace(vbCrLf, "")
+                                        items = item(z).Split("|")
+                                        showtext = items(1)
+                                        value = items(0).Replace(Chr(10), "")
+                                        strtempForm = strtempForm & "<asp:ListItem Value=""" & value & """>" & showtext & "</asp:ListItem>" & vbCrLf
+                                    Else
+                                        MessageBox.Show("列表框" & dt.Rows(i).Item("Field") & "的值设置不正确！请用如:1|省 的格式", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                    End If
+                                Next
                                 strtempForm = strtempForm & "</asp:ListBox>" & vbCrLf
                             Else
                                 ' A listTable value means the list box is emitted with no items.
@@ -198,7 +201,7 @@ Partial Public Class clsCsharp
                                     & dt.Rows(i).Item("Field") _
                                         & "')"" onkeydown=""keyDown()"">" & vbCrLf
                             For z = 0 To item.GetUpperBound(0)
-                                If item(z).IndexOf("|") > 0 Then
+                                If item(z).Replace(Chr(10), "").IndexOf("|") > 0 Then
                                     item(z) = item(z).Replace(vbCrLf, "")
                                     items = item(z).Split("|")
                                     showtext = items(1)
@@ -224,7 +227,7 @@ Partial Public Class clsCsharp
                                     & """ runat=""server""  RepeatColumns=""4"" RepeatDirection=""Horizontal"">" & vbCrLf
                                 Dim z As Integer
                                 For z = 0 To item.Length - 1
-                                    If item(z).IndexOf("|") > 0 Then
+                                    If item(z).Replace(Chr(10), "").IndexOf("|") > 0 Then
                                         item(z) = item(z).Replace(vbCrLf, "")
                                         items = item(z).Split("|")
                                         showtext = items(1)
