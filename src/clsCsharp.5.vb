@@ -426,9 +426,9 @@ Partial Public Class clsCsharp
                 templatepath = template_add
                 Dim sr2, sr3 As IO.StreamReader
                 sr2 = New IO.StreamReader(templatepath, System.Text.Encoding.Default)
-                sr3 = New IO.StreamReader(templatepath & ".cs", System.Text.Encoding.Default)
                 ss2 = sr2.ReadToEnd
                 sr2.Close()
+                sr3 = New IO.StreamReader(templatepath & ".cs", System.Text.Encoding.Default)
                 ss2 = ss2.Replace("{table_list}", listpage)
                 ss2 = ss2.Replace("{table_code}", codepage)
 
