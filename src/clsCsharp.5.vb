@@ -475,9 +475,8 @@ Partial Public Class clsCsharp
                     codepage = ss22
                 End If
             End If
-            ' "\n\n" is not an escape in Visual Basic, so the two pages are joined by the four
-            ' literal characters backslash, n, backslash, n, not by blank lines.
-            FormCode = listpage & "\n\n" & codepage
+            ' The two pages are joined by a blank line.
+            FormCode = listpage & vbCrLf & vbCrLf & codepage
         Catch ex As System.Exception
             ' Any failure shows only the stack trace and returns an empty string. A file already
             ' written before the failure stays on disk, for example the .aspx when writing the

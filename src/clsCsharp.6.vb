@@ -516,7 +516,12 @@ Partial Public Class clsCsharp
                 Dim mySR As StreamReader, mySR2 As StreamReader
                 Dim strFileName2 As String
                 mySR = New StreamReader(filename, System.Text.Encoding.Default)
-                mySR2 = New StreamReader(filename & ".cs", System.Text.Encoding.Default)
+                Try
+                    mySR2 = New StreamReader(filename & ".cs", System.Text.Encoding.Default)
+                Catch
+                    mySR.Close()
+                    Throw
+                End Try
                 html_content = mySR.ReadToEnd()
                 mySR.Close()
                 html_content = html_content.Replace("{table_list}", table_list)
@@ -570,7 +575,7 @@ Partial Public Class clsCsharp
             End If
 
             ' The result puts the page markup first and then the code-behind source.
-            Return table_list & "\n\n" & table_code
+            Return table_list & vbCrLf & vbCrLf & table_code
         Catch ex As Exception
             ' Any exception is shown to the user and the method returns "". Files already written
             ' before the failure stay on disk.

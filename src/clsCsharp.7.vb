@@ -420,9 +420,8 @@ Partial Public Class clsCsharp
                 sw.Close()
             End If
 
-            ' In Visual Basic "\n\n" is four literal characters, not two line breaks, so the
-            ' returned text joins the page and its code-behind with that literal separator.
-            createFormWeb2masterBBS = tempasp & "\n\n" & tempaspCs
+            ' The returned text joins the page and its code-behind with a blank line.
+            createFormWeb2masterBBS = tempasp & vbCrLf & vbCrLf & tempaspCs
 
         Catch ex As Exception
             ' Any failure, such as a missing template or an unusable row value, shows the message
