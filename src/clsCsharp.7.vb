@@ -329,7 +329,7 @@ Partial Public Class clsCsharp
                     If dt.Rows(i)("Type") Like "*int*" Then
                         changejs += "  if(obj==""ctl00_ContentPlaceHolder1_" + dt.Rows(i)("Field") + """){" + vbCrLf
                         changejs += "  	   if(text1.value!=''&&!isInteger(text1.value)){" + vbCrLf
-                        changejs += "  	   document.getElementById(""lbl_""+obj).innerHTML=""必填！"";" + vbCrLf
+                        changejs += "  	   document.getElementById(""lbl_""+obj).innerHTML=""数字格式不正确！"";" + vbCrLf
                         changejs += "  	   document.getElementById(""lbl_""+obj).className=""lblerror"";" + vbCrLf
                         changejs += "  	   }else{" + vbCrLf
                         changejs += "  	   document.getElementById(""lbl_""+obj).innerHTML=""正确！"";" + vbCrLf
