@@ -117,7 +117,7 @@ Partial Public Class clsCsharp
                     Case "textbox"
                         change_js += "document.getElementById(""events"").value +=" & ChrW(34) & "<font color=red>" & ChrW(34) & "+document.getElementById(""" & dt.Rows(i)("Field") & """).value+" & ChrW(34) & "</font>" & ChrW(34) & ";" & vbCrLf
                     Case "combox"
-                        change_js += "document.getElementById(""events"").value +=" & ChrW(34) & "<font color=red>" & ChrW(34) & "+document.getElementById(""" & dt.Rows(i)("Field") & """).options(document.getElementById(""" & dt.Rows(i)("Field") & """).selectedIndex).text+" & ChrW(34) & "</font>" & ChrW(34) & ";" & vbCrLf
+                        change_js += "document.getElementById(""events"").value +=" & ChrW(34) & "<font color=red>" & ChrW(34) & "+document.getElementById(""" & dt.Rows(i)("Field") & """).options[document.getElementById(""" & dt.Rows(i)("Field") & """).selectedIndex].text+" & ChrW(34) & "</font>" & ChrW(34) & ";" & vbCrLf
                     Case "listbox" '多选框
                         change_js += ""
                     Case "optionbox"  '单选框
@@ -269,7 +269,7 @@ Partial Public Class clsCsharp
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("add") = True Then
                 If LCase(dt.Rows(i)("type").ToString()) Like "*char*" Or LCase(dt.Rows(i)("type").ToString()) Like "*text*" Or LCase(dt.Rows(i)("type").ToString()) Like "*date*" Then
-                    get_insert_id_tj = get_insert_id_tj & " and " & dt.Rows(i)("field") & "='""+f_" & dt.Rows(i)("field") & "+""'"
+                    get_insert_id_tj = get_insert_id_tj & " and " & dt.Rows(i)("field") & "='""+f_" & dt.Rows(i)("field") & ".Replace(""'"", ""''"")+""'"
                 Else
                     get_insert_id_tj = get_insert_id_tj & " and " & dt.Rows(i)("field") & "=""+f_" & dt.Rows(i)("field") & "+"""
                 End If

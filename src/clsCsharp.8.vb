@@ -108,7 +108,7 @@ Partial Public Class clsCsharp
                     Case "textbox"
                         js1 += "document.getElementById(""events"").value +=""<font color=red>""+document.getElementById(""" & dt.Rows(i).Item("Field") & """).value+""</font>"";" & vbCrLf
                     Case "combox"
-                        js1 += "document.getElementById(""events"").value +=""<font color=red>""+document.getElementById(""" & dt.Rows(i).Item("Field") & """).options(document.getElementById(""" & dt.Rows(i).Item("Field") & """).selectedIndex).text+""</font>"";" & vbCrLf
+                        js1 += "document.getElementById(""events"").value +=""<font color=red>""+document.getElementById(""" & dt.Rows(i).Item("Field") & """).options[document.getElementById(""" & dt.Rows(i).Item("Field") & """).selectedIndex].text+""</font>"";" & vbCrLf
                     Case "listbox"
                         js1 += ""
                     Case "optionbox"
