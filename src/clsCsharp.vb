@@ -147,16 +147,16 @@ Partial Public Class clsCsharp
                 str = str & "                string[] Exts = FileName.Split('.');" & vbNewLine
                 str = str & "                string Ext = Exts[Exts.Length - 1];" & vbNewLine
                 str = str & "" & vbNewLine
-                str = str & "                if (Ext != ""jpg"" & Ext != ""jpeg"" & Ext != ""gif"" & Ext != ""bmp"" & Ext != ""png"" & Ext != ""tif"" & FileExt == ""ppt"" & FileExt == ""xls"" & FileExt == ""doc"" & FileExt == ""rar"" & FileExt == ""zip"")" & vbNewLine
+                str = str & "                if (Ext != ""jpg"" & Ext != ""jpeg"" & Ext != ""gif"" & Ext != ""bmp"" & Ext != ""png"" & Ext != ""tif"" & Ext != ""ppt"" & Ext != ""xls"" & Ext != ""doc"" & Ext != ""rar"" & Ext != ""zip"")" & vbNewLine
                 str = str & "                {" & vbNewLine
                 str = str & "                    lblMessage.Text = ""<script>alert('对不起，只能上传扩展名为gif、jpg、bmp、png、tif、jpeg、ppt、xls、doc、rar、zip等文件！');</script>"";" & vbNewLine
                 str = str & "                }" & vbNewLine
                 str = str & "                else" & vbNewLine
                 str = str & "                {" & vbNewLine
-                ' The name is built from unpadded time parts, with seconds and milliseconds
-                ' joined: second 9 and millisecond 123 give "9123". Two uploads in the same
-                ' millisecond get the same name.
-                str = str & "                    FileName = DateTime.Now.Year + ""_"" + DateTime.Now.Month + ""_"" + DateTime.Now.Day + ""_"" + DateTime.Now.Hour + ""_"" + DateTime.Now.Minute + ""_"" + DateTime.Now.Second + DateTime.Now.Millisecond + ""."" + Ext;" & vbNewLine
+                ' The name is built from time parts, with seconds padded to two digits and
+                ' milliseconds to three, then joined: second 9 and millisecond 123 give "09123".
+                ' Two uploads in the same millisecond get the same name.
+                str = str & "                    FileName = DateTime.Now.Year + ""_"" + DateTime.Now.Month + ""_"" + DateTime.Now.Day + ""_"" + DateTime.Now.Hour + ""_"" + DateTime.Now.Minute + ""_"" + DateTime.Now.Second.ToString(""00"") + DateTime.Now.Millisecond.ToString(""000"") + ""."" + Ext;" & vbNewLine
                 ' The file is saved under ../uppic/, and that same relative URL goes into ImageUrl
                 ' so the delete handler can map it back to the file.
                 str += "                    FileUpload_" + dt.Rows(i)("field") + ".PostedFile.SaveAs(Server.MapPath(""../uppic/"") + FileName);" + vbNewLine
