@@ -254,14 +254,17 @@ Public Class clsJsp
                             controlHTML = "<select name=" & dt.Rows(i)("Field") & " id=" & dt.Rows(i)("Field") & " size=4>"
                             listData = dt.Rows(i)("listValue")
                             listDatas = listData.Trim().Split(vbCr)
-                            For k = 0 To listDatas.GetUpperBound(0) - 1
+                            For k = 0 To listDatas.GetUpperBound(0)
                                 listvalue = listDatas(k).Substring(0, listDatas(k).IndexOf("|"))
                                 listtext = listDatas(k).Substring(listDatas(k).IndexOf("|"), listDatas(k).Length - listDatas(k).IndexOf("|")).Substring(1)
+                                listvalue = listvalue.Replace(vbLf, "").Replace(vbCr, "")
+                                listtext = listtext.Replace(vbLf, "").Replace(vbCr, "")
                                 If modFlag Then
-                                    controlHTML += "<option value='" + listvalue + "' <%if(" + dt.Rows(i)("Field") + ".equals(" + dt.Rows(i)("Field") + "))){ out.print("" selected"");}%>>"
+                                    controlHTML += "<option value='" + listvalue + "' <%if(" + dt.Rows(i)("Field") + ".equals(""" + listvalue + """)){ out.print("" selected"");}%>>"
                                 Else
                                     controlHTML &= "<option value='" + listvalue + "'>"
                                 End If
+                                controlHTML &= listtext & "</option>"
                             Next
                             controlHTML &= "</select>"
                         Else
@@ -680,13 +683,13 @@ Public Class clsJsp
         str = str.Replace("{delcode}", createDel())
 
 
-        Dim seek_code As String = "       tj="""
+        Dim seek_code As String = ""
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("EditType") = "textbox" And dt.Rows(i)("seekby") = True Then
-                seek_code += " and " & dt.Rows(i)("Field") & " like '%""+keyword+""%'"
+                seek_code += " or " & dt.Rows(i)("Field") & " like '%""+keyword+""%'"
             End If
         Next
-        seek_code &= """;"
+        seek_code = "       tj=""" & If(seek_code = "", "", " and (" & seek_code.Substring(4) & ")") & """;"
 
         Dim seek_combox As String = ""
         Dim seek_event As String = ""
@@ -721,7 +724,7 @@ Public Class clsJsp
                 End If
                 seek_combox_code += "        if (" & dt.Rows(i)("Field") & " != null&&!" & dt.Rows(i)("Field") & ".equals(""""))" & vbCrLf
                 seek_combox_code &= "        {" & vbCrLf
-                seek_combox_code += "            tj += "" and " & dt.Rows(i)("Field") & " like '"" + " & dt.Rows(i)("Field") & "+""'"";" & vbCrLf
+                seek_combox_code += "            tj += "" and " & dt.Rows(i)("Field") & " like '"" + " & dt.Rows(i)("Field") & ".replace(""'"", ""''"")+""'"";" & vbCrLf
                 seek_combox_code &= "        }" & vbCrLf
             End If
         Next
@@ -838,13 +841,13 @@ Public Class clsJsp
         str = str.Replace("{delcode}", createDel())
 
 
-        Dim seek_code As String = "       tj="""
+        Dim seek_code As String = ""
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("EditType") = "textbox" And dt.Rows(i)("seekby") = True Then
-                seek_code += " and " & dt.Rows(i)("Field") & " like '%""+keyword+""%'"
+                seek_code += " or " & dt.Rows(i)("Field") & " like '%""+keyword+""%'"
             End If
         Next
-        seek_code &= """;"
+        seek_code = "       tj=""" & If(seek_code = "", "", " and (" & seek_code.Substring(4) & ")") & """;"
 
         Dim seek_combox As String = ""
         Dim seek_event As String = ""
@@ -879,7 +882,7 @@ Public Class clsJsp
                 End If
                 seek_combox_code += "        if (" & dt.Rows(i)("Field") & " != null&&!" & dt.Rows(i)("Field") & ".equals(""""))" & vbCrLf
                 seek_combox_code &= "        {" & vbCrLf
-                seek_combox_code += "            tj += "" and " & dt.Rows(i)("Field") & " like '"" + " & dt.Rows(i)("Field") & "+""'"";" & vbCrLf
+                seek_combox_code += "            tj += "" and " & dt.Rows(i)("Field") & " like '"" + " & dt.Rows(i)("Field") & ".replace(""'"", ""''"")+""'"";" & vbCrLf
                 seek_combox_code &= "        }" & vbCrLf
             End If
         Next
@@ -917,10 +920,15 @@ Public Class clsJsp
         End If
 
         If flag = "mod" Then
+            Dim temp() As String = all.FindKey(dt)
             For i = 0 To dt.Rows.Count - 1
                 If dt.Rows(i)("editCheckExist") = True Then
                     current = current & "            //检查是否重复" & vbCrLf
-                    current += "            sql = ""select * from SCOTT." + dt.TableName + " where ID<> "" + ID + "" and " & dt.Rows(i)("field") & "='"" + f_" & dt.Rows(i)("field") & "+""'"";" & vbCrLf
+                    If temp(1) = "1" Then
+                        current += "            sql = ""select * from SCOTT." + dt.TableName + " where " + temp(0) + "<>'"" + " + temp(0) + ".replace(""'"", ""''"") + ""' and " & dt.Rows(i)("field") & "='"" + f_" & dt.Rows(i)("field") & "+""'"";" & vbCrLf
+                    Else
+                        current += "            sql = ""select * from SCOTT." + dt.TableName + " where " + temp(0) + "<>'"" + " + temp(0) + ".replace(""'"", ""''"") + ""' and " & dt.Rows(i)("field") & "='"" + f_" & dt.Rows(i)("field") & "+""'"";" & vbCrLf
+                    End If
                     current = current & "            rs = cls_db.OpenSql(sql);" & vbCrLf
                     current = current & "" & vbCrLf
                     current = current + "            if (rs.next()){" & vbCrLf
@@ -969,7 +977,7 @@ Public Class clsJsp
             If dt.Rows(i)("add") = True Then
                 insertStr += dt.Rows(i)("Field") + ","
                 If dt.Rows(i)("Type").ToString().ToLower() Like "*date*" Then
-                    valueStr += "TO_DATE('""+f_" + dt.Rows(i)("Field") + "+""','YYYY-MM-DD'),"
+                    valueStr += "TO_DATE('""+f_" + dt.Rows(i)("Field") + ".replace(""'"", ""''"")+""','YYYY-MM-DD'),"
                 ElseIf dt.Rows(i)("Type").ToString().ToLower() Like "*char*" Or dt.Rows(i)("Type").ToString().ToLower() Like "*text*" Or dt.Rows(i)("Type").ToString().ToLower() Like "*clob*" Then
                     If dt.Rows(i)("Type").ToString().ToUpper() = "CLOB" Then
                         valueStr = valueStr & "?,"
@@ -977,13 +985,13 @@ Public Class clsJsp
                         valueStr += "'""+cls_db.toChinese(f_" + dt.Rows(i)("Field") + ")+""',"
                     End If
                 Else
-                    valueStr += """+f_" + dt.Rows(i)("Field") + "+"","
+                    valueStr += "'""+f_" + dt.Rows(i)("Field") + ".replace(""'"", ""''"")+""',"
                 End If
 
             End If
         Next
-        insertStr = insertStr.Substring(0, insertStr.Length - 1)
-        valueStr = valueStr.Substring(0, valueStr.Length - 1)
+        insertStr = insertStr.TrimEnd(","c)
+        valueStr = valueStr.TrimEnd(","c)
         insertSql = "sql=""" + "insert into SCOTT." + dt.TableName + "(" + insertStr + ") values (" + valueStr + ")"";" & vbCrLf
         str = str + insertSql
         Return str
@@ -1002,7 +1010,7 @@ Public Class clsJsp
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("edit") = True Then
                 If dt.Rows(i)("Type").ToString().ToLower() Like "*date*" Then
-                    updateStr += dt.Rows(i)("Field") + "=TO_DATE('""+f_" + dt.Rows(i)("Field") + "+""','YYYY-MM-DD'),"
+                    updateStr += dt.Rows(i)("Field") + "=TO_DATE('""+f_" + dt.Rows(i)("Field") + ".replace(""'"", ""''"")+""','YYYY-MM-DD'),"
                 ElseIf dt.Rows(i)("Type").ToString().ToLower() Like "*char*" Or dt.Rows(i)("Type").ToString().ToLower() Like "*text*" Or dt.Rows(i)("Type").ToString().ToLower() Like "*clob*" Or dt.Rows(i)("Type").ToString().ToLower() Like "*date*" Then
                     If dt.Rows(i)("Type").ToString().ToUpper() = "CLOB" Then
                         updateStr += dt.Rows(i)("Field") + "=?,"
@@ -1010,7 +1018,7 @@ Public Class clsJsp
                         updateStr += dt.Rows(i)("Field") + "='""+cls_db.toChinese(f_" + dt.Rows(i)("Field") + ")+""',"
                     End If
                 Else
-                    updateStr += dt.Rows(i)("Field") + "=""+f_" + dt.Rows(i)("Field") + "+"","
+                    updateStr += dt.Rows(i)("Field") + "='""+f_" + dt.Rows(i)("Field") + ".replace(""'"", ""''"")+""',"
                 End If
             End If
         Next
@@ -1019,9 +1027,9 @@ Public Class clsJsp
         temp = all.FindKey(dt)
         updateStr = updateStr.Substring(0, updateStr.Length - 1)
         If temp(1) = "1" Then
-            str = str + updateStr + " where " + temp(0) + "='""+" + temp(0) + "+""'"";" + vbCrLf
+            str = str + updateStr + " where " + temp(0) + "='""+" + temp(0) + ".replace(""'"", ""''"")+""'"";" + vbCrLf
         Else
-            str = str + updateStr + " where " + temp(0) + "=""+" + temp(0) + ";" + vbCrLf
+            str = str + updateStr + " where " + temp(0) + "='""+" + temp(0) + ".replace(""'"", ""''"")+""'"";" + vbCrLf
         End If
 
 
@@ -1079,9 +1087,9 @@ Public Class clsJsp
         str = str & "if(action.equals(""edit"")){" & vbCrLf
 
         If temp(1) = "1" Then
-            str = str & "   sql=""select * from SCOTT." + dt.TableName + " where " + temp(0) + "='""+" + temp(0) + "+""'"";" & vbCrLf
+            str = str & "   sql=""select * from SCOTT." + dt.TableName + " where " + temp(0) + "='""+" + temp(0) + ".replace(""'"", ""''"")+""'"";" & vbCrLf
         Else
-            str = str & "   sql=""select * from SCOTT." + dt.TableName + " where " + temp(0) + "=""+" + temp(0) + ";" & vbCrLf
+            str = str & "   sql=""select * from SCOTT." + dt.TableName + " where " + temp(0) + "='""+" + temp(0) + ".replace(""'"", ""''"")+""'"";" & vbCrLf
         End If
 
         str = str & "   rs=db.executeQuery(sql);" & vbCrLf
