@@ -25,7 +25,7 @@ Public Class clsMssql
             Dim sqlCon As SqlConnection
             Dim sqladp As SqlDataAdapter
 
-            sqlCon = New SqlConnection("Data Source=" & ip & ";database=" & database & ";user id=" & username & ";pwd=" & password)
+            sqlCon = New SqlConnection("Data Source=" & ip & If(String.IsNullOrEmpty(port) OrElse port = "1433", "", "," & port) & ";database=" & database & ";user id=" & username & ";pwd=" & password)
 
             sqladp = New SqlDataAdapter(sql, sqlCon)
 
@@ -44,6 +44,7 @@ Public Class clsMssql
 
         Dim sql As String = "select name from sysobjects where type='U'and status>1"
         Dim sourceTable As DataTable = Query(ds_tmp, sql, database, "Tables")
+        If sourceTable Is Nothing Then Exit Sub
 
         For i As Integer = 0 To sourceTable.Rows.Count - 1
             ' Returns one row per column. Key is 'PRI' for primary-key columns and Null is '1'
@@ -68,6 +69,7 @@ Public Class clsMssql
         ' lists stay as they were.
         sql = "select name from sysobjects where type='V'and status>1"
         sourceTable = Query(ds_tmp, sql, database, "Tables")
+        If sourceTable Is Nothing Then Exit Sub
 
         For i As Integer = 0 To sourceTable.Rows.Count - 1
             sql = "SELECT a.name N'Field',(case when (SELECT count(*) FROM sysobjects " & _
@@ -92,6 +94,7 @@ Public Class clsMssql
         getAllTablesFields(ds_tmp)
 
         InitSet(ds_tmp, "mssql", ip, port, username, password, database, mulLanguage, codetype)
+        If ds_tmp.Tables("Tables") Is Nothing Then Exit Sub
 
         ' The MySQL listing names this column after the database, so renaming keeps one name for
         ' every engine.

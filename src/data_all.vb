@@ -49,7 +49,7 @@ Public Module data_all
             If _data_type = "mysql" Then
                 Dim conn As New MySql.Data.MySqlClient.MySqlConnection( _
       "Persist Security Info=False;database=" + _data_base + ";server=" + _data_ip _
-       + ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true")
+       + ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true" + If(String.IsNullOrEmpty(_data_port), "", ";port=" + _data_port))
 
                 Dim dpMyPe As New MySql.Data.MySqlClient.MySqlDataAdapter(sql, conn)
                 ' Fill skips start records and keeps up to size. For example, start 20 and size 10
@@ -63,7 +63,7 @@ Public Module data_all
             End If
             If _data_type = "mssql" Then
                 Dim conn As New SqlClient.SqlConnection( _
-         "Data Source=" + _data_ip + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+         "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
                 Dim dp_mssql As New SqlClient.SqlDataAdapter(sql, conn)
                 dp_mssql.Fill(ds_data, start, size, table)
                 conn.Close()
@@ -71,7 +71,7 @@ Public Module data_all
             End If
             If _data_type = "sql2005" Then
                 Dim conn As New SqlClient.SqlConnection( _
-         "Data Source=" + _data_ip + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+         "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
                 Dim dp_mssql As New SqlClient.SqlDataAdapter(sql, conn)
                 dp_mssql.Fill(ds_data, start, size, table)
                 conn.Close()
@@ -112,7 +112,7 @@ Public Module data_all
             If _data_type = "mysql" Then
                 Dim conn As New MySql.Data.MySqlClient.MySqlConnection( _
        "Persist Security Info=False;database=" + _data_base + ";server=" + _data_ip + _
-       ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true;CHARSET=utf8")
+       ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true;CHARSET=utf8" + If(String.IsNullOrEmpty(_data_port), "", ";port=" + _data_port))
                 ' The connection is opened here so that SET NAMES runs in the same session as the
                 ' query that follows.
                 conn.Open()
@@ -128,7 +128,7 @@ Public Module data_all
             End If
             If _data_type = "mssql" Then
                 Dim conn As New SqlClient.SqlConnection( _
-      "Data Source=" + _data_ip + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+      "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
                 Dim dp_mssql As New SqlClient.SqlDataAdapter(sql, conn)
                 dp_mssql.Fill(dt)
                 conn.Close()
@@ -136,7 +136,7 @@ Public Module data_all
             End If
             If _data_type = "sql2005" Then
                 Dim conn As New SqlClient.SqlConnection( _
-     "Data Source=" + _data_ip + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+     "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
                 Dim dp_mssql As New SqlClient.SqlDataAdapter(sql, conn)
                 dp_mssql.Fill(dt)
                 conn.Close()
@@ -191,7 +191,7 @@ Public Module data_all
         If _data_type = "mysql" Then
             Dim conn As New MySql.Data.MySqlClient.MySqlConnection( _
   "Persist Security Info=False;database=" + _data_base + ";server=" + _data_ip _
-   + ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true")
+   + ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true" + If(String.IsNullOrEmpty(_data_port), "", ";port=" + _data_port))
             Dim dpMyPe As New MySql.Data.MySqlClient.MySqlCommand(sql, conn)
             Try
                 If conn.State = ConnectionState.Open Then
@@ -208,7 +208,7 @@ Public Module data_all
         End If
         If _data_type = "mssql" Then
             Dim conn As New SqlClient.SqlConnection( _
-  "Data Source=" + _data_ip + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+  "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
             Dim dp_mssql As New SqlClient.SqlCommand(sql, conn)
             Try
                 If conn.State = ConnectionState.Open Then
@@ -225,7 +225,7 @@ Public Module data_all
         End If
         If _data_type = "sql2005" Then
             Dim conn As New SqlClient.SqlConnection( _
-  "Data Source=" + _data_ip + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+  "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
             Dim dp_mssql As New SqlClient.SqlCommand(sql, conn)
             Try
                 If conn.State = ConnectionState.Open Then
