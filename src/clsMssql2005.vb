@@ -28,7 +28,7 @@ Public Class clsMssql2005
             Dim sqlCon As SqlConnection
             Dim sqladp As SqlDataAdapter
 
-            sqlCon = New SqlConnection("Data Source=" & ip & ";database=" & database & ";user id=" & username & ";pwd=" & password)
+            sqlCon = New SqlConnection("Data Source=" & ip & If(String.IsNullOrEmpty(port) OrElse port = "1433", "", "," & port) & ";database=" & database & ";user id=" & username & ";pwd=" & password)
 
             sqladp = New SqlDataAdapter(sql, sqlCon)
 
@@ -50,7 +50,7 @@ Public Class clsMssql2005
     ''' </summary>
     Public Function ExecuteSql(ByVal sql As String) As Boolean
         Dim cmd As SqlCommand
-        SqlCon = New SqlConnection("Data Source=" & ip & ";Database=" & database & ";User Id=" & username & ";Pwd=" & password)
+        SqlCon = New SqlConnection("Data Source=" & ip & If(String.IsNullOrEmpty(port) OrElse port = "1433", "", "," & port) & ";Database=" & database & ";User Id=" & username & ";Pwd=" & password)
         cmd = New SqlCommand(sql, SqlCon)
         Try
             If SqlCon.State = ConnectionState.Open Then SqlCon.Close()
@@ -59,6 +59,7 @@ Public Class clsMssql2005
             SqlCon.Close()
             Return True
         Catch ex As Exception
+            SqlCon.Close()
             Call power.WriteErr(ex, sql)
             Return False
         End Try
@@ -110,6 +111,7 @@ Public Class clsMssql2005
             ' Unlike the 2000 query there is no status filter, so every user table is listed.
             sql = "select name from sysobjects where type='U'"
             Dim sourceTable As DataTable = Query(ds_tmp, sql, database, "Tables")
+            If sourceTable Is Nothing Then Exit Sub
 
             For i As Integer = 0 To sourceTable.Rows.Count - 1
                 sql = ""
@@ -231,6 +233,7 @@ Public Class clsMssql2005
         getAllTablesFields(ds_tmp)
 
         InitSet(ds_tmp, "mssql", ip, port, username, password, database, mulLanguage, codetype)
+        If ds_tmp.Tables("Tables") Is Nothing Then Exit Sub
 
         ds_tmp.Tables("Tables").Columns(0).ColumnName = "name"
         column.ColumnName = "mulLanguage"
