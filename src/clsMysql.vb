@@ -25,7 +25,7 @@ Public Class clsMysql
             Dim sqlCon As MySqlConnection
             Dim sqladp As MySqlDataAdapter
 
-            sqlCon = New MySqlConnection("Persist Security Info=False;database=" & database & ";server=" & ip & ";user id=" & username & ";Password=" & password)
+            sqlCon = New MySqlConnection("Persist Security Info=False;database=" & database & ";server=" & ip & ";user id=" & username & ";Password=" & password & If(String.IsNullOrEmpty(port), "", ";port=" & port))
 
             sqladp = New MySqlDataAdapter(sql, sqlCon)
 
@@ -52,7 +52,7 @@ Public Class clsMysql
             Dim sqlCon As MySqlConnection
             Dim sqladp As MySqlDataAdapter
 
-            sqlCon = New MySqlConnection("Persist Security Info=False;database=" & database & ";server=" & ip & ";user id=" & username & ";Password=" & password)
+            sqlCon = New MySqlConnection("Persist Security Info=False;database=" & database & ";server=" & ip & ";user id=" & username & ";Password=" & password & If(String.IsNullOrEmpty(port), "", ";port=" & port))
 
             sqladp = New MySqlDataAdapter(sql, sqlCon)
 
@@ -92,6 +92,7 @@ Public Class clsMysql
         Dim dt_return As New DataTable
         Dim dt As DataTable = Query(sql)
         Dim column As New DataColumn
+        If dt Is Nothing Then dt = New DataTable
         column.ColumnName = "Field"
         column.DataType = System.Type.GetType("System.String")
         column.DefaultValue = ""
