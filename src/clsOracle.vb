@@ -54,6 +54,9 @@ Public Class clsOracle
         ds_tmp.Reset()
         Dim sql As String = "select TABLE_NAME from all_tables where TABLESPACE_NAME='USERS'"
         Dim mytable As DataTable = Me.Query(ds_tmp, sql, database, "Tables")
+        If mytable Is Nothing Then
+            Exit Sub
+        End If
         Dim mytable2 As DataTable
         Dim i As Integer
         Dim j As Integer
@@ -93,6 +96,7 @@ Public Class clsOracle
         Dim dc As New DataColumn
         getAllTablesFields(ds_tmp)
         all.InitSet(ds_tmp, "oracle", ip, port, username, password, database, mulLanguage, codetype)
+        If ds_tmp.Tables("Tables") Is Nothing Then Exit Sub
 
         ' The rename must follow getAllTablesFields, which still reads the column as TABLE_NAME.
         ds_tmp.Tables("Tables").Columns(0).ColumnName = "name"
