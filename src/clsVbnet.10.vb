@@ -54,7 +54,7 @@ Partial Public Class clsVbnet
             ' be appended in between.
             s_modvalue += "       '初始化控件的值" + vbCrLf
             s_modvalue += "       If flag = ""mod"" Then" + vbCrLf
-            s_modvalue += "          sql = ""select * from " + dt.TableName + vbCrLf
+            s_modvalue += "          sql = ""select * from " + dt.TableName + " where id="" & id" + vbCrLf
             s_modvalue += "             dt = Power.GetDataTable(sql)" + vbCrLf
             s_modvalue += "             If dt.Rows.Count > 0 Then" + vbCrLf
 
@@ -332,7 +332,7 @@ Partial Public Class clsVbnet
                                 s_movequeue += "                Me.Uc_upfile_" + dt.Rows(i)("Field") + ".AutoSize = True" + vbCrLf
                                 s_movequeue += "                Me.Uc_upfile_" + dt.Rows(i)("Field") + ".data = New Byte() {CType(0, Byte)}" + vbCrLf
                                 s_movequeue += "                Me.Uc_upfile_" & dt.Rows(i)("Field") & ".Location = New System.Drawing.Point(" & edit & "," & (col - 4).ToString & ")" & vbCrLf
-                                s_movequeue += "                Me.Uc_upfile_" + dt.Rows(i)("Field") + ".Name = ""Uc_upfile1""" + vbCrLf
+                                s_movequeue += "                Me.Uc_upfile_" + dt.Rows(i)("Field") + ".Name = ""Uc_upfile_" + dt.Rows(i)("Field") + """" + vbCrLf
                                 s_movequeue += "                Me.Uc_upfile_" + dt.Rows(i)("Field") + ".Size = New System.Drawing.Size(220, 60)" + vbCrLf
                                 s_movequeue += "                Me.Uc_upfile_" + dt.Rows(i)("Field") + ".TabIndex = " + index.ToString + vbCrLf
                                 s_add += "        Me.Controls.Add(Me.Uc_upfile_" + dt.Rows(i)("Field") + ")" + vbCrLf
@@ -404,18 +404,18 @@ Partial Public Class clsVbnet
                     ' width, and uses up an extra index.
                     If dt.Rows(i)("tip") <> "" Then
                         index = index + 1
-                        s_components += "    Friend WithEvents lbl_" + dt.Rows(i)("field") + " As System.Windows.Forms.Label" + vbCrLf
-                        s_new += "        Me.lbl_" + dt.Rows(i)("field") + " = New System.Windows.Forms.Label" + vbCrLf
+                        s_components += "    Friend WithEvents lblTip_" + dt.Rows(i)("field") + " As System.Windows.Forms.Label" + vbCrLf
+                        s_new += "        Me.lblTip_" + dt.Rows(i)("field") + " = New System.Windows.Forms.Label" + vbCrLf
                         s_movequeue += "        'Label" + index.ToString + vbCrLf
                         s_movequeue += "        '" + vbCrLf
-                        s_movequeue += "        Me.lbl_" + dt.Rows(i)("field") + ".AutoSize = True" + vbCrLf
-                        s_movequeue += "        Me.lbl_" & dt.Rows(i)("field") & ".Location = New System.Drawing.Point(" & width & ", " & col & ")" & vbCrLf
-                        s_movequeue += "        Me.lbl_" + dt.Rows(i)("field") + ".Name = ""lbl_" + dt.Rows(i)("field") + """" + vbCrLf
-                        s_movequeue += "        Me.lbl_" + dt.Rows(i)("field") + ".Size = New System.Drawing.Size(42, 17)" + vbCrLf
-                        s_movequeue += "        Me.lbl_" + dt.Rows(i)("field") + ".TabIndex = 2" + vbCrLf
-                        s_movequeue += "        Me.lbl_" + dt.Rows(i)("field") + ".Text = """ + dt.Rows(i)("tip") + """" + vbCrLf
+                        s_movequeue += "        Me.lblTip_" + dt.Rows(i)("field") + ".AutoSize = True" + vbCrLf
+                        s_movequeue += "        Me.lblTip_" & dt.Rows(i)("field") & ".Location = New System.Drawing.Point(" & width & ", " & col & ")" & vbCrLf
+                        s_movequeue += "        Me.lblTip_" + dt.Rows(i)("field") + ".Name = ""lblTip_" + dt.Rows(i)("field") + """" + vbCrLf
+                        s_movequeue += "        Me.lblTip_" + dt.Rows(i)("field") + ".Size = New System.Drawing.Size(42, 17)" + vbCrLf
+                        s_movequeue += "        Me.lblTip_" + dt.Rows(i)("field") + ".TabIndex = 2" + vbCrLf
+                        s_movequeue += "        Me.lblTip_" + dt.Rows(i)("field") + ".Text = """ + dt.Rows(i)("tip") + """" + vbCrLf
                         s_movequeue += "        '" + vbCrLf
-                        s_add += "        Me.Controls.Add(Me.lbl_" + dt.Rows(i)("field") + ")" + vbCrLf
+                        s_add += "        Me.Controls.Add(Me.lblTip_" + dt.Rows(i)("field") + ")" + vbCrLf
                     End If
 
                     index = index + 1
@@ -513,7 +513,7 @@ Partial Public Class clsVbnet
 
             End If
 
-            result = s_designer + "\n\n" + s_vb
+            result = s_designer + vbCrLf + vbCrLf + s_vb
         Catch ex As Exception
             ' Any exception shows only its stack trace and yields an empty result. Files written
             ' before the failure stay on disk.
