@@ -18,14 +18,14 @@ Partial Public Class clsVbnet
                             If dt.Rows(i)("addValue") <> "" Then '设置了添加赋值则用add赋值                     
                                 insert_s += "'" + dt.Rows(i)("addValue") + "',"
                             Else
-                                insert_s += "'"" & f_" + dt.Rows(i)("Field") + " & ""',"
+                                insert_s += "'"" & Replace(f_" + dt.Rows(i)("Field") + ", ""'"", ""''"") & ""',"
                             End If
                         Case "datetime"
                             '单引号
                             If dt.Rows(i)("addValue") <> "" Then '设置了添加赋值则用add赋值                     
                                 insert_s += dt.Rows(i)("addValue") + ","
                             Else
-                                insert_s += "'"" & f_" + dt.Rows(i)("Field") + " & ""',"
+                                insert_s += "'"" & Replace(f_" + dt.Rows(i)("Field") + ", ""'"", ""''"") & ""',"
                             End If
                         Case "int", "bigint", "tinyint", "smallint", "real", "numeric", "float", "decimal", "bit", "money"
                             '不用单引号
@@ -38,15 +38,15 @@ Partial Public Class clsVbnet
                             If dt.Rows(i)("addValue") <> "" Then '设置了添加赋值则用add赋值                     
                                 insert_s += "'" + dt.Rows(i)("addValue") + "',"
                             Else
-                                insert_s += "'"" & f_" + dt.Rows(i)("Field") + " & ""',"
+                                insert_s += "'"" & Replace(f_" + dt.Rows(i)("Field") + ", ""'"", ""''"") & ""',"
                             End If
                     End Select
 
                 End If
             End If
         Next
-        insert_p = insert_p.Substring(0, insert_p.Length - 1)
-        insert_s = insert_s.Substring(0, insert_s.Length - 1)
+        If insert_p.Length > 0 Then insert_p = insert_p.Substring(0, insert_p.Length - 1)
+        If insert_s.Length > 0 Then insert_s = insert_s.Substring(0, insert_s.Length - 1)
 
         s = s + "sql=""insert into " + dt.TableName + " (" + insert_p + ") values (" + insert_s + ")""" + vbNewLine
         s = s + "'--下面是insert语句end--" & vbNewLine & vbNewLine
@@ -66,7 +66,12 @@ Partial Public Class clsVbnet
             If dt.Rows(i)("add") = True Then
                 insert_p += dt.Rows(i)("Field") + ","
                 If dt.Rows(i)("addValue") <> "" Then '设置了添加赋值则用add赋值                     
-                    insert_s += "'" + dt.Rows(i)("addValue") + "',"
+                    Select Case dt.Rows(i)("Type").ToString.ToLower
+                        Case "datetime", "int", "bigint", "tinyint", "smallint", "real", "numeric", "float", "decimal", "bit", "money"
+                            insert_s += dt.Rows(i)("addValue") + ","
+                        Case Else
+                            insert_s += "'" + dt.Rows(i)("addValue") + "',"
+                    End Select
                 Else
                     insert_s += "@" + dt.Rows(i)("Field") + ","
                 End If
@@ -96,13 +101,16 @@ Partial Public Class clsVbnet
                     Case "image"
                         field_param += "                prm = New SqlClient.SqlParameter(""@" & dt.Rows(i)("field") & """, SqlDbType.VarBinary, Uc_upfile_" & dt.Rows(i)("Field") & ".data.Length, ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, Uc_upfile_" & dt.Rows(i)("Field") & ".data)" & vbNewLine
                         field_param = field_param + "                cmd.Parameters.Add(prm)" + vbNewLine + vbNewLine
+                    Case Else
+                        field_param += "                prm = New SqlClient.SqlParameter(""@" & dt.Rows(i)("field") & """, f_" & dt.Rows(i)("field") & ")" & vbNewLine
+                        field_param = field_param + "                cmd.Parameters.Add(prm)" + vbNewLine + vbNewLine
                 End Select
             End If
 
         Next
 
-        insert_p = insert_p.Substring(0, insert_p.Length - 1)
-        insert_s = insert_s.Substring(0, insert_s.Length - 1)
+        If insert_p.Length > 0 Then insert_p = insert_p.Substring(0, insert_p.Length - 1)
+        If insert_s.Length > 0 Then insert_s = insert_s.Substring(0, insert_s.Length - 1)
 
         sql = sql + "insert into " + dt.TableName + " (" + insert_p + ") values (" + insert_s + ")"
 
@@ -147,6 +155,9 @@ Partial Public Class clsVbnet
                         field_param = field_param + "                cmd.Parameters.Add(prm)" + vbNewLine + vbNewLine
                     Case "image"
                         field_param += "                prm = New SqlClient.SqlParameter(""@" & dt.Rows(i)("field") & """, SqlDbType.VarBinary, Uc_upfile_" & dt.Rows(i)("Field") & ".data.Length, ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, Uc_upfile_" & dt.Rows(i)("Field") & ".data)" & vbNewLine
+                        field_param = field_param + "                cmd.Parameters.Add(prm)" + vbNewLine + vbNewLine
+                    Case Else
+                        field_param += "                prm = New SqlClient.SqlParameter(""@" & dt.Rows(i)("field") & """, f_" & dt.Rows(i)("field") & ")" & vbNewLine
                         field_param = field_param + "                cmd.Parameters.Add(prm)" + vbNewLine + vbNewLine
                 End Select
             End If
