@@ -18,14 +18,14 @@ Partial Public Class clsVbnet
                     Select Case [type]
                         Case "text", "varchar", "nvarchar", "char", "char", "datetime"
                             ''是文本数据的要加'号
-                            sql = sql & dt.Rows(i)("Field") & "='"" & f_" & dt.Rows(i)("Field") & " & ""',"
+                            sql = sql & dt.Rows(i)("Field") & "='"" & Replace(f_" & dt.Rows(i)("Field") & ", ""'"", ""''"") & ""',"
 
                         Case "int", "bigint", "tinyint", "smallint", "real", "numeric", "float", "decimal", "bit", "money"
                             sql = sql & dt.Rows(i)("Field") & "="" & f_" & dt.Rows(i)("Field") & " & "","
                         ' Types not listed above are quoted like text.
                         Case Else
                             ''是文本数据的要加'号
-                            sql = sql & dt.Rows(i)("Field") & "='"" & f_" & dt.Rows(i)("Field") & " & ""',"
+                            sql = sql & dt.Rows(i)("Field") & "='"" & Replace(f_" & dt.Rows(i)("Field") & ", ""'"", ""''"") & ""',"
                     End Select
 
                 End If
@@ -164,7 +164,7 @@ Partial Public Class clsVbnet
                             Dim comboxTableTitleField As String = ""
                             comboxTable = Trim(dt.Rows(i)("comboxTable"))
                             str = str & "   For i = 0 To " & dt.Rows(i)("Field") & ".Items.Count - 1" & vbCrLf
-                            str = str & "     If " & dt.Rows(i)("Field") & ".Items(i)(""" & comboxTableTitleField & """) =dt.Rows(0)(""" & dt.Rows(i)("Field") & """) Then" & vbCrLf
+                            str = str & "     If " & dt.Rows(i)("Field") & ".Items(i)(""" & Trim(dt.Rows(i)("comboxTableRelationField")) & """) =dt.Rows(0)(""" & dt.Rows(i)("Field") & """) Then" & vbCrLf
                             str = str & "     " & dt.Rows(i)("Field") & ".SelectedIndex = i" & vbCrLf
                             str = str & "     Exit For" & vbCrLf
                             str = str & "     End If" & vbCrLf
@@ -292,9 +292,8 @@ Partial Public Class clsVbnet
                 IO.File.Copy(Application.StartupPath + "\vb.net\seek_form.resx", path + "\seek_" + dt.TableName + "s.resx", True)
             End If
 
-            ' In VB "\n" is not an escape sequence, so the two templates are joined by the literal
-            ' characters \n\n, not by blank lines.
-            createAdvaceSeek = advaceSeekTemplate + "\n\n" + firstLineTemplate
+            ' The two templates are joined by a blank line.
+            createAdvaceSeek = advaceSeekTemplate + vbCrLf + vbCrLf + firstLineTemplate
         Catch ex As Exception
             ' Any error, such as a missing template file, shows the stack trace and returns an
             ' empty string.
