@@ -39,7 +39,7 @@ Partial Public Class clsVbnet
 
         Dim i As Integer
 
-        cs_define_field = "//生成定义全局变量" + vbNewLine
+        cs_define_field = "'生成定义全局变量" + vbNewLine
         For i = 0 To dt.Rows.Count - 1
             ' A DBNull in "view" fails this comparison, so every row needs a value that converts
             ' to Boolean.
@@ -75,9 +75,9 @@ Partial Public Class clsVbnet
         If template_type = False Then
             cur_file_path = template_view
             Dim sr1 As New System.IO.StreamReader(cur_file_path, System.Text.Encoding.Default)
-            Dim sr2 As New System.IO.StreamReader(cur_file_path + ".cs", System.Text.Encoding.Default)
             view_aspx_all1 = sr1.ReadToEnd
             sr1.Close()
+            Dim sr2 As New System.IO.StreamReader(cur_file_path + ".cs", System.Text.Encoding.Default)
             view_aspx_all1 = view_aspx_all1.Replace("{table_list}", view_aspx_all)
             view_aspx_all1 = view_aspx_all1.Replace("{table_code}", view_cs_all)
 
