@@ -191,7 +191,7 @@ Partial Public Class clsVbnet
                             s_new += "        Me." + dt.Rows(i)("Field") + " = New System.Windows.Forms.ComboBox" + vbCrLf
                             s_movequeue += "        '" + dt.Rows(i)("Field") + vbCrLf
                             s_movequeue += "        '" + vbCrLf
-                            If Trim(dt.Rows(i)("comboxValue")) <> "" Then
+                            If dt.Rows(i)("comboxValue").ToString().Trim() <> "" Then
                                 Dim comboxValues As String = ""
                                 Dim v_temp As String = Trim(dt.Rows(i)("comboxValue"))
                                 ' This is the same carriage-return-only split as the checkbox
@@ -206,10 +206,8 @@ Partial Public Class clsVbnet
                                         comboxValues += """" + arr(arr_i) + ""","
                                     End If
                                 Next
-                                ' Drops the trailing comma after the last quoted item. When every
-                                ' line is blank the list is empty, Substring gets length -1 and
-                                ' throws, and the Catch ends the whole generation with an empty
-                                ' result.
+                                ' Drops the trailing comma after the last quoted item. The test
+                                ' above ensures at least one line is not blank.
                                 comboxValues = comboxValues.Substring(0, comboxValues.Length - 1)
                                 s_movequeue += "        Me." + dt.Rows(i)("Field") + ".Items.AddRange(New Object() {" + comboxValues + "})" + vbCrLf
                             End If

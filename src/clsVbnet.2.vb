@@ -158,7 +158,7 @@ Partial Public Class clsVbnet
                         sd = sd & "        Me." & dt.Rows(i)("Field") & " = New System.Windows.Forms.ComboBox" & vbCrLf
                         settings = settings & "        '" & dt.Rows(i)("Field") & vbCrLf
                         settings = settings & "        '" & vbCrLf
-                        If Trim(dt.Rows(i)("comboxValue")) <> "" Then
+                        If dt.Rows(i)("comboxValue").ToString().Trim() <> "" Then
                             Dim j2 As Integer
                             Dim comboxValue As String
                             Dim s1() As String
@@ -351,18 +351,18 @@ Partial Public Class clsVbnet
                 If dt.Rows(i)("tip") <> "" Then
                     ' A tip takes a tab index of its own, so the next field's number skips one.
                     tempEnd = tempEnd + 1
-                    pub = pub & "    Friend WithEvents lbl_" & dt.Rows(i)("field") & " As System.Windows.Forms.Label" & vbCrLf
-                    sd = sd & "        Me.lbl_" & dt.Rows(i)("field") & " = New System.Windows.Forms.Label" & vbCrLf
+                    pub = pub & "    Friend WithEvents lblTip_" & dt.Rows(i)("field") & " As System.Windows.Forms.Label" & vbCrLf
+                    sd = sd & "        Me.lblTip_" & dt.Rows(i)("field") & " = New System.Windows.Forms.Label" & vbCrLf
                     settings = settings & "        'Label" & tempEnd & vbCrLf
                     settings = settings & "        '" & vbCrLf
-                    settings = settings & "        Me.lbl_" & dt.Rows(i)("field") & ".AutoSize = True" & vbCrLf
-                    settings = settings & "        Me.lbl_" & dt.Rows(i)("field") & ".Location = New System.Drawing.Point(" & temp_tip & ", " & width & ")" & vbCrLf
-                    settings = settings & "        Me.lbl_" & dt.Rows(i)("field") & ".Name = ""lbl_" & dt.Rows(i)("field") & """" & vbCrLf
-                    settings = settings & "        Me.lbl_" & dt.Rows(i)("field") & ".Size = New System.Drawing.Size(42, 17)" & vbCrLf
-                    settings = settings & "        Me.lbl_" & dt.Rows(i)("field") & ".TabIndex = 2" & vbCrLf
-                    settings = settings & "        Me.lbl_" & dt.Rows(i)("field") & ".Text = """ & dt.Rows(i)("tip") & """" & vbCrLf
+                    settings = settings & "        Me.lblTip_" & dt.Rows(i)("field") & ".AutoSize = True" & vbCrLf
+                    settings = settings & "        Me.lblTip_" & dt.Rows(i)("field") & ".Location = New System.Drawing.Point(" & temp_tip & ", " & width & ")" & vbCrLf
+                    settings = settings & "        Me.lblTip_" & dt.Rows(i)("field") & ".Name = ""lblTip_" & dt.Rows(i)("field") & """" & vbCrLf
+                    settings = settings & "        Me.lblTip_" & dt.Rows(i)("field") & ".Size = New System.Drawing.Size(42, 17)" & vbCrLf
+                    settings = settings & "        Me.lblTip_" & dt.Rows(i)("field") & ".TabIndex = 2" & vbCrLf
+                    settings = settings & "        Me.lblTip_" & dt.Rows(i)("field") & ".Text = """ & dt.Rows(i)("tip") & """" & vbCrLf
                     settings = settings & "        '" & vbCrLf
-                    sd2 = sd2 & "        Me.Controls.Add(Me.lbl_" & dt.Rows(i)("field") & ")" & vbCrLf
+                    sd2 = sd2 & "        Me.Controls.Add(Me.lblTip_" & dt.Rows(i)("field") & ")" & vbCrLf
                 End If
                 ' Moves to the next 100 px column and advances the tab index once per shown field,
                 ' whatever the control type.

@@ -167,7 +167,7 @@ Partial Public Class clsVbnet
                         ctlProp += "        '" + dt.Rows(i)("Field") & vbCrLf
                         ctlProp += "        '" & vbCrLf
                         '这个可以写绑定代码
-                        If Trim(dt.Rows(i)("comboxValue")) <> "" Then
+                        If dt.Rows(i)("comboxValue").ToString().Trim() <> "" Then
                             Dim comboxValue As String = ""
                             ' As with the checkbox options, this splits on CR only; the loop
                             ' removes the LF left at the start of each item.
