@@ -99,6 +99,7 @@ Partial Public Class clsVbnet
                 End If
             End If
         Next
+        If strResult.EndsWith(" If 1=1 ") Then strResult &= " and 1=0"
         If flag Then
             strResult &= " Then return 2" & vbCrLf
         Else
@@ -185,7 +186,7 @@ Partial Public Class clsVbnet
         strResult &= createRequest() '生成读取表单值的代码
         strResult &= create_Contrl_Check_All(False) '布局控件判断所有空就退出
         strResult &= createCheck() '生成检查的代码
-        If databaseType = "mssql" Then
+        If databaseType.ToLower = "mssql" Or databaseType.ToLower = "sql2005" Then
             strResult &= "If flag = ""add"" Then" & vbCrLf
             strResult &= createCheckExist("add") '添加时检查是否存在相同值 
 
