@@ -46,9 +46,9 @@ Partial Public Class clsVbnet
                 field_add += "Me.dgc_" & dt.Rows(i).Item("Field") & ","
             End If
         Next
-        ' If no row has dataListShow set, field_add is empty and Substring with length -1 throws
-        ' ArgumentOutOfRangeException, so at least one shown column is required.
-        field_add = field_add.Substring(0, field_add.Length - 1)
+        ' If no row has dataListShow set, field_add is empty and is left as it is, so the
+        ' template gets no grid columns.
+        If field_add.Length > 0 Then field_add = field_add.Substring(0, field_add.Length - 1)
 
         ' These strings build up across the combo, text box and date loops. The generated controls
         ' are declared, created and placed in that order: combos, then text boxes, then dates.
