@@ -345,14 +345,14 @@ Partial Public Class clsVbnet
                 ' tabIndex rises once per shown field, so all checkboxes of one group share the
                 ' same value. The tip label's heading comment below uses the raised value.
                 tabIndex += 1
-                ctlDefine += "    Friend WithEvents lbl_" + dt.Rows(i)("field") + " As System.Windows.Forms.Label" & vbCrLf
-                ctlCreate += "        Me.lbl_" + dt.Rows(i)("field") + " = New System.Windows.Forms.Label" & vbCrLf
+                ctlDefine += "    Friend WithEvents tip_" + dt.Rows(i)("field") + " As System.Windows.Forms.Label" & vbCrLf
+                ctlCreate += "        Me.tip_" + dt.Rows(i)("field") + " = New System.Windows.Forms.Label" & vbCrLf
                 ctlProp += "        'Label" & tabIndex & vbCrLf
                 ctlProp += "        '" & vbCrLf
-                ctlProp += "        Me.lbl_" + dt.Rows(i)("field") + ".AutoSize = True" & vbCrLf
-                ctlProp += "        Me.lbl_" + dt.Rows(i)("field") + ".Location = New System.Drawing.Point(" + yanzheng_left.ToString + ", " + rowTop.ToString + ")" & vbCrLf
-                ctlProp += "        Me.lbl_" + dt.Rows(i)("field") + ".Name = ""lbl_" + dt.Rows(i)("field") + """" & vbCrLf
-                ctlProp += "        Me.lbl_" + dt.Rows(i)("field") + ".Size = New System.Drawing.Size(42, 17)" & vbCrLf
+                ctlProp += "        Me.tip_" + dt.Rows(i)("field") + ".AutoSize = True" & vbCrLf
+                ctlProp += "        Me.tip_" + dt.Rows(i)("field") + ".Location = New System.Drawing.Point(" + yanzheng_left.ToString + ", " + rowTop.ToString + ")" & vbCrLf
+                ctlProp += "        Me.tip_" + dt.Rows(i)("field") + ".Name = ""tip_" + dt.Rows(i)("field") + """" & vbCrLf
+                ctlProp += "        Me.tip_" + dt.Rows(i)("field") + ".Size = New System.Drawing.Size(42, 17)" & vbCrLf
                 ' The tip text is "*" when js and jsnull are both true, followed by a space and
                 ' the tip: both set with tip "kg" gives "* kg", and only the tip gives " kg".
                 If dt.Rows(i)("tip") <> "" Or (dt.Rows(i)("js") = True And dt.Rows(i)("jsnull") = True) Then
@@ -363,12 +363,12 @@ Partial Public Class clsVbnet
                     If dt.Rows(i)("tip") <> "" Then
                         tipText &= " " & dt.Rows(i)("tip")
                     End If
-                    ctlProp += "        Me.lbl_" & dt.Rows(i)("field") & ".Text = "" " & tipText & vbCrLf
+                    ctlProp += "        Me.tip_" & dt.Rows(i)("field") & ".Text = """ & tipText & """" & vbCrLf
                 Else
-                    ctlProp += "        Me.lbl_" & dt.Rows(i)("field") & ".Text = "" " & vbCrLf
+                    ctlProp += "        Me.tip_" & dt.Rows(i)("field") & ".Text = "" """ & vbCrLf
                 End If
                 ctlProp += "        '" & vbCrLf
-                ctlAdd += "        Me.Controls.Add(Me.lbl_" + dt.Rows(i)("field") + ")" & vbCrLf
+                ctlAdd += "        Me.Controls.Add(Me.tip_" + dt.Rows(i)("field") + ")" & vbCrLf
                 ' The row moves down only after the last column is filled. A multi-line textbox in
                 ' that column adds 21 pixels for its 42-pixel height: with rowHeight 30 the step
                 ' is 51 instead of 30. A multi-line box in an earlier column does not change the
