@@ -364,7 +364,7 @@ Partial Public Class clsVbnet
                                     properties_sb += "                Me.Uc_upfile_" & dt.Rows(m)("Field") & ".AutoSize = True" & vbCrLf
                                     properties_sb += "                Me.Uc_upfile_" & dt.Rows(m)("Field") & ".data = New Byte() {CType(0, Byte)}" & vbCrLf
                                     properties_sb += "                Me.Uc_upfile_" & dt.Rows(m)("Field") & ".Location = New System.Drawing.Point(" & dctrl & "," & (top - 4) & ")" & vbCrLf
-                                    properties_sb += "                Me.Uc_upfile_" & dt.Rows(m)("Field") & ".Name = ""Uc_upfile1""" & vbCrLf
+                                    properties_sb += "                Me.Uc_upfile_" & dt.Rows(m)("Field") & ".Name = ""Uc_upfile_" & dt.Rows(m)("Field") & """" & vbCrLf
                                     properties_sb += "                Me.Uc_upfile_" & dt.Rows(m)("Field") & ".Size = New System.Drawing.Size(220, 60)" & vbCrLf
                                     properties_sb += "                Me.Uc_upfile_" & dt.Rows(m)("Field") & ".TabIndex = " & tabIndex & vbCrLf
 
@@ -445,21 +445,21 @@ Partial Public Class clsVbnet
                     If dt.Rows(m)("tip") <> "" Then
                         tabIndex += 1
 
-                        label_sb += "    Friend WithEvents lbl_" & dt.Rows(m)("field") & " As System.Windows.Forms.Label" & vbCrLf
-                        control_sb += "        Me.lbl_" & dt.Rows(m)("field") & " = New System.Windows.Forms.Label" & vbCrLf
+                        label_sb += "    Friend WithEvents tip_" & dt.Rows(m)("field") & " As System.Windows.Forms.Label" & vbCrLf
+                        control_sb += "        Me.tip_" & dt.Rows(m)("field") & " = New System.Windows.Forms.Label" & vbCrLf
                         properties_sb += "        'Label" & tabIndex & vbCrLf
                         properties_sb += "        '" & vbCrLf
 
-                        properties_sb += "        Me.lbl_" & dt.Rows(m)("field") & ".AutoSize = True" & vbCrLf
+                        properties_sb += "        Me.tip_" & dt.Rows(m)("field") & ".AutoSize = True" & vbCrLf
 
-                        properties_sb += "        Me.lbl_" & dt.Rows(m)("field") & ".Location = New System.Drawing.Point(" & ddctrl & ", " & top & ")" & vbCrLf
-                        properties_sb += "        Me.lbl_" & dt.Rows(m)("field") & ".Name = ""lbl_" & dt.Rows(m)("field") & """" & vbCrLf
-                        properties_sb += "        Me.lbl_" & dt.Rows(m)("field") & ".Size = New System.Drawing.Size(42, 17)" & vbCrLf
-                        properties_sb += "        Me.lbl_" & dt.Rows(m)("field") & ".TabIndex = 2" & vbCrLf
-                        properties_sb += "        Me.lbl_" & dt.Rows(m)("field") & ".Text = """ & dt.Rows(m)("tip") & """" & vbCrLf
+                        properties_sb += "        Me.tip_" & dt.Rows(m)("field") & ".Location = New System.Drawing.Point(" & ddctrl & ", " & top & ")" & vbCrLf
+                        properties_sb += "        Me.tip_" & dt.Rows(m)("field") & ".Name = ""tip_" & dt.Rows(m)("field") & """" & vbCrLf
+                        properties_sb += "        Me.tip_" & dt.Rows(m)("field") & ".Size = New System.Drawing.Size(42, 17)" & vbCrLf
+                        properties_sb += "        Me.tip_" & dt.Rows(m)("field") & ".TabIndex = 2" & vbCrLf
+                        properties_sb += "        Me.tip_" & dt.Rows(m)("field") & ".Text = """ & dt.Rows(m)("tip") & """" & vbCrLf
                         properties_sb += "        '" & vbCrLf
 
-                        add_sb += "        Me.Controls.Add(Me.lbl_" & dt.Rows(m)("field") & ")" & vbCrLf
+                        add_sb += "        Me.Controls.Add(Me.tip_" & dt.Rows(m)("field") & ")" & vbCrLf
                     End If
 
                     tabIndex += 1
@@ -559,7 +559,7 @@ Partial Public Class clsVbnet
 
             End If
 
-            createListAdd = template_Designer_content & "\n\n" & template_content
+            createListAdd = template_Designer_content & vbCrLf & vbCrLf & template_content
 
         Catch ex As Exception
             ' Any failure, including a missing template or an error in a single field, ends the
