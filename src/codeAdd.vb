@@ -77,6 +77,7 @@ Public Class codeAdd
             sortid.Focus()
             Exit Sub
         End If
+        sortid_ = CDbl(sortid_).ToString("R", Globalization.CultureInfo.InvariantCulture)
         Dim sql As String
         If flag = "add" Then
             ' The numeric values go in without quotes, so they must pass the IsNumeric checks
