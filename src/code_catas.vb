@@ -169,14 +169,14 @@ Public Class code_catas
 
     Private Sub bt_del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_del.Click
         Dim ids As String = ""
-        For i As Integer = 0 To DataGrid1.VisibleRowCount - 1
+        For i As Integer = 0 To Bind.Count - 1
             '获得鼠标所选择的行  
             If DataGrid1.IsSelected(i) Then
                 ' Column 1 is the id column, which has zero width and so stays hidden.
                 ids += DataGrid1.Item(i, 1) & ","
             End If
         Next
-        If ids <> "" And MessageBox.Show("是否删除当前选择？", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
+        If ids <> "" AndAlso MessageBox.Show("是否删除当前选择？", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
             ' Drops the trailing comma.
             ids = ids.Substring(0, ids.Length - 1)
             sql = "delete from code_cata where id in (" & ids & ")"
