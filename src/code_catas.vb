@@ -96,19 +96,21 @@ Public Class code_catas
     End Sub
 
     Private Sub bt_edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_edit.Click
+        Dim f As code_cataAdd
         Try
             ' Bind.Current throws when the grid has no rows; the Catch reports that as no
             ' selection.
             Dim row As DataRowView = Bind.Current
-            Dim f As New code_cataAdd()
+            f = New code_cataAdd()
             f.id = row("id")
             f.flag = "mod"
-            If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                data_refresh()
-            End If
         Catch ex As Exception
             MessageBox.Show("You did not select any rows!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
         End Try
+        If f.ShowDialog = Windows.Forms.DialogResult.OK Then
+            data_refresh()
+        End If
     End Sub
 
     Private Sub lk_first_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lk_first.LinkClicked
@@ -153,17 +155,19 @@ Public Class code_catas
     End Sub
 
     Private Sub DataGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid1.DoubleClick
+        Dim f As code_cataAdd
         Try
             Dim row As DataRowView = Bind.Current
-            Dim f As New code_cataAdd()
+            f = New code_cataAdd()
             f.id = row("id")
             f.flag = "mod"
-            If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                data_refresh()
-            End If
         Catch ex As Exception
             MessageBox.Show("You did not select any rows!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
         End Try
+        If f.ShowDialog = Windows.Forms.DialogResult.OK Then
+            data_refresh()
+        End If
 
     End Sub
 

@@ -114,19 +114,22 @@ Public Class codes
     End Sub
 
     Private Sub bt_edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_edit.Click
-        ' Any failure is reported as "no row selected", including when no current row exists.
+        ' A failure to read the current row is reported as "no row selected", including when no
+        ' current row exists.
+        Dim f As codeAdd
         Try
             Dim row As DataRowView
             row = Me.Bind.Current
-            Dim f As codeAdd = New codeAdd
+            f = New codeAdd
             f.id = row.Item("id")
             f.flag = "mod"
-            If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                data_refresh()
-            End If
         Catch ex As Exception
             MessageBox.Show("You did not select any rows!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
         End Try
+        If f.ShowDialog = Windows.Forms.DialogResult.OK Then
+            data_refresh()
+        End If
     End Sub
 
     Private Sub lk_first_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lk_first.LinkClicked
@@ -173,33 +176,35 @@ Public Class codes
     End Sub
 
     Private Sub DataGrid1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGrid1.DoubleClick
+        Dim f As codeAdd
         Try
             Dim row As DataRowView
             row = Me.Bind.Current
-            Dim f As codeAdd = New codeAdd
+            f = New codeAdd
             f.id = row.Item("id")
             f.flag = "mod"
-            If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                data_refresh()
-            End If
 
         Catch ex As Exception
             MessageBox.Show("You did not select any rows!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
         End Try
+        If f.ShowDialog = Windows.Forms.DialogResult.OK Then
+            data_refresh()
+        End If
     End Sub
 
     Private Sub bt_del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_del.Click
         Dim j As Integer
         Dim str_del As String = ""
-        For j = 0 To DataGrid1.VisibleRowCount - 1
+        For j = 0 To Me.Bind.Count - 1
             If DataGrid1.IsSelected(j) = True Then
-                ' Column 1 is the hidden, zero-width id column from the table style, and only rows
-                ' currently visible are scanned.
+                ' Column 1 is the hidden, zero-width id column from the table style, and every row
+                ' on the page is scanned.
                 str_del = str_del & DataGrid1(j, 1) & ","
             End If
         Next
 
-        If str_del <> "" And MessageBox.Show("是否真的要删除吗？", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
+        If str_del <> "" AndAlso MessageBox.Show("是否真的要删除吗？", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
             ' The trailing comma is dropped before the ids go into the IN list.
             str_del = str_del.Substring(0, str_del.Length - 1)
             sql = "delete from code where id in (" & str_del & ")"
