@@ -17,7 +17,8 @@ Module color_check
         max = Math.Max(r, Math.Max(g, b))
         min = Math.Min(r, Math.Min(g, b))
         tmp = 0.0
-        If max = r And g >= b Then : tmp = 60.0 * (g - b) / (max - min)
+        If max = min Then : tmp = 0.0
+        ElseIf max = r And g >= b Then : tmp = 60.0 * (g - b) / (max - min)
         ElseIf max = r And g < b Then : tmp = 60.0 * (g - b) / (max - min) + 360.0
         ElseIf max = g Then : tmp = 60.0 * (b - r) / (max - min) + 120.0
         ElseIf max = b Then : tmp = 60.0 * (r - g) / (max - min) + 240.0
@@ -34,6 +35,7 @@ Module color_check
         For i As Integer = 0 To LabelColorsHSB.Count - 1
             '颜色距离计算
             Dim dh As Double = LabelColorsHSB(i).Hue - HSBcolor.Hue
+            If Math.Abs(dh) > 180.0 Then dh = 360.0 - Math.Abs(dh)
             Dim ds As Double = LabelColorsHSB(i).Saturation - HSBcolor.Saturation
             Dim db As Double = LabelColorsHSB(i).Brightness - HSBcolor.Brightness
             ' Hue is in degrees while saturation and brightness are fractions, so together with
