@@ -57,6 +57,7 @@ Partial Public Class ctl_cut
                     HScrollBar1.Value -= 30
                     p1.X += 30
                 Else
+                    p1.X += HScrollBar1.Value
                     HScrollBar1.Value = 0
                 End If
                 ' The drawing offset is rebuilt from the scroll value with a 40 px margin. A
@@ -73,6 +74,7 @@ Partial Public Class ctl_cut
                     HScrollBar1.Value += 30
                     p1.X -= 30
                 Else
+                    p1.X -= HScrollBar1.Maximum - HScrollBar1.Value
                     HScrollBar1.Value = HScrollBar1.Maximum
 
                 End If
@@ -87,6 +89,7 @@ Partial Public Class ctl_cut
                     VScrollBar1.Value -= 60
                     p1.Y += 60
                 Else
+                    p1.Y += VScrollBar1.Value
                     VScrollBar1.Value = 0
 
                 End If
@@ -101,6 +104,7 @@ Partial Public Class ctl_cut
                     VScrollBar1.Value += 60
                     p1.Y += -60
                 Else
+                    p1.Y -= VScrollBar1.Maximum - VScrollBar1.Value
                     VScrollBar1.Value = VScrollBar1.Maximum
 
                 End If
@@ -162,7 +166,7 @@ Partial Public Class ctl_cut
                 Else
 
                     ' A selected row whose edges are all missed sets the cursor for the current
-                    ' tool and ends the scan.
+                    ' tool and the scan goes on to the next row.
                     If operation_flag = "select" Then Me.Cursor = Cursors.Default
 
                     If operation_flag = "切片" Or _
@@ -171,7 +175,7 @@ Partial Public Class ctl_cut
                         Me.Cursor = Cursors.Cross
                     End If
 
-                    Exit For
+                    Continue For
                 End If
 
             End If
