@@ -116,7 +116,7 @@ Partial Public Class ctl_cut
                 ' and top edges. For example, Y 120, _y 20 and percent 0.5 give image y 200, which
                 ' matches rows with y between 198 and 202.
                 If Me.AutoAlign Then
-                    power.sql = "(y-2)<" & (p1.Y - _y) / power.percent & " and " & (p1.Y - _y) / power.percent & "<(y+2)"
+                    power.sql = "(y-2)<" & Convert.ToString((p1.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p1.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(y+2)"
                     drs = power.GetDataTableFromDataTable(power.dt, power.sql, "y desc")
                     If drs.Rows.Count > 0 Then
                         p1.Y = drs.Rows(0)("y") * power.percent + _y
@@ -124,7 +124,7 @@ Partial Public Class ctl_cut
                         _find_y = True
                     End If
 
-                    power.sql = "(y+h-2)<" & (p1.Y - _y) / power.percent & " and " & (p1.Y - _y) / power.percent & "<(y+h+2)"
+                    power.sql = "(y+h-2)<" & Convert.ToString((p1.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p1.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(y+h+2)"
                     drs = power.GetDataTableFromDataTable(power.dt, power.sql, "y3 desc")
                     If drs.Rows.Count > 0 Then
                         p1.Y = (drs.Rows(0)("y") + drs.Rows(0)("h")) * power.percent + _y
@@ -132,7 +132,7 @@ Partial Public Class ctl_cut
                         _find_y = True
                     End If
 
-                    power.sql = "(x-2)<" & (p1.X - _x) / power.percent & " and " & (p1.X - _x) / power.percent & "<(x+2)"
+                    power.sql = "(x-2)<" & Convert.ToString((p1.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p1.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(x+2)"
                     drs = power.GetDataTableFromDataTable(power.dt, power.sql, "x desc")
                     If drs.Rows.Count > 0 Then
                         p1.X = drs.Rows(0)("x") * power.percent + _x
@@ -140,7 +140,7 @@ Partial Public Class ctl_cut
                         _find_x = True
                     End If
 
-                    power.sql = "(x+w-2)<" & (p1.X - _x) / power.percent & " and " & (p1.X - _x) / power.percent & "<(x+w+2)"
+                    power.sql = "(x+w-2)<" & Convert.ToString((p1.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p1.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(x+w+2)"
                     drs = power.GetDataTableFromDataTable(power.dt, power.sql, "x2 desc")
                     If drs.Rows.Count > 0 Then
                         p1.X = (drs.Rows(0)("x") + drs.Rows(0)("w")) * power.percent + _x

@@ -120,7 +120,7 @@ Partial Public Class ctl_cut
                         ' = 212. With several matches the rows are sorted "y desc" and the first
                         ' one is used. The bound is strict and measured in image pixels, while
                         ' guide snapping uses ±2 screen pixels inclusive.
-                        power.sql = "(y-2)<" & (p1.Y - _y) / power.percent & " and " & (p1.Y - _y) / power.percent & "<(y+2)"
+                        power.sql = "(y-2)<" & Convert.ToString((p1.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p1.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(y+2)"
                         Dim dt As DataTable = power.GetDataTableFromDataTable(power.dt, power.sql, "y desc")
                         If dt.Rows.Count > 0 Then
                             p1.Y = dt.Rows(0).Item("y") * power.percent + _y
@@ -130,7 +130,7 @@ Partial Public Class ctl_cut
                             ' Bottom edges (y + h) are tried only when no top edge matched. X is
                             ' matched the same way below, with left edges tried before right edges
                             ' (x + w).
-                            power.sql = "(y+h-2)<" & (p1.Y - _y) / power.percent & " and " & (p1.Y - _y) / power.percent & "<(y+h+2)"
+                            power.sql = "(y+h-2)<" & Convert.ToString((p1.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p1.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(y+h+2)"
                             dt = power.GetDataTableFromDataTable(power.dt, power.sql, "y3 desc")
                             If dt.Rows.Count > 0 Then
                                 p1.Y = (dt.Rows(0).Item("y") + dt.Rows(0).Item("h")) * power.percent + _y
@@ -139,14 +139,14 @@ Partial Public Class ctl_cut
                             End If
                         End If
 
-                        power.sql = "(x-2)<" & (p1.X - _x) / power.percent & " and " & (p1.X - _x) / power.percent & "<(x+2)"
+                        power.sql = "(x-2)<" & Convert.ToString((p1.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p1.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(x+2)"
                         dt = power.GetDataTableFromDataTable(power.dt, power.sql, "x desc")
                         If dt.Rows.Count > 0 Then
                             p1.X = dt.Rows(0).Item("x") * power.percent + _x
                             _find_point.X = dt.Rows(0).Item("x") * power.percent + _x
                             _find_x = True
                         Else
-                            power.sql = "(x+w-2)<" & (p1.X - _x) / power.percent & " and " & (p1.X - _x) / power.percent & "<(x+w+2)"
+                            power.sql = "(x+w-2)<" & Convert.ToString((p1.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p1.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(x+w+2)"
                             dt = power.GetDataTableFromDataTable(power.dt, power.sql, "x2 desc")
                             If dt.Rows.Count > 0 Then
                                 p1.X = (dt.Rows(0).Item("x") + dt.Rows(0).Item("w")) * power.percent + _x
@@ -187,14 +187,14 @@ Partial Public Class ctl_cut
                         End If
                     Next
                     If AutoAlign Then
-                        power.sql = "(y-2)<" & (p2.Y - _y) / power.percent & " and " & (p2.Y - _y) / power.percent & "<(y+2)"
+                        power.sql = "(y-2)<" & Convert.ToString((p2.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p2.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(y+2)"
                         Dim dt As DataTable = power.GetDataTableFromDataTable(power.dt, power.sql, "y desc")
                         If dt.Rows.Count > 0 Then
                             p2.Y = dt.Rows(0).Item("y") * power.percent + _y
                             _find_point.Y = dt.Rows(0).Item("y") * power.percent + _y
                             _find_y = True
                         Else
-                            power.sql = "(y+h-2)<" & (p2.Y - _y) / power.percent & " and " & (p2.Y - _y) / power.percent & "<(y+h+2)"
+                            power.sql = "(y+h-2)<" & Convert.ToString((p2.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p2.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(y+h+2)"
                             dt = power.GetDataTableFromDataTable(power.dt, power.sql, "y3 desc")
                             If dt.Rows.Count > 0 Then
                                 p2.Y = (dt.Rows(0).Item("y") + dt.Rows(0).Item("h")) * power.percent + _y
@@ -203,14 +203,14 @@ Partial Public Class ctl_cut
                             End If
                         End If
 
-                        power.sql = "(x-2)<" & (p2.X - _x) / power.percent & " and " & (p2.X - _x) / power.percent & "<(x+2)"
+                        power.sql = "(x-2)<" & Convert.ToString((p2.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p2.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(x+2)"
                         dt = power.GetDataTableFromDataTable(power.dt, power.sql, "x desc")
                         If dt.Rows.Count > 0 Then
                             p2.X = dt.Rows(0).Item("x") * power.percent + _x
                             _find_point.X = dt.Rows(0).Item("x") * power.percent + _x
                             _find_x = True
                         Else
-                            power.sql = "(x+w-2)<" & (p2.X - _x) / power.percent & " and " & (p2.X - _x) / power.percent & "<(x+w+2)"
+                            power.sql = "(x+w-2)<" & Convert.ToString((p2.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p2.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(x+w+2)"
                             dt = power.GetDataTableFromDataTable(power.dt, power.sql, "x2 desc")
                             If dt.Rows.Count > 0 Then
                                 p2.X = (dt.Rows(0).Item("x") + dt.Rows(0).Item("w")) * power.percent + _x
@@ -259,7 +259,7 @@ Partial Public Class ctl_cut
                     If AutoAlign Then
                         ' Only unselected slices are matched, so edges of the selection are never
                         ' snap targets.
-                        power.sql = "(y-2)<" & (p2.Y - _y) / power.percent & " and " & (p2.Y - _y) / power.percent & "<(y+2) and select=False"
+                        power.sql = "(y-2)<" & Convert.ToString((p2.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p2.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(y+2) and select=False"
                         Dim dt As DataTable = power.GetDataTableFromDataTable(power.dt, power.sql, "y desc")
                         If dt.Rows.Count > 0 Then
                             p2.Y = dt.Rows(0).Item("y") * power.percent + _y
@@ -267,7 +267,7 @@ Partial Public Class ctl_cut
                             _find_point.Y = p2.Y
                             _find_y = True
                         Else
-                            power.sql = "(y+h-2)<" & (p2.Y - _y) / power.percent & " and " & (p2.Y - _y) / power.percent & "<(y+h+2) and select=False"
+                            power.sql = "(y+h-2)<" & Convert.ToString((p2.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p2.Y - _y) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(y+h+2) and select=False"
                             dt = power.GetDataTableFromDataTable(power.dt, power.sql, "y3 desc")
                             If dt.Rows.Count > 0 Then
                                 p2.Y = (dt.Rows(0).Item("y") + dt.Rows(0).Item("h")) * power.percent + _y
@@ -276,14 +276,14 @@ Partial Public Class ctl_cut
                             End If
                         End If
 
-                        power.sql = "(x-2)<" & (p2.X - _x) / power.percent & " and " & (p2.X - _x) / power.percent & "<(x+2) and select=False"
+                        power.sql = "(x-2)<" & Convert.ToString((p2.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p2.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(x+2) and select=False"
                         dt = power.GetDataTableFromDataTable(power.dt, power.sql, "x desc")
                         If dt.Rows.Count > 0 Then
                             p2.X = dt.Rows(0).Item("x") * power.percent + _x
                             _find_point.X = p2.X
                             _find_x = True
                         Else
-                            power.sql = "(x+w-2)<" & (p2.X - _x) / power.percent & " and " & (p2.X - _x) / power.percent & "<(x+w+2) and select=False"
+                            power.sql = "(x+w-2)<" & Convert.ToString((p2.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString((p2.X - _x) / power.percent, System.Globalization.CultureInfo.InvariantCulture) & "<(x+w+2) and select=False"
                             dt = power.GetDataTableFromDataTable(power.dt, power.sql, "x2 desc")
                             If dt.Rows.Count > 0 Then
                                 p2.X = (dt.Rows(0).Item("x") + dt.Rows(0).Item("w")) * power.percent + _x
@@ -318,7 +318,7 @@ Partial Public Class ctl_cut
                                 _t_y = power.dt.Rows(i).Item("oldy") - (p1.Y - p2.Y) / power.percent
                                 ' id<> leaves the dragged slice out, so it never matches its own
                                 ' edges.
-                                power.sql = "(y-2)<" & _t_y & " and " & _t_y & "<(y+2) and id<>" & power.dt.Rows(i).Item("id")
+                                power.sql = "(y-2)<" & Convert.ToString(_t_y, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString(_t_y, System.Globalization.CultureInfo.InvariantCulture) & "<(y+2) and id<>" & power.dt.Rows(i).Item("id")
                                 dt = power.GetDataTableFromDataTable(power.dt, power.sql, "y desc")
                                 If dt.Rows.Count > 0 Then
                                     ' Algebraically this expression equals p2.Y, so the drag
@@ -337,7 +337,7 @@ Partial Public Class ctl_cut
                                     _find_direct_y = 1
                                 End If
 
-                                power.sql = "(y+h-2)<" & _t_y & " and " & _t_y & "<(y+h+2) and id<>" & power.dt.Rows(i).Item("id")
+                                power.sql = "(y+h-2)<" & Convert.ToString(_t_y, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString(_t_y, System.Globalization.CultureInfo.InvariantCulture) & "<(y+h+2) and id<>" & power.dt.Rows(i).Item("id")
                                 dt = power.GetDataTableFromDataTable(power.dt, power.sql, "y3 desc")
                                 If dt.Rows.Count > 0 Then
                                     p2.Y = dt.Rows(0).Item("y") + dt.Rows(0).Item("h") + _y + (p2.Y - dt.Rows(0).Item("y") - dt.Rows(0).Item("h") - _y)
@@ -351,7 +351,7 @@ Partial Public Class ctl_cut
 
                                 ' Candidate bottom edge is the same shift applied to oldy + h.
                                 _t_y = power.dt.Rows(i).Item("oldy") + power.dt.Rows(i).Item("h") - (p1.Y - p2.Y) / power.percent
-                                power.sql = "(y-2)<" & _t_y & " and " & _t_y & "<(y+2) and id<>" & power.dt.Rows(i).Item("id")
+                                power.sql = "(y-2)<" & Convert.ToString(_t_y, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString(_t_y, System.Globalization.CultureInfo.InvariantCulture) & "<(y+2) and id<>" & power.dt.Rows(i).Item("id")
                                 dt = power.GetDataTableFromDataTable(power.dt, power.sql, "y desc")
                                 If dt.Rows.Count > 0 Then
                                     p2.Y = dt.Rows(0).Item("y") + _y + (p2.Y - dt.Rows(0).Item("y") - _y)
@@ -362,7 +362,7 @@ Partial Public Class ctl_cut
                                     _find_direct_y = 3
                                 End If
 
-                                power.sql = "(y+h-2)<" & _t_y & " and " & _t_y & "<(y+h+2) and id<>" & power.dt.Rows(i).Item("id")
+                                power.sql = "(y+h-2)<" & Convert.ToString(_t_y, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString(_t_y, System.Globalization.CultureInfo.InvariantCulture) & "<(y+h+2) and id<>" & power.dt.Rows(i).Item("id")
                                 dt = power.GetDataTableFromDataTable(power.dt, power.sql, "y3 desc")
                                 If dt.Rows.Count > 0 Then
                                     p2.Y = dt.Rows(0).Item("y") + dt.Rows(0).Item("h") + _y + (p2.Y - dt.Rows(0).Item("y") - dt.Rows(0).Item("h") - _y)
@@ -375,7 +375,7 @@ Partial Public Class ctl_cut
 
                                 Dim _t_x As Decimal
                                 _t_x = power.dt.Rows(i).Item("oldx") - (p1.X - p2.X) / power.percent
-                                power.sql = "(x-2)<" & _t_x & " and " & _t_x & "<(x+2) and id<>" & power.dt.Rows(i).Item("id")
+                                power.sql = "(x-2)<" & Convert.ToString(_t_x, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString(_t_x, System.Globalization.CultureInfo.InvariantCulture) & "<(x+2) and id<>" & power.dt.Rows(i).Item("id")
                                 dt = power.GetDataTableFromDataTable(power.dt, power.sql, "x desc")
                                 If dt.Rows.Count > 0 Then
                                     p2.X = dt.Rows(0).Item("x") + _x + (p2.X - dt.Rows(0).Item("x") - _x)
@@ -389,7 +389,7 @@ Partial Public Class ctl_cut
                                     _find_direct_x = 1
                                 End If
 
-                                power.sql = "(x+w-2)<" & _t_x & " and " & _t_x & "<(x+w+2) and id<>" & power.dt.Rows(i).Item("id")
+                                power.sql = "(x+w-2)<" & Convert.ToString(_t_x, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString(_t_x, System.Globalization.CultureInfo.InvariantCulture) & "<(x+w+2) and id<>" & power.dt.Rows(i).Item("id")
                                 dt = power.GetDataTableFromDataTable(power.dt, power.sql, "x2 desc")
                                 If dt.Rows.Count > 0 Then
                                     p2.X = dt.Rows(0).Item("x") + dt.Rows(0).Item("w") + _x + (p2.X - dt.Rows(0).Item("x") - dt.Rows(0).Item("w") - _x)
@@ -401,7 +401,7 @@ Partial Public Class ctl_cut
                                 End If
 
                                 _t_x = power.dt.Rows(i).Item("oldx") + power.dt.Rows(i).Item("w") - (p1.X - p2.X) / power.percent
-                                power.sql = "(x-2)<" & _t_x & " and " & _t_x & "<(x+2) and id<>" & power.dt.Rows(i).Item("id")
+                                power.sql = "(x-2)<" & Convert.ToString(_t_x, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString(_t_x, System.Globalization.CultureInfo.InvariantCulture) & "<(x+2) and id<>" & power.dt.Rows(i).Item("id")
                                 dt = power.GetDataTableFromDataTable(power.dt, power.sql, "x desc")
                                 If dt.Rows.Count > 0 Then
                                     p2.X = dt.Rows(0).Item("x") + _x + (p2.X - dt.Rows(0).Item("x") - _x)
@@ -412,7 +412,7 @@ Partial Public Class ctl_cut
                                     _find_direct_x = 3
                                 End If
 
-                                power.sql = "(x+w-2)<" & _t_x & " and " & _t_x & "<(x+w+2) and id<>" & power.dt.Rows(i).Item("id")
+                                power.sql = "(x+w-2)<" & Convert.ToString(_t_x, System.Globalization.CultureInfo.InvariantCulture) & " and " & Convert.ToString(_t_x, System.Globalization.CultureInfo.InvariantCulture) & "<(x+w+2) and id<>" & power.dt.Rows(i).Item("id")
                                 dt = power.GetDataTableFromDataTable(power.dt, power.sql, "x2 desc")
                                 If dt.Rows.Count > 0 Then
                                     p2.X = dt.Rows(0).Item("x") + dt.Rows(0).Item("w") + _x + (p2.X - dt.Rows(0).Item("x") - dt.Rows(0).Item("w") - _x)
