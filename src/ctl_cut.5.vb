@@ -119,9 +119,9 @@ Partial Public Class ctl_cut
                         Dim _cut_name As String = power.select_cut(Me, p, Me._is_dlg)
                         ' The selection list is names each followed by "|". A name already present
                         ' is removed with its separator, otherwise it is appended.
-                        If Me._select_cut_name.IndexOf(_cut_name) <> -1 Then
-                            Me._select_cut_name = Me._select_cut_name.Replace(_cut_name + "|", "")
-                        Else
+                        If _cut_name <> "" AndAlso ("|" + Me._select_cut_name).IndexOf("|" + _cut_name + "|") <> -1 Then
+                            Me._select_cut_name = ("|" + Me._select_cut_name).Replace("|" + _cut_name + "|", "|").Substring(1)
+                        ElseIf _cut_name <> "" Then
                             Me._select_cut_name = Me._select_cut_name + _cut_name + "|"
                         End If
 
@@ -206,7 +206,8 @@ Partial Public Class ctl_cut
             Else
                 For i = 0 To power.dt.Rows.Count - 1 Step 1
                     If power.dt.Rows(i).Item("select") = True And power.dt.Rows(i).Item("lock") = False Then
-                        power.dt.Rows(i).Item("y") = power.dt.Rows(i).Item("oldy") - (p1.Y - p2.Y)
+                        power.dt.Rows(i).Item("y") = power.dt.Rows(i).Item("oldy") - (p1.Y - p2.Y) / _
+                        power.percent
                     End If
                 Next
             End If
