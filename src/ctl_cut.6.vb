@@ -248,12 +248,14 @@ Partial Public Class ctl_cut
         pen = New Drawing.Pen(Color.Blue, 1.0F)
         pen.DashStyle = Drawing.Drawing2D.DashStyle.Dot
         e.Graphics.DrawRectangle(pen, rectangle_click)
+        pen.Dispose()
         ' The name sits at the scaled top-left corner and is drawn only while ts_show_word is
         ' checked.
         If ts_show_word.Checked = True Then
             e.Graphics.DrawString(name, font1, System.Drawing.Brushes.Yellow, _
             (x * power.percent) + _x, (y * power.percent) + _y)
         End If
+        font1.Dispose()
 
     End Sub
     ''' <summary>
@@ -282,13 +284,17 @@ Partial Public Class ctl_cut
             pen = New Drawing.Pen(Color.Red, 1.0F)
             pen.DashStyle = Drawing.Drawing2D.DashStyle.Dash
 
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, fill_color)), rectangle_click)
+            Using brush As New SolidBrush(Color.FromArgb(transparency, fill_color))
+                e.Graphics.FillRectangle(brush, rectangle_click)
+            End Using
             e.Graphics.DrawRectangle(pen, rectangle_click)
+            pen.Dispose()
         End If
         If ts_show_word.Checked = True Then
             e.Graphics.DrawString(name, font1, System.Drawing.Brushes.Yellow, _
             (x * power.percent) + _x, (y * power.percent) + _y)
         End If
+        font1.Dispose()
     End Sub
     ''' <summary>
     ''' 在form层建立图形层
@@ -314,14 +320,18 @@ Partial Public Class ctl_cut
         ' The border uses fill_color at full alpha, while the fill uses the transparency alpha.
         If power.is_select_color = False Then
             pen = New Drawing.Pen(Color.FromArgb(255, fill_color), 1.0F)
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, fill_color)), rectangle_click)
+            Using brush As New SolidBrush(Color.FromArgb(transparency, fill_color))
+                e.Graphics.FillRectangle(brush, rectangle_click)
+            End Using
             e.Graphics.DrawRectangle(pen, rectangle_click)
+            pen.Dispose()
         End If
         If ts_show_word.Checked = True Then
 
             e.Graphics.DrawString(name, font1, System.Drawing.Brushes.Yellow, _
                   (x * power.percent) + _x, (y * power.percent) + _y)
         End If
+        font1.Dispose()
 
     End Sub
     ''' <summary>
@@ -354,7 +364,10 @@ Partial Public Class ctl_cut
         If fill = True And power.is_select_color = False Then
             pen = New Drawing.Pen(borderColor, 1.0F)
             pen.DashStyle = ds
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, bgColor)), rectangle_click)
+            Using brush As New SolidBrush(Color.FromArgb(transparency, bgColor))
+                e.Graphics.FillRectangle(brush, rectangle_click)
+            End Using
+            pen.Dispose()
         End If
         ' In select-color mode the border is a custom dash of 5 on and 10 off, with no fill;
         ' otherwise it is a plain dash.
@@ -362,12 +375,14 @@ Partial Public Class ctl_cut
             Dim pen2 As New Drawing.Pen(borderColor, 1.0F)
             pen2.DashStyle = Drawing.Drawing2D.DashStyle.Dash
             e.Graphics.DrawRectangle(pen2, rectangle_click)
+            pen2.Dispose()
         Else
             Dim pen2 As New Drawing.Pen(borderColor, 1.0F)
             Dim dash As Single() = New Single() {5.0F, 10.0F}
             pen2.DashPattern = dash
             pen2.DashStyle = Drawing.Drawing2D.DashStyle.Custom
             e.Graphics.DrawRectangle(pen2, rectangle_click)
+            pen2.Dispose()
 
         End If
         If write_flag = True And ts_show_word.Checked = True Then
@@ -377,6 +392,7 @@ Partial Public Class ctl_cut
             e.Graphics.DrawString(w & ":" & h, font1, System.Drawing.Brushes.Yellow, _
                   x * power.percent, y * power.percent)
         End If
+        font1.Dispose()
     End Sub
     Public Sub DrawRectangleRectangle(ByVal e As System.Windows.Forms.PaintEventArgs, ByVal write_flag As Boolean, _
                                        ByVal borderColor As Color, _
@@ -395,14 +411,18 @@ Partial Public Class ctl_cut
         ' GDI+解析度有关
         Dim rectangle_click As New Rectangle(x * power.percent, y * power.percent, w * power.percent, h * power.percent)
         If fill = True Then
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, bgColor)), rectangle_click)
+            Using brush As New SolidBrush(Color.FromArgb(transparency, bgColor))
+                e.Graphics.FillRectangle(brush, rectangle_click)
+            End Using
         End If
         e.Graphics.DrawRectangle(pen, rectangle_click)
+        pen.Dispose()
         If write_flag = True And ts_show_word.Checked = True Then
 
             e.Graphics.DrawString(w & ":" & h, font1, System.Drawing.Brushes.Yellow, _
                   x * power.percent, y * power.percent)
         End If
+        font1.Dispose()
 
     End Sub
     ''' <summary>
@@ -437,19 +457,23 @@ Partial Public Class ctl_cut
          New Rectangle((x * power.percent) - 2 + _x, ((y + h) * power.percent) - 2 + _y, 4, 4)
         Dim rectangle_followerrightDown As Rectangle = _
           New Rectangle(((x + w) * power.percent) - 2 + _x, ((y + h) * power.percent) - 2 + _y, 4, 4)
-        e.Graphics.FillRectangle(New SolidBrush(borderColor), rectangle_followerLeftUp)
-        e.Graphics.DrawRectangle(pen, rectangle_followerLeftUp)
-        e.Graphics.FillRectangle(New SolidBrush(borderColor), rectangle_followerrightUp)
-        e.Graphics.DrawRectangle(pen, rectangle_followerrightUp)
-        e.Graphics.FillRectangle(New SolidBrush(borderColor), rectangle_followerLeftDown)
-        e.Graphics.DrawRectangle(pen, rectangle_followerLeftDown)
-        e.Graphics.FillRectangle(New SolidBrush(borderColor), rectangle_followerrightDown)
-        e.Graphics.DrawRectangle(pen, rectangle_followerrightDown)
+        Using brush As New SolidBrush(borderColor)
+            e.Graphics.FillRectangle(brush, rectangle_followerLeftUp)
+            e.Graphics.DrawRectangle(pen, rectangle_followerLeftUp)
+            e.Graphics.FillRectangle(brush, rectangle_followerrightUp)
+            e.Graphics.DrawRectangle(pen, rectangle_followerrightUp)
+            e.Graphics.FillRectangle(brush, rectangle_followerLeftDown)
+            e.Graphics.DrawRectangle(pen, rectangle_followerLeftDown)
+            e.Graphics.FillRectangle(brush, rectangle_followerrightDown)
+            e.Graphics.DrawRectangle(pen, rectangle_followerrightDown)
+        End Using
+        pen.Dispose()
 
         If ts_show_word.Checked = True Then
             e.Graphics.DrawString(name, font1, System.Drawing.Brushes.Yellow, _
             (x * power.percent) + _x, (y * power.percent) + _y)
         End If
+        font1.Dispose()
 
     End Sub
     Public Sub DrawRectangleRectangle_select1(ByVal e As System.Windows.Forms.PaintEventArgs, _
@@ -477,16 +501,20 @@ Partial Public Class ctl_cut
         Dim rectangle_followerrightDown As Rectangle = _
           New Rectangle((x + w - 2) * power.percent, (y + h - 2) * power.percent, 4, 4)
 
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, Color.Blue)), rectangle_followerLeftUp)
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, Color.Blue)), rectangle_followerrightUp)
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, Color.Blue)), rectangle_followerLeftDown)
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, Color.Blue)), rectangle_followerrightDown)
+        Using brush As New SolidBrush(Color.FromArgb(transparency, Color.Blue))
+            e.Graphics.FillRectangle(brush, rectangle_followerLeftUp)
+            e.Graphics.FillRectangle(brush, rectangle_followerrightUp)
+            e.Graphics.FillRectangle(brush, rectangle_followerLeftDown)
+            e.Graphics.FillRectangle(brush, rectangle_followerrightDown)
+        End Using
 
         If ts_show_word.Checked = True Then
             ' The label joins the name and the unscaled w:h, for example "a--120:80".
             e.Graphics.DrawString((name & "--" & w & ":" & h), font1, System.Drawing.Brushes.Yellow, _
                   x * power.percent, y * power.percent)
         End If
+        pen.Dispose()
+        font1.Dispose()
 
     End Sub
 
@@ -504,8 +532,11 @@ Partial Public Class ctl_cut
         Dim font1 As New Font("Arial", 10)
         ' GDI+解析度有关
         Dim rectangle_click As New Rectangle(x, y, w, h)
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, bgColor)), rectangle_click)
+        Using brush As New SolidBrush(Color.FromArgb(transparency, bgColor))
+            e.Graphics.FillRectangle(brush, rectangle_click)
+        End Using
         e.Graphics.DrawRectangle(pen, rectangle_click)
+        pen.Dispose()
         If border4area = True Then
             Dim rectangle_followerLeftUp As Rectangle = _
                New Rectangle(x - 2, y - 2, 4, 4)
@@ -515,16 +546,19 @@ Partial Public Class ctl_cut
              New Rectangle(x - 2, (y + h) - 2, 4, 4)
             Dim rectangle_followerrightDown As Rectangle = _
              New Rectangle((x + w) - 2, (y + h) - 2, 4, 4)
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, borderColor)), rectangle_followerLeftUp)
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, borderColor)), rectangle_followerrightUp)
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, borderColor)), rectangle_followerLeftDown)
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, borderColor)), rectangle_followerrightDown)
+            Using brush As New SolidBrush(Color.FromArgb(transparency, borderColor))
+                e.Graphics.FillRectangle(brush, rectangle_followerLeftUp)
+                e.Graphics.FillRectangle(brush, rectangle_followerrightUp)
+                e.Graphics.FillRectangle(brush, rectangle_followerLeftDown)
+                e.Graphics.FillRectangle(brush, rectangle_followerrightDown)
+            End Using
         End If
         If ts_show_word.Checked = True Then
             ' The label is the title, two spaces, then w:h.
             e.Graphics.DrawString(title & "  " & w & ":" & h, font1, System.Drawing.Brushes.Yellow, _
                 x, y)
         End If
+        font1.Dispose()
     End Sub
     Public Sub draw_lock_text(ByVal e As System.Windows.Forms.PaintEventArgs, ByVal dr As DataRow)
 
@@ -536,6 +570,7 @@ Partial Public Class ctl_cut
         If dr("lock") = True Then
             Dim font1 As New Font("Arial", 7)
             e.Graphics.DrawString("Lock", font1, System.Drawing.Brushes.Blue, dr("x") * power.percent + 12 + _x, dr("y") * power.percent + 13 + _y)
+            font1.Dispose()
         End If
 
     End Sub
@@ -548,6 +583,8 @@ Partial Public Class ctl_cut
         ' The text sits 20 px right of and 2 px below the scaled corner, fixed in pixels at every
         ' zoom.
         e.Graphics.DrawString(text, font1, System.Drawing.Brushes.Yellow, x * power.percent + 20 + _x, y * power.percent + 2 + _y)
+        pen.Dispose()
+        font1.Dispose()
     End Sub
     Public Sub draw_pic_text1(ByVal e As System.Windows.Forms.PaintEventArgs, ByVal x As Integer, ByVal y As Integer, ByVal text As String)
         If ts_show_word.Checked = False Then
@@ -557,6 +594,8 @@ Partial Public Class ctl_cut
         Dim font1 As New Font("黑体", 8)
         ' Same as draw_pic_text, but flush with the left edge of the area.
         e.Graphics.DrawString(text, font1, System.Drawing.Brushes.Yellow, x * power.percent + _x, y * power.percent + 2 + _y)
+        pen.Dispose()
+        font1.Dispose()
     End Sub
 
     ''' <param name="e"></param>
@@ -586,14 +625,18 @@ Partial Public Class ctl_cut
             Dim pen As New Drawing.Pen(borderColor, 1.0F)
             pen.DashStyle = ds
 
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(transparency, bgColor)), rectangle_click)
+            Using brush As New SolidBrush(Color.FromArgb(transparency, bgColor))
+                e.Graphics.FillRectangle(brush, rectangle_click)
+            End Using
             e.Graphics.DrawRectangle(pen, rectangle_click)
+            pen.Dispose()
         End If
         If write_flag = True And ts_show_word.Checked = True Then
 
             e.Graphics.DrawString(w & ":" & h, font1, System.Drawing.Brushes.Yellow, _
                   x, y)
         End If
+        font1.Dispose()
 
     End Sub
     Private Sub stb_bl2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles stb_bl2.Click
