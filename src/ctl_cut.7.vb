@@ -490,7 +490,7 @@ Partial Public Class ctl_cut
                 For k = 1 To dt_select_index_y.Rows.Count - 2
 
                     update_dt(dt, dt_select_index_y.Rows(k).Item("id"), "y", y + avg_split)
-                    y = dt_select_index_y.Rows(k).Item("y") + dt_select_index_y.Rows(k).Item("h")
+                    y = y + avg_split + dt_select_index_y.Rows(k).Item("h")
                 Next
             End If
             PictureBox1.Refresh()
@@ -530,7 +530,7 @@ Partial Public Class ctl_cut
                 For k = 1 To dt_select_index_x.Rows.Count - 2
 
                     update_dt(dt, dt_select_index_x.Rows(k).Item("id"), "x", x + avg_split)
-                    x = dt_select_index_x.Rows(k).Item("x") + dt_select_index_x.Rows(k).Item("w")
+                    x = x + avg_split + dt_select_index_x.Rows(k).Item("w")
                 Next
             End If
             PictureBox1.Refresh()

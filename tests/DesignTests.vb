@@ -55,6 +55,21 @@ Public Class DesignTests
         Assert.Equal(2, Field(Of uc_div_edit)(w, "Uc_div_edit1").TreeView1.Nodes(0).Nodes.Count)
     End Sub
 
+    ' Gaps of 5, 5 and 30 between four selected slices: the middle two move to the average gap, 13.
+    <Fact>
+    Public Sub Same_vertical_spacing_moves_the_middle_slices_to_the_average_gap()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        For Each y As Integer In {0, 15, 30, 70}
+            power.add(Cut1(w), 50, y + 40, 50, 10, "0", "", "")
+        Next
+        For Each r As DataRow In power.dt.Rows
+            r("select") = True
+        Next
+        Field(Of ToolStripButton)(Cut1(w), "ToolStripButton垂直间距相同").PerformClick()
+        Assert.Equal("0,23,46,70", String.Join(",", power.dt.Rows.Cast(Of DataRow).Select(Function(r) r("y").ToString)))
+    End Sub
+
     <Fact>
     Public Sub A_history_version_is_listed_and_choosing_it_opens_it()
         Dim w = MainWindow()
