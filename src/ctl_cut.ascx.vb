@@ -125,6 +125,7 @@ Partial Public Class ctl_cut
             ' surrounds the image without covering its edge pixels.
             Dim d2 As New Rectangle(_x - 1, _y - 1, pic_image.Width * power.percent + 1, pic_image.Height * power.percent + 1)
             e.Graphics.DrawRectangle(p2, d2)
+            p2.Dispose()
         End If
 
     End Sub
@@ -152,6 +153,8 @@ Partial Public Class ctl_cut
                     e.Graphics.DrawLine(p3, 0, power.dt_help_line.Rows(i)("y2") * power.percent + _y, Me.PictureBox1.Width, power.dt_help_line.Rows(i)("y2") * power.percent + _y)
                 End If
             Next
+            p3.Dispose()
+            f.Dispose()
         End If
     End Sub
 
@@ -187,22 +190,25 @@ Partial Public Class ctl_cut
             ' The band starts from the smaller of the two points so drags in either direction are
             ' shown. It is 5 pixels thick, the length of the short ruler ticks.
             If Me.p1.X < p2.X Then           '左到右
-                rect_top = New Rectangle(Me.p1.X, 0, p2.X - (Me.p1.X * power.percent), 5)
+                rect_top = New Rectangle(Me.p1.X, 0, p2.X - Me.p1.X, 5)
                 e.Graphics.FillRectangle(t_b, rect_top)
             Else
-                rect_top = New Rectangle(p2.X, 0, Me.p1.X - (p2.X * power.percent), 5)
+                rect_top = New Rectangle(p2.X, 0, Me.p1.X - p2.X, 5)
                 e.Graphics.FillRectangle(t_b, rect_top)
             End If
 
             Dim rect_left As Rectangle
             If Me.p1.Y < p2.Y Then           '上到下
-                rect_left = New Rectangle(0, Me.p1.Y, 5, p2.Y - (Me.p1.Y * power.percent))
+                rect_left = New Rectangle(0, Me.p1.Y, 5, p2.Y - Me.p1.Y)
                 e.Graphics.FillRectangle(t_b, rect_left)
             Else
-                rect_left = New Rectangle(0, p2.Y, 5, Me.p1.Y - (p2.Y * power.percent))
+                rect_left = New Rectangle(0, p2.Y, 5, Me.p1.Y - p2.Y)
                 e.Graphics.FillRectangle(t_b, rect_left)
             End If
+            t_b.Dispose()
         End If
+        p1.Dispose()
+        f.Dispose()
 
     End Sub
 
@@ -244,6 +250,8 @@ Partial Public Class ctl_cut
                 End If
             End If
         End If
+        p3.Dispose()
+        f.Dispose()
     End Sub
 
 
