@@ -313,6 +313,7 @@ Partial Public Class ctl_cut
                                             Dim pen1 As New Pen(ColorTranslator.FromHtml(power._color_help_line), 1)
                                             pen1.DashStyle = Drawing2D.DashStyle.Solid
                                             e.Graphics.DrawLine(pen1, p2.X, 0, p2.X, PictureBox1.Height)
+                                            pen1.Dispose()
 
                                             Exit For
                                         End If
@@ -326,6 +327,7 @@ Partial Public Class ctl_cut
                                             Dim pen1 As New Pen(ColorTranslator.FromHtml(power._color_help_line), 1)
                                             pen1.DashStyle = Drawing2D.DashStyle.Solid
                                             e.Graphics.DrawLine(pen1, 0, p2.Y, PictureBox1.Width, p2.Y)
+                                            pen1.Dispose()
 
                                             Exit For
                                         End If
@@ -339,6 +341,7 @@ Partial Public Class ctl_cut
                                             Dim pen1 As New Pen(ColorTranslator.FromHtml(power._color_help_line), 1)
                                             pen1.DashStyle = Drawing2D.DashStyle.Solid
                                             e.Graphics.DrawLine(pen1, p2.X, 0, p2.X, PictureBox1.Height)
+                                            pen1.Dispose()
 
                                             Exit For
                                         End If
@@ -352,6 +355,7 @@ Partial Public Class ctl_cut
                                             Dim pen1 As New Pen(ColorTranslator.FromHtml(power._color_help_line), 1)
                                             pen1.DashStyle = Drawing2D.DashStyle.Solid
                                             e.Graphics.DrawLine(pen1, 0, p2.Y, PictureBox1.Width, p2.Y)
+                                            pen1.Dispose()
 
                                             Exit For
                                         End If
@@ -377,8 +381,11 @@ Partial Public Class ctl_cut
                                     pen1.DashStyle = Drawing2D.DashStyle.Solid
                                     ' The fill uses alpha 90 so the slices underneath stay visible
                                     ' during the move.
-                                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(90, ColorTranslator.FromHtml("#AFFFAF"))), rect)
+                                    Using brush1 As New SolidBrush(Color.FromArgb(90, ColorTranslator.FromHtml("#AFFFAF")))
+                                        e.Graphics.FillRectangle(brush1, rect)
+                                    End Using
                                     e.Graphics.DrawRectangle(pen1, rect)
+                                    pen1.Dispose()
 
                                 End If
 
