@@ -111,6 +111,9 @@ Partial Public Module cut
                         temp_img = a("data_link") & "?" & a("template_item_field_id") & "=" & "<%=rs_" & dt_name & "(""" & a("link_field") & """)%>"
                     End If
                 End If
+                If (a("data_link").ToString <> "") And (a("link_field").ToString = "") Then
+                    temp_img = a("data_link")
+                End If
                 ' JSP output is the only case that ends with a line break.
                 html_code &= "<a href='" & temp_img & "' target='" & a("data_link_target") & "'>" & a("word") & "</a>" & NL
         End Select

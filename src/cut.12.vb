@@ -326,6 +326,7 @@ Partial Public Module cut
 
 
                         End If
+                        If a("data_link").ToString <> "" And a("link_field").ToString = "" Then t1 = a("data_link")
 
                         If a("field_len").ToString = "0" Then
                             _err = _err & a("name") & "的字符长度为0了，请检查！" & NL
@@ -731,6 +732,7 @@ Partial Public Module cut
                                 t1 = a("data_link") & "?" & a("template_item_field_id") & "=" & "<%=rs_" & data_source_name & "(""" & a("link_field") & """)%>"
                             End If
                         End If
+                        If a("data_link").ToString <> "" And a("link_field").ToString = "" Then t1 = a("data_link")
 
                         If a("field_len").ToString = "0" Then
                             _err = _err & a("name") & "的字符长度为0了，请检查！" & NL
