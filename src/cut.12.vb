@@ -221,9 +221,9 @@ Partial Public Module cut
                             End If
 
                             If a("data_ajax_update_show_field").ToString = "1" Then
-                                str = str & a("preWord").ToString & "<span id='" & t1 & "'><script>updateTableHits('" & t1 & "','1','" & get_up_data_table(dt, a) & "','" & a("template_item_field_title") & "',' and id=<%=dt_" & get_data_source_name(dt, a) & "(""id"")%>')</script></span>" & a("lastWord").ToString & "" & NL
+                                str = str & a("preWord").ToString & "<span id='" & t1 & "'><script>updateTableHits('" & t1 & "','1','" & get_up_data_table(dt, a) & "','" & a("template_item_field_title") & "',' and id=<%=dt_" & get_data_source_name(dt, a) & ".Rows[i_" & get_data_source_name(dt, a) & "][""id""]%>')</script></span>" & a("lastWord").ToString & "" & NL
                             Else
-                                str = str & a("preWord").ToString & "<span id='" & t1 & "'><script>updateTableHits('" & t1 & "','0','" & get_up_data_table(dt, a) & "','" & a("template_item_field_title") & "',' and id=<%=dt_" & get_data_source_name(dt, a) & "(""id"")%>')</script></span>" & a("lastWord").ToString & "" & NL
+                                str = str & a("preWord").ToString & "<span id='" & t1 & "'><script>updateTableHits('" & t1 & "','0','" & get_up_data_table(dt, a) & "','" & a("template_item_field_title") & "',' and id=<%=dt_" & get_data_source_name(dt, a) & ".Rows[i_" & get_data_source_name(dt, a) & "][""id""]%>')</script></span>" & a("lastWord").ToString & "" & NL
 
                             End If
 
@@ -271,7 +271,7 @@ Partial Public Module cut
                         template_item_field_title_data = deal_data_format(get_up_data_table(dt, a), data_source_name, a, "template_item_field_title")
 
                         '添加模板字段属性
-                        str = str & "<a href='" & a("data_link") & t1 & "' target='" & a("url_target") & "' title='<?php echo(" & template_item_field_title_data & ");?>'>"
+                        str = str & "<a href='" & a("data_link") & t1 & "' target='" & a("data_link_target") & "' title='<?php echo(" & template_item_field_title_data & ");?>'>"
                         If a("is_substring") Then
                             ' The visible text reads the raw column $r_<data source>[...]
                             ' directly, while the title attribute uses the formatted expression
@@ -661,16 +661,16 @@ Partial Public Module cut
 
                         If a("data_ajax_show_field").ToString = "1" Then
                             ' The ajax output in this branch writes no preWord or lastWord.
-                            t1 = "ajax_" & div_name & "_" & a("id") & "_<?php echo(i_" & get_data_source_name(dt, a) & ");?>"
+                            t1 = "ajax_" & div_name & "_" & a("id") & "_<?php echo($i_" & get_data_source_name(dt, a) & ");?>"
 
                             If js_file.IndexOf("ajax.js") = -1 Then
                                 js_file = js_file & "<script type=""text/javascript"" src=""js/ajax.js""></script>" & NL
                             End If
 
                             If a("data_ajax_update_show_field").ToString = "1" Then
-                                str = str & "<span id='" & t1 & "'><script>updateTableHits('" & t1 & "','1','" & get_up_data_table(dt, a) & "','" & a("template_item_field_title") & "',' and id=<?php echo(rs_" & get_data_source_name(dt, a) & "(""id""));?>')</script></span>"
+                                str = str & "<span id='" & t1 & "'><script>updateTableHits('" & t1 & "','1','" & get_up_data_table(dt, a) & "','" & a("template_item_field_title") & "',' and id=<?php echo($r_" & get_data_source_name(dt, a) & "['id']);?>')</script></span>"
                             Else
-                                str = str & "<span id='" & t1 & "'><script>updateTableHits('" & t1 & "','0','" & get_up_data_table(dt, a) & "','" & a("template_item_field_title") & "',' and id=<?php echo(rs_" & get_data_source_name(dt, a) & "(""id""));?>')</script></span>"
+                                str = str & "<span id='" & t1 & "'><script>updateTableHits('" & t1 & "','0','" & get_up_data_table(dt, a) & "','" & a("template_item_field_title") & "',' and id=<?php echo($r_" & get_data_source_name(dt, a) & "['id']);?>')</script></span>"
 
                             End If
 
