@@ -57,7 +57,7 @@ Partial Module cut
             Case ".asp", ".asp(Include)"
                 _Str = _Str & "<% if(" & rows_field & "=""" & rows_field_select & """) then response.write("" checked='checked'"")%>"
             Case ".jsp", ".jsp(Include)"
-                _Str = _Str & "<% if($" & rows_field & "=='" & rows_field_select & "') echo "" checked='checked'"";%>"
+                _Str = _Str & "<% if(""" & rows_field_select & """.equals(request.getParameter(""" & rows_field & """))) out.print("" checked='checked'"");%>"
             Case ".aspx", ".ascx"
 
             Case ".php", ".php(Include)"
@@ -80,7 +80,7 @@ Partial Module cut
             Case ".jsp", ".jsp(Include)"
                 _Temp_text = _Temp_text & "<input name=""" & rows_field & """ id=""" & rows_field & """  type=""checkbox"" value=""" & rows_field_select & """ " & _Str & action & " />"
             Case ".aspx", ".ascx"
-                _Temp_text = _Temp_text & "<asp:CheckBox ID=""CheckBox1""  runat=""server"" Text=""sfsf"" /><input name=""" & rows_field & """ id=""" & rows_field & """  type=""checkbox"" value="""" " & action & " />"
+                _Temp_text = _Temp_text & "<input name=""" & rows_field & """ id=""" & rows_field & """  type=""checkbox"" value="""" " & action & " />"
             Case ".php", ".php(Include)"
                 _Temp_text = _Temp_text & "<input name=""" & rows_field & """ id=""" & rows_field & """  type=""checkbox"" value=""" & rows_field_select & """ " & _Str & action & " />"
         End Select
@@ -111,9 +111,9 @@ Partial Module cut
             Case ".asp", ".asp(Include)"
                 _Str = _Str & "<% if(" & rows_field & "=""" & rows_field_select & """) then Response.write("" checked='checked'"")%>"
             Case ".jsp", ".jsp(Include)"
-                _Str = _Str & "<% if($" & rows_field & "=='" & rows_field_select & "') echo "" checked='checked'"";%>"
+                _Str = _Str & "<% if(""" & rows_field_select & """.equals(request.getParameter(""" & rows_field & """))) out.print("" checked='checked'"");%>"
             Case ".aspx", ".ascx"
-
+                _Str = _Str & "<% if(Request[""" & rows_field & """]==""" & rows_field_select & """) Response.Write("" checked='checked'"");%>"
             Case ".php", ".php(Include)"
                 _Str = _Str & "<?php  if($" & rows_field & "=='" & rows_field_select & "') echo "" checked='checked'"";?>"
         End Select
@@ -132,7 +132,7 @@ Partial Module cut
             Case ".jsp", ".jsp(Include)"
                 _Temp_text = _Temp_text & "<input name=""" & rows_field & """ id=""" & rows_field & """  type=""radio"" value=""" & rows_field_select & """ " & _Str & action & "/>"
             Case ".aspx", ".ascx"
-                _Temp_text = _Temp_text & "<asp:RadioButton ID=""" & rows_field & """ runat=""server"" />"
+                _Temp_text = _Temp_text & "<input name=""" & rows_field & """ id=""" & rows_field & """  type=""radio"" value=""" & rows_field_select & """ " & _Str & action & " />"
             Case ".php", ".php(Include)"
                 ' The value is bound to the PHP record array $r_<data source name>[field], the PHP
                 ' counterpart of the ASP recordset binding.
