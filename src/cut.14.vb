@@ -187,7 +187,7 @@ Partial Public Module cut
                         html_code &= "if($$('" & get_name(action_v_s(1)) & "').value!='' && !isInteger($$('" & get_name(action_v_s(1)) & "').value)){alert('" & get_ctl_tip(get_name(action_v_s(1))) & " The integer entered is not valid!'); $$('" & get_name(get_name(action_v_s(1))) & "').focus();return false;}" & power.NL
 
                     Case "23" '文本框内容只能为浮点数"
-                        html_code &= "if($$('" & get_name(action_v_s(1)) & "').value!='' && !isInteger($$('" & get_name(action_v_s(1)) & "').value)){alert('" & get_ctl_tip(get_name(action_v_s(1))) & " The email entered is not valid!'); $$('" & get_name(get_name(action_v_s(1))) & "').focus();return false;}" & power.NL
+                        html_code &= "if($$('" & get_name(action_v_s(1)) & "').value!='' && !/^[-+]?(\d+\.?\d*|\.\d+)$/.test($$('" & get_name(action_v_s(1)) & "').value)){alert('" & get_ctl_tip(get_name(action_v_s(1))) & " The floating-point number entered is not valid!'); $$('" & get_name(get_name(action_v_s(1))) & "').focus();return false;}" & power.NL
 
                     Case "24" '文本框内容格式为网址
                         html_code &= "if($$('" & get_name(action_v_s(1)) & "').value!='' && !IsURL($$('" & get_name(action_v_s(1)) & "').value)){alert('" & get_ctl_tip(get_name(action_v_s(1))) & " The URL entered is not valid!'); $$('" & get_name(get_name(action_v_s(1))) & "').focus();return false;}" & power.NL
