@@ -371,10 +371,10 @@ Partial Public Module cut
                     css += "      float:left;" & NL
                 Case "Title Bar on the Left"
                     css += "      width:" & (caption_w) & "px;" & NL
-                    css += "      height:" & (a("h") - w_all - (k - 1) * a("is_html_tab_caption_space_height") - a("is_html_tab_caption_pre_height")) & "px;" & NL
+                    css += "      height:" & (a("h") - k * caption_h - (k - 1) * a("is_html_tab_caption_space_height") - a("is_html_tab_caption_pre_height")) & "px;" & NL
                 Case "Title Bar on the Right"
                     css += "      width:" & (caption_w) & "px;" & NL
-                    css += "      height:" & (a("h") - w_all - (k - 1) * a("is_html_tab_caption_space_height") - a("is_html_tab_caption_pre_height")) & "px;" & NL
+                    css += "      height:" & (a("h") - k * caption_h - (k - 1) * a("is_html_tab_caption_space_height") - a("is_html_tab_caption_pre_height")) & "px;" & NL
             End Select
         Else
             ' When only the bar is shown, the width uses k times the default caption width, one
