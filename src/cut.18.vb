@@ -102,13 +102,16 @@ Partial Public Module cut
         str_content = str_content & _space_level & "     var swf_height = focus_height+text_height" & NL
         str_content = str_content & _space_level & "     " & NL
         str_content = str_content & _space_level & "     var pics=""" & src_file_temp & """;" & NL
-        str_content = str_content & _space_level & "     var links=""" & link_file_temp & """;" & NL
-        str_content = str_content & _space_level & "     var texts=""" & text_file_temp & """;" & NL
+        str_content = str_content & _space_level & "     var links=""" & js_str_escape(link_file_temp) & """;" & NL
+        str_content = str_content & _space_level & "     var texts=""" & js_str_escape(text_file_temp) & """;" & NL
         str_content = str_content & _space_level & "     " & NL
 
         str_content = str_content & create_flash_switch_js_Bcastr3(_space_level, is_swf_switch_color, is_swf_switch_bg_color, show_title_list, is_swf_switch_button_color)
         str_content = str_content & _space_level & "     </script>" & NL
         Return str_content
+    End Function
+    Private Function js_str_escape(ByVal s As String) As String
+        Return s.Replace("\", "\\").Replace("""", "\""").Replace("<", "\x3C").Replace(vbCr, "\r").Replace(vbLf, "\n")
     End Function
 
 End Module
