@@ -161,7 +161,7 @@ Partial Public Module cut
                         create_code = create_code & _space_level & "         for (i = 0; i < dt_" & dt_sql & ".Rows.Count; i++)" & NL
                         create_code = create_code & _space_level & "         {" & NL
                         create_code = create_code & _space_level & "         " & NL
-                        create_code = create_code & _space_level & "        	  if (dt_" & dt_sql & ".Rows[i][""" & a("img_field") & """] != null)" & NL
+                        create_code = create_code & _space_level & "        	  if (dt_" & dt_sql & ".Rows[i][""" & a("img_field") & """].ToString() != """")" & NL
                         create_code = create_code & _space_level & "     	      {" & NL
                         create_code = create_code & _space_level & "     	         imgUrl = imgUrl + """ & a("upload_path") & """ + dt_" & dt_sql & ".Rows[i][""" & a("img_field") & """] + ""|"";" & NL
                         create_code = create_code & _space_level & "     	         imgtext = imgtext + dt_" & dt_sql & ".Rows[i][""" & a("template_item_field_title") & """].ToString().Replace(""\"""","""") + ""|"";" & NL
@@ -181,9 +181,9 @@ Partial Public Module cut
                         create_code = create_code & _space_level & "     	      }" & NL
                         create_code = create_code & _space_level & "         }" & NL
                         create_code = create_code & _space_level & "     " & NL
-                        create_code = create_code & _space_level & "         imgUrl = imgUrl.Substring(0, imgUrl.Length - 1);" & NL
-                        create_code = create_code & _space_level & "         imgtext =imgtext.Substring(0, imgtext.Length - 1);" & NL
-                        create_code = create_code & _space_level & "         imgLink = imgLink.Substring(0, imgLink.Length - 1);" & NL
+                        create_code = create_code & _space_level & "         if (imgUrl != """") imgUrl = imgUrl.Substring(0, imgUrl.Length - 1);" & NL
+                        create_code = create_code & _space_level & "         if (imgtext != """") imgtext =imgtext.Substring(0, imgtext.Length - 1);" & NL
+                        create_code = create_code & _space_level & "         if (imgLink != """") imgLink = imgLink.Substring(0, imgLink.Length - 1);" & NL
                         create_code = create_code & _space_level & "     " & NL
                         create_code = create_code & _space_level & "     }" & NL
                         create_code = create_code & _space_level & "     %>" & NL
@@ -220,7 +220,7 @@ Partial Public Module cut
                                 foot_link = """" & a("data_link") & "?" & a("template_item_field_id") & "=" & """ . $r_" & dt_sql & "[""" & a("link_field") & """]"
                             End If
                         Else
-                            foot_link = "rs_" & dt_sql & "(""" & a("link_field").ToString.Replace("&", "%26") & """)"
+                            foot_link = "$r_" & dt_sql & "[""" & a("link_field").ToString.Replace("&", "%26") & """]"
                         End If
                         create_code = create_code & _space_level & "     	         $imgLink = $imgLink . " & foot_link & " . ""|"";" & NL
                         create_code = create_code & _space_level & "     	      }" & NL
