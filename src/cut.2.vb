@@ -43,9 +43,11 @@ Partial Public Module cut
         If After_include_file.IndexOf("/") <> -1 Then
             After_include_file = After_include_file.Substring(After_include_file.LastIndexOf("/") + 1)
         End If
-        ' include_file must contain a dot after its last slash. An empty value, or a file name
-        ' without a dot, makes LastIndexOf return -1, and then Substring throws here.
-        After_include_file = After_include_file.Substring(0, After_include_file.LastIndexOf("."))
+        ' The extension is removed only when the file name has a dot. An empty value, or a file
+        ' name without a dot, is kept as it is.
+        If After_include_file.LastIndexOf(".") <> -1 Then
+            After_include_file = After_include_file.Substring(0, After_include_file.LastIndexOf("."))
+        End If
 
         ' css_files gains one link on every call, with no duplicate check, for every file_ext.
         ' Example: .../6.jqueryui-themeroller-jquery.tooltip/index.css gives href
@@ -71,9 +73,9 @@ Partial Public Module cut
                         Dim include_file_name As String = INCLUDE_FILE.Substring(INCLUDE_FILE.LastIndexOf("/") + 1)
                         ' Example: Include/3D/products_left.html gives iframe_products_left. Only
                         ' the last path segment is used, so two includes with the same file name
-                        ' in different folders get the same name and id. The dot must exist,
-                        ' because the check above already required one in this same file name.
-                        include_file_name = "iframe_" & include_file_name.Substring(0, include_file_name.LastIndexOf("."))
+                        ' in different folders get the same name and id.
+                        If include_file_name.LastIndexOf(".") <> -1 Then include_file_name = include_file_name.Substring(0, include_file_name.LastIndexOf("."))
+                        include_file_name = "iframe_" & include_file_name
                         code1 &= _space_level & "     <iframe name=""" & include_file_name & """" _
                             & " id=""" & include_file_name & """" _
                             & " width=""100%"" height=""" & a("h") & """" _
@@ -117,14 +119,14 @@ Partial Public Module cut
                 ' everything before the first dot, so a dot in a folder name cuts it short. The
                 ' row id keeps IDs unique when the same control appears twice. No NL follows this
                 ' tag.
-                Dim aspx_include_file_name_0 As String = INCLUDE_FILE.Substring(0, INCLUDE_FILE.IndexOf("."))
+                Dim aspx_include_file_name_0 As String = INCLUDE_FILE.Split("."c)(0)
                 Dim aspx_include_file_name_1 As String = INCLUDE_FILE.Substring(INCLUDE_FILE.IndexOf(".") + 1)
 
                 code1 &= _space_level & "     " & "<uc_" & aspx_include_file_name_0 & ":" & aspx_include_file_name_0 & " ID=""" & aspx_include_file_name_0 & "_" & a("id") & """ runat=""server"" />"
             Case ".ascx" ' Asp.net 的UserControl
                 Dim INCLUDE_FILE As String = a("include_file").ToString
                 INCLUDE_FILE = INCLUDE_FILE.Replace("/", "_")
-                Dim aspx_include_file_name_0 As String = INCLUDE_FILE.Substring(0, INCLUDE_FILE.IndexOf("."))
+                Dim aspx_include_file_name_0 As String = INCLUDE_FILE.Split("."c)(0)
                 Dim aspx_include_file_name_1 As String = INCLUDE_FILE.Substring(INCLUDE_FILE.IndexOf(".") + 1)
 
                 code1 &= _space_level & "     " & "<uc_" & aspx_include_file_name_0 & ":" & aspx_include_file_name_0 & " ID=""" & aspx_include_file_name_0 & "_" & a("id") & """ runat=""server"" />"
