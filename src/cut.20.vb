@@ -80,7 +80,7 @@ Partial Public Module cut
                     ' Every entry ends with "|", and the trailing pipe is cut off after the loop.
                     ' Two rows give "path/a.jpg|path/b.jpg".
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         imgUrl = imgUrl & """ & a("upload_path") & """ & rs_" & dt_name & "(""" & a("img_field") & """) & ""|""" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         imgtext = imgtext & rs_" & dt_name & "(""" & a("template_item_field_title") & """) & ""|""" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         imgtext = imgtext & replace(rs_" & dt_name & "(""" & a("template_item_field_title") & """) & """", """""""", """") & ""|""" & NL
 
                     If a("data_link").ToString <> "" Then
 
@@ -162,9 +162,9 @@ Partial Public Module cut
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         {" & NL
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         " & NL
 
-                    ' Unlike the ASP branch, this test checks the image cell against null, not
-                    ' against an empty string.
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "        	  if (dt_" & dt_name & ".Rows[i][""" & a("img_field") & """] != null)" & NL
+                    ' Like the ASP branch, this test skips rows whose image cell is empty or
+                    ' null.
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "        	  if (dt_" & dt_name & ".Rows[i][""" & a("img_field") & """].ToString() != """")" & NL
 
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	      {" & NL
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         imgUrl = imgUrl + """ & a("upload_path") & """ + dt_" & dt_name & ".Rows[i][""" & a("img_field") & """] + ""|"";" & NL
@@ -193,12 +193,12 @@ Partial Public Module cut
 
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         }" & NL
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     " & NL
-                    ' The trailing pipe is removed unconditionally here, inside the Rows.Count > 0
-                    ' block.
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgUrl = imgUrl.Substring(0, imgUrl.Length - 1);" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgtext =imgtext.Substring(0, imgtext.Length - 1);" & NL
+                    ' The trailing pipe is removed here, inside the Rows.Count > 0 block, when
+                    ' any row added an image.
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         if (imgUrl != """") imgUrl = imgUrl.Substring(0, imgUrl.Length - 1);" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         if (imgtext != """") imgtext =imgtext.Substring(0, imgtext.Length - 1);" & NL
 
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgLink = imgLink.Substring(0, imgLink.Length - 1);" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         if (imgLink != """") imgLink = imgLink.Substring(0, imgLink.Length - 1);" & NL
 
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     " & NL
 
@@ -243,7 +243,7 @@ Partial Public Module cut
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         while($r_" & dt_name & "=$db->fetch_row($result_" & a("name") & ")){" & NL
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "        	  if($r_" & dt_name & "[""" & a("img_field") & """] != """"){" & NL
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         $imgUrl = $imgUrl . """ & a("upload_path") & """ . $r_" & dt_name & "[""" & a("img_field") & """] . ""|"";" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         $imgtext = $imgtext . $r_" & dt_name & "[""" & a("template_item_field_title") & """] . ""|"";" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         $imgtext = $imgtext . str_replace(""\"""", """", $r_" & dt_name & "[""" & a("template_item_field_title") & """]) . ""|"";" & NL
 
                     If a("data_link").ToString <> "" Then
 
