@@ -32,7 +32,7 @@ Partial Public Module cut
         ' Example: div_name "top", name "3" and out_format "jpg" give images/top/top_3.jpg.
         If Not a.Item("jsChangeImgFile").ToString = "" Then
             If a.Item("jsChangeRecovery").ToString = "1" Then
-                img_changer_code = " onMouseOver=""this.src ='" & a.Item("jsChangeImgFile").ToString & "';"" onMouseOut=""this.src ='images/" & div_name & "/" & div_name & "_" & a.Item("name") & "." & out_format & "';"""
+                img_changer_code = " onMouseOver=""this.src ='" & a.Item("jsChangeImgFile").ToString & "';"" onMouseOut=""this.src ='" & all_path_is_absolute & "images/" & div_name & "/" & div_name & "_" & a.Item("name") & "." & out_format & "';"""
             Else
                 img_changer_code = " onMouseOver=""this.src ='" & a.Item("jsChangeImgFile").ToString & "';"""
             End If

@@ -17,11 +17,11 @@ Partial Public Module cut
         Dim mouse_str As String = ""
 
         ' The image swap is written only when a hover image is set. With jsChangeRecovery "1",
-        ' mouse-out restores the cut image images/<div_name>/<div_name>_<name>.<out_format>. For
-        ' example, div_name "top", name "3" and out_format "jpg" give images/top/top_3.jpg.
+        ' mouse-out restores the cut image <all_path_is_absolute>images/<div_name>/<div_name>_<name>.<out_format>. For
+        ' example, with an empty prefix, div_name "top", name "3" and out_format "jpg" give images/top/top_3.jpg.
         If a("jsChangeImgFile").ToString() <> "" Then
             If a("jsChangeRecovery").ToString() = "1" Then
-                mouse_str = " onMouseOver=""this.src ='" & a("jsChangeImgFile").ToString() & "';"" onMouseOut=""this.src ='images/" & div_name & "/" & div_name & "_" & a("name") & "." & out_format & "';"""
+                mouse_str = " onMouseOver=""this.src ='" & a("jsChangeImgFile").ToString() & "';"" onMouseOut=""this.src ='" & all_path_is_absolute & "images/" & div_name & "/" & div_name & "_" & a("name") & "." & out_format & "';"""
 
             Else
                 mouse_str = " onMouseOver=""this.src ='" & a("jsChangeImgFile").ToString() & "';"""

@@ -24,7 +24,7 @@ Partial Public Module cut
         ' "gif" that is images/nav/nav_home.gif.
         If a("jsChangeImgFile").ToString() <> "" Then
             If a("jsChangeRecovery").ToString = "1" Then
-                img_change = " onMouseOver=""this.src ='" + a("jsChangeImgFile").ToString() + "';"" onMouseOut=""this.src ='images/" + div_name + "/" + div_name + "_" & a("name") & "." & out_format & "';"""
+                img_change = " onMouseOver=""this.src ='" + a("jsChangeImgFile").ToString() + "';"" onMouseOut=""this.src ='" & all_path_is_absolute & "images/" + div_name + "/" + div_name + "_" & a("name") & "." & out_format & "';"""
             Else
                 img_change = " onMouseOver=""this.src ='" + a("jsChangeImgFile").ToString() + "';"""
             End If

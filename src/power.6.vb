@@ -409,7 +409,7 @@ Partial Public Module power
                 Dim onMouseOver_img As String = ""
                 If drr("jsChangeImgFile").ToString <> "" Then
                     If drr("jsChangeRecovery").ToString = "1" Then
-                        onMouseOver_img = " onMouseOver=""this.src ='" & drr("jsChangeImgFile").ToString & "';"" onMouseOut=""this.src ='images/" & div_name & "/" & div_name & "_" & drr("name") & "." & out_format & "';"""
+                        onMouseOver_img = " onMouseOver=""this.src ='" & drr("jsChangeImgFile").ToString & "';"" onMouseOut=""this.src ='" & all_path_is_absolute & "images/" & div_name & "/" & div_name & "_" & drr("name") & "." & out_format & "';"""
                     Else
                         onMouseOver_img = " onMouseOver=""this.src ='" & drr("jsChangeImgFile").ToString & "';"""
                     End If
