@@ -109,31 +109,31 @@ Partial Public Module cut
                             If array_no_data_source_table_field_item.Length >= 0 Then
                                 uc_menu_item.menu_title.Text = array_no_data_source_table_field_item(0)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 1 Then
+                            If array_no_data_source_table_field_item.Length > 1 Then
                                 uc_menu_item.menu_link.Text = array_no_data_source_table_field_item(1)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 2 Then
+                            If array_no_data_source_table_field_item.Length > 2 Then
                                 uc_menu_item.url_target.Text = array_no_data_source_table_field_item(2)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 3 Then
+                            If array_no_data_source_table_field_item.Length > 3 Then
                                 uc_menu_item.data_table.Text = array_no_data_source_table_field_item(3)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 4 Then
+                            If array_no_data_source_table_field_item.Length > 4 Then
                                 uc_menu_item.para_field.Text = array_no_data_source_table_field_item(4)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 5 Then
+                            If array_no_data_source_table_field_item.Length > 5 Then
                                 uc_menu_item.template_item_field_title.Text = array_no_data_source_table_field_item(5)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 6 Then
+                            If array_no_data_source_table_field_item.Length > 6 Then
                                 uc_menu_item.menu_link1.Text = array_no_data_source_table_field_item(6)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 7 Then
+                            If array_no_data_source_table_field_item.Length > 7 Then
                                 uc_menu_item.url_target1.Text = array_no_data_source_table_field_item(7)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 8 Then
+                            If array_no_data_source_table_field_item.Length > 8 Then
                                 uc_menu_item.data_tj.Text = array_no_data_source_table_field_item(8)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 9 Then
+                            If array_no_data_source_table_field_item.Length > 9 Then
                                 uc_menu_item.para_value_field.Text = array_no_data_source_table_field_item(9)
                             End If
 
@@ -181,31 +181,31 @@ Partial Public Module cut
                             If array_no_data_source_table_field_item.Length >= 0 Then
                                 uc_menu_item.menu_title.Text = array_no_data_source_table_field_item(0)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 1 Then
+                            If array_no_data_source_table_field_item.Length > 1 Then
                                 uc_menu_item.menu_link.Text = array_no_data_source_table_field_item(1)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 2 Then
+                            If array_no_data_source_table_field_item.Length > 2 Then
                                 uc_menu_item.url_target.Text = array_no_data_source_table_field_item(2)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 3 Then
+                            If array_no_data_source_table_field_item.Length > 3 Then
                                 uc_menu_item.data_table.Text = array_no_data_source_table_field_item(3)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 4 Then
+                            If array_no_data_source_table_field_item.Length > 4 Then
                                 uc_menu_item.para_field.Text = array_no_data_source_table_field_item(4)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 5 Then
+                            If array_no_data_source_table_field_item.Length > 5 Then
                                 uc_menu_item.template_item_field_title.Text = array_no_data_source_table_field_item(5)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 6 Then
+                            If array_no_data_source_table_field_item.Length > 6 Then
                                 uc_menu_item.menu_link1.Text = array_no_data_source_table_field_item(6)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 7 Then
+                            If array_no_data_source_table_field_item.Length > 7 Then
                                 uc_menu_item.url_target1.Text = array_no_data_source_table_field_item(7)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 8 Then
+                            If array_no_data_source_table_field_item.Length > 8 Then
                                 uc_menu_item.data_tj.Text = array_no_data_source_table_field_item(8)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 9 Then
+                            If array_no_data_source_table_field_item.Length > 9 Then
                                 uc_menu_item.para_value_field.Text = array_no_data_source_table_field_item(9)
                             End If
                             If array_no_data_source_table_field_item.Length > 10 Then
@@ -311,31 +311,31 @@ Partial Public Module cut
                             If array_no_data_source_table_field_item.Length >= 0 Then
                                 uc_menu_item.menu_title.Text = array_no_data_source_table_field_item(0)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 1 Then
+                            If array_no_data_source_table_field_item.Length > 1 Then
                                 uc_menu_item.menu_link.Text = array_no_data_source_table_field_item(1)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 2 Then
+                            If array_no_data_source_table_field_item.Length > 2 Then
                                 uc_menu_item.url_target.Text = array_no_data_source_table_field_item(2)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 3 Then
+                            If array_no_data_source_table_field_item.Length > 3 Then
                                 uc_menu_item.data_table.Text = array_no_data_source_table_field_item(3)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 4 Then
+                            If array_no_data_source_table_field_item.Length > 4 Then
                                 uc_menu_item.para_field.Text = array_no_data_source_table_field_item(4)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 5 Then
+                            If array_no_data_source_table_field_item.Length > 5 Then
                                 uc_menu_item.template_item_field_title.Text = array_no_data_source_table_field_item(5)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 6 Then
+                            If array_no_data_source_table_field_item.Length > 6 Then
                                 uc_menu_item.menu_link1.Text = array_no_data_source_table_field_item(6)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 7 Then
+                            If array_no_data_source_table_field_item.Length > 7 Then
                                 uc_menu_item.url_target1.Text = array_no_data_source_table_field_item(7)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 8 Then
+                            If array_no_data_source_table_field_item.Length > 8 Then
                                 uc_menu_item.data_tj.Text = array_no_data_source_table_field_item(8)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 9 Then
+                            If array_no_data_source_table_field_item.Length > 9 Then
                                 uc_menu_item.para_value_field.Text = array_no_data_source_table_field_item(9)
                             End If
 
@@ -346,15 +346,15 @@ Partial Public Module cut
                                 ' The generated C# relies on a cls_db helper in the target site.
                                 ' Variables are suffixed with the row name so that menus with
                                 ' different names do not clash on one page.
-                                space_level = space_level & (_space_level & "		DataTable dt_" & a("name") & "=cls_db.GetDataTable(sql);" & NL)
+                                space_level = space_level & (_space_level & "		{DataTable dt_" & a("name") & "=cls_db.GetDataTable(sql);" & NL)
                                 space_level = space_level & (_space_level & "		int i_" & a("name") & "=0;" & NL)
                                 space_level = space_level & (_space_level & "		while(i_" & a("name") & "<dt_" & a("name") & ".Rows.Count){%>" & NL)
                                 Dim a_href1 As String = ""
                                 If uc_menu_item.para_field.Text <> "" Then
                                     If uc_menu_item.menu_link.Text.IndexOf("?") <> -1 Then
-                                        a_href1 = "<a href=""" & uc_menu_item.menu_link.Text & "&" & uc_menu_item.para_field.Text & "=<%=dt_" & a("name") & ".Rows[i_" & a("name") & "][""" & uc_menu_item.para_field.Text & """]%>"" target=""" & uc_menu_item.url_target.Text & """ title='" & a("title") & "'><font color=""" & a("is_menu_color") & """><%=dt_" & a("name") & ".Rows[i_" & a("name") & "][""" & uc_menu_item.template_item_field_title.Text & """]%></font></a>"
+                                        a_href1 = "<a href=""" & uc_menu_item.menu_link.Text & "&" & uc_menu_item.para_field.Text & "=<%=dt_" & a("name") & ".Rows[i_" & a("name") & "][""" & uc_menu_item.para_value_field.Text & """]%>"" target=""" & uc_menu_item.url_target.Text & """ title='" & a("title") & "'><font color=""" & a("is_menu_color") & """><%=dt_" & a("name") & ".Rows[i_" & a("name") & "][""" & uc_menu_item.template_item_field_title.Text & """]%></font></a>"
                                     Else
-                                        a_href1 = "<a href=""" & uc_menu_item.menu_link.Text & "?" & uc_menu_item.para_field.Text & "=<%=dt_" & a("name") & ".Rows[i_" & a("name") & "][""" & uc_menu_item.para_field.Text & """]%>"" target=""" & uc_menu_item.url_target.Text & """ title='" & a("title") & "'><font color=""" & a("is_menu_color") & """><%=dt_" & a("name") & ".Rows[i_" & a("name") & "][""" & uc_menu_item.template_item_field_title.Text & """]%></font></a>"
+                                        a_href1 = "<a href=""" & uc_menu_item.menu_link.Text & "?" & uc_menu_item.para_field.Text & "=<%=dt_" & a("name") & ".Rows[i_" & a("name") & "][""" & uc_menu_item.para_value_field.Text & """]%>"" target=""" & uc_menu_item.url_target.Text & """ title='" & a("title") & "'><font color=""" & a("is_menu_color") & """><%=dt_" & a("name") & ".Rows[i_" & a("name") & "][""" & uc_menu_item.template_item_field_title.Text & """]%></font></a>"
                                     End If
                                 Else
                                     a_href1 = "<a href=""" & uc_menu_item.menu_link.Text & """ target=""" & uc_menu_item.url_target.Text & """ title='" & a("title") & "'><font color=""#FFFFFF"">" & array_no_data_source_table_field_item(0) & "</font></a>"
@@ -381,7 +381,7 @@ Partial Public Module cut
                                 ' The counter increment must stay inside the while body, or the
                                 ' generated loop never ends.
                                 space_level = space_level & _space_level & "      <% i_" & a("name") & "=i_" & a("name") & "+1;" & NL
-                                space_level = space_level & _space_level & "      }%>" & NL
+                                space_level = space_level & _space_level & "      }}%>" & NL
 
                             Else
                                 If a("is_menu_Direction").ToString() = "Vertical Direction" Then
@@ -458,9 +458,9 @@ Partial Public Module cut
                                 Dim a_href1 As String = ""
                                 If uc_menu_item.para_field.Text <> "" Then
                                     If uc_menu_item.menu_link.Text.IndexOf("?") <> -1 Then
-                                        a_href1 = "<a href=""" & uc_menu_item.menu_link.Text & "&" & uc_menu_item.para_field.Text & "=<?php echo($r_" & a("name") & "[""" & uc_menu_item.para_field.Text & """]);?>"" target=""" & uc_menu_item.url_target.Text & """ title='" & a("title") & "'><font color=""" & a("is_menu_color") & """><?php echo($r_" & a("name") & "[""" & uc_menu_item.template_item_field_title.Text & """]);?></font></a>"
+                                        a_href1 = "<a href=""" & uc_menu_item.menu_link.Text & "&" & uc_menu_item.para_field.Text & "=<?php echo($r_" & a("name") & "[""" & uc_menu_item.para_value_field.Text & """]);?>"" target=""" & uc_menu_item.url_target.Text & """ title='" & a("title") & "'><font color=""" & a("is_menu_color") & """><?php echo($r_" & a("name") & "[""" & uc_menu_item.template_item_field_title.Text & """]);?></font></a>"
                                     Else
-                                        a_href1 = "<a href=""" & uc_menu_item.menu_link.Text & "?" & uc_menu_item.para_field.Text & "=<?php echo($r_" & a("name") & "[""" & uc_menu_item.para_field.Text & """]);?>"" target=""" & uc_menu_item.url_target.Text & """ title='" & a("title") & "'><font color=""" & a("is_menu_color") & """><?php echo($r_" & a("name") & "[""" & uc_menu_item.template_item_field_title.Text & """]);?></font></a>"
+                                        a_href1 = "<a href=""" & uc_menu_item.menu_link.Text & "?" & uc_menu_item.para_field.Text & "=<?php echo($r_" & a("name") & "[""" & uc_menu_item.para_value_field.Text & """]);?>"" target=""" & uc_menu_item.url_target.Text & """ title='" & a("title") & "'><font color=""" & a("is_menu_color") & """><?php echo($r_" & a("name") & "[""" & uc_menu_item.template_item_field_title.Text & """]);?></font></a>"
                                     End If
                                 Else
                                     a_href1 = "<a href=""" & uc_menu_item.menu_link.Text & """ target=""" & uc_menu_item.url_target.Text & """ title='" & a("title") & "'><font color=""#FFFFFF"">" & array_no_data_source_table_field_item(0) & "</font></a>"
@@ -509,31 +509,31 @@ Partial Public Module cut
                             If array_no_data_source_table_field_item.Length >= 0 Then
                                 uc_menu_item.menu_title.Text = array_no_data_source_table_field_item(0)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 1 Then
+                            If array_no_data_source_table_field_item.Length > 1 Then
                                 uc_menu_item.menu_link.Text = array_no_data_source_table_field_item(1)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 2 Then
+                            If array_no_data_source_table_field_item.Length > 2 Then
                                 uc_menu_item.url_target.Text = array_no_data_source_table_field_item(2)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 3 Then
+                            If array_no_data_source_table_field_item.Length > 3 Then
                                 uc_menu_item.data_table.Text = array_no_data_source_table_field_item(3)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 4 Then
+                            If array_no_data_source_table_field_item.Length > 4 Then
                                 uc_menu_item.para_field.Text = array_no_data_source_table_field_item(4)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 5 Then
+                            If array_no_data_source_table_field_item.Length > 5 Then
                                 uc_menu_item.template_item_field_title.Text = array_no_data_source_table_field_item(5)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 6 Then
+                            If array_no_data_source_table_field_item.Length > 6 Then
                                 uc_menu_item.menu_link1.Text = array_no_data_source_table_field_item(6)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 7 Then
+                            If array_no_data_source_table_field_item.Length > 7 Then
                                 uc_menu_item.url_target1.Text = array_no_data_source_table_field_item(7)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 8 Then
+                            If array_no_data_source_table_field_item.Length > 8 Then
                                 uc_menu_item.data_tj.Text = array_no_data_source_table_field_item(8)
                             End If
-                            If array_no_data_source_table_field_item.Length >= 9 Then
+                            If array_no_data_source_table_field_item.Length > 9 Then
                                 uc_menu_item.para_value_field.Text = array_no_data_source_table_field_item(9)
                             End If
 

@@ -362,28 +362,28 @@ Public Class menu
                                 a_uc_menu.menu_title.Text = to_i(0)
                             End If
 
-                            If to_i.Length >= 1 Then
+                            If to_i.Length > 1 Then
                                 a_uc_menu.menu_link.Text = to_i(1)
                             End If
-                            If to_i.Length >= 2 Then
+                            If to_i.Length > 2 Then
                                 a_uc_menu.url_target.Text = to_i(2)
                             End If
-                            If to_i.Length >= 3 Then
+                            If to_i.Length > 3 Then
                                 a_uc_menu.data_table.Text = to_i(3)
                             End If
-                            If to_i.Length >= 4 Then
+                            If to_i.Length > 4 Then
                                 a_uc_menu.para_field.Text = to_i(4)
                             End If
-                            If to_i.Length >= 5 Then
+                            If to_i.Length > 5 Then
                                 a_uc_menu.template_item_field_title.Text = to_i(5)
                             End If
-                            If to_i.Length >= 6 Then
+                            If to_i.Length > 6 Then
                                 a_uc_menu.menu_link1.Text = to_i(6)
                             End If
-                            If to_i.Length >= 7 Then
+                            If to_i.Length > 7 Then
                                 a_uc_menu.url_target1.Text = to_i(7)
                             End If
-                            If to_i.Length >= 8 Then
+                            If to_i.Length > 8 Then
                                 a_uc_menu.data_tj.Text = to_i(8)
                             End If
 
@@ -416,31 +416,31 @@ Public Class menu
                             If to_i.Length >= 0 Then
                                 a_uc_menu.menu_title.Text = to_i(0)
                             End If
-                            If to_i.Length >= 1 Then
+                            If to_i.Length > 1 Then
                                 a_uc_menu.menu_link.Text = to_i(1)
                             End If
-                            If to_i.Length >= 2 Then
+                            If to_i.Length > 2 Then
                                 a_uc_menu.url_target.Text = to_i(2)
                             End If
-                            If to_i.Length >= 3 Then
+                            If to_i.Length > 3 Then
                                 a_uc_menu.data_table.Text = to_i(3)
                             End If
-                            If to_i.Length >= 4 Then
+                            If to_i.Length > 4 Then
                                 a_uc_menu.para_field.Text = to_i(4)
                             End If
-                            If to_i.Length >= 5 Then
+                            If to_i.Length > 5 Then
                                 a_uc_menu.template_item_field_title.Text = to_i(5)
                             End If
-                            If to_i.Length >= 6 Then
+                            If to_i.Length > 6 Then
                                 a_uc_menu.menu_link1.Text = to_i(6)
                             End If
-                            If to_i.Length >= 7 Then
+                            If to_i.Length > 7 Then
                                 a_uc_menu.url_target1.Text = to_i(7)
                             End If
-                            If to_i.Length >= 8 Then
+                            If to_i.Length > 8 Then
                                 a_uc_menu.data_tj.Text = to_i(8)
                             End If
-                            If to_i.Length >= 9 Then
+                            If to_i.Length > 9 Then
                                 a_uc_menu.para_value_field.Text = to_i(9)
                             End If
                             ' The link function flag needs all 11 fields and must convert to
@@ -517,29 +517,29 @@ Public Class menu
                             If to_i.Length >= 0 Then
                                 a_uc_menu.menu_title.Text = to_i(0)
                             End If
-                            If to_i.Length >= 1 Then
+                            If to_i.Length > 1 Then
                                 a_uc_menu.menu_link.Text = to_i(1)
                             End If
-                            If to_i.Length >= 2 Then
+                            If to_i.Length > 2 Then
                                 a_uc_menu.url_target.Text = to_i(2)
                             End If
-                            If to_i.Length >= 3 Then
+                            If to_i.Length > 3 Then
                                 a_uc_menu.data_table.Text = to_i(3)
                             End If
-                            If to_i.Length >= 4 Then
+                            If to_i.Length > 4 Then
                                 a_uc_menu.para_field.Text = to_i(4)
 
                             End If
-                            If to_i.Length >= 5 Then
+                            If to_i.Length > 5 Then
                                 a_uc_menu.template_item_field_title.Text = to_i(5)
                             End If
-                            If to_i.Length >= 6 Then
+                            If to_i.Length > 6 Then
                                 a_uc_menu.menu_link1.Text = to_i(6)
                             End If
-                            If to_i.Length >= 7 Then
+                            If to_i.Length > 7 Then
                                 a_uc_menu.url_target1.Text = to_i(7)
                             End If
-                            If to_i.Length >= 8 Then
+                            If to_i.Length > 8 Then
                                 a_uc_menu.data_tj.Text = to_i(8)
                             End If
                             If a_uc_menu.data_table.Text <> "" Then
@@ -547,7 +547,7 @@ Public Class menu
                                 ' must begin with its own "and". The PHP branch follows the same
                                 ' rule.
                                 intr &= _space_level & "      <% sql=""select * from " & a_uc_menu.data_table.Text & " where 1=1 " & a_uc_menu.data_tj.Text & """;" & power.NL
-                                intr &= _space_level & "		DataTable dt_" & name & "=cls_db.GetDataTable(sql);" & power.NL
+                                intr &= _space_level & "		{DataTable dt_" & name & "=cls_db.GetDataTable(sql);" & power.NL
                                 intr &= _space_level & "		int i_" & name & "=0;" & power.NL
                                 intr &= _space_level & "		while(i_" & name & "<dt_" & name & ".Rows.Count){%>" & power.NL
                                 '--------------------------------
@@ -572,7 +572,7 @@ Public Class menu
                                 intr &= _space_level & "        <div class=""" & r2 & """></div>" & power.NL
 
                                 intr &= _space_level & "      <% i_" & name & "=i_" & name & "+1;" & power.NL
-                                intr &= _space_level & "      }%>" & power.NL
+                                intr &= _space_level & "      }}%>" & power.NL
                             Else
                                 intr &= _space_level & "        <div class=""" & r1 & """  onmouseover=""" & r6 & """ onmouseout=""" & r6_out & """ ><a href=""" & a_uc_menu.menu_link1.Text & """ target=""" & a_uc_menu.url_target1.Text & """>" & to_i(0) & "</a></div>" & power.NL
 
@@ -598,28 +598,28 @@ Public Class menu
                             If to_i.Length >= 0 Then
                                 a_uc_menu.menu_title.Text = to_i(0)
                             End If
-                            If to_i.Length >= 1 Then
+                            If to_i.Length > 1 Then
                                 a_uc_menu.menu_link.Text = to_i(1)
                             End If
-                            If to_i.Length >= 2 Then
+                            If to_i.Length > 2 Then
                                 a_uc_menu.url_target.Text = to_i(2)
                             End If
-                            If to_i.Length >= 3 Then
+                            If to_i.Length > 3 Then
                                 a_uc_menu.data_table.Text = to_i(3)
                             End If
-                            If to_i.Length >= 4 Then
+                            If to_i.Length > 4 Then
                                 a_uc_menu.para_field.Text = to_i(4)
                             End If
-                            If to_i.Length >= 5 Then
+                            If to_i.Length > 5 Then
                                 a_uc_menu.template_item_field_title.Text = to_i(5)
                             End If
-                            If to_i.Length >= 6 Then
+                            If to_i.Length > 6 Then
                                 a_uc_menu.menu_link1.Text = to_i(6)
                             End If
-                            If to_i.Length >= 7 Then
+                            If to_i.Length > 7 Then
                                 a_uc_menu.url_target1.Text = to_i(7)
                             End If
-                            If to_i.Length >= 8 Then
+                            If to_i.Length > 8 Then
                                 a_uc_menu.data_tj.Text = to_i(8)
                             End If
 
@@ -671,28 +671,28 @@ Public Class menu
                             If to_i.Length >= 0 Then
                                 a_uc_menu.menu_title.Text = to_i(0)
                             End If
-                            If to_i.Length >= 1 Then
+                            If to_i.Length > 1 Then
                                 a_uc_menu.menu_link.Text = to_i(1)
                             End If
-                            If to_i.Length >= 2 Then
+                            If to_i.Length > 2 Then
                                 a_uc_menu.url_target.Text = to_i(2)
                             End If
-                            If to_i.Length >= 3 Then
+                            If to_i.Length > 3 Then
                                 a_uc_menu.data_table.Text = to_i(3)
                             End If
-                            If to_i.Length >= 4 Then
+                            If to_i.Length > 4 Then
                                 a_uc_menu.para_field.Text = to_i(4)
                             End If
-                            If to_i.Length >= 5 Then
+                            If to_i.Length > 5 Then
                                 a_uc_menu.template_item_field_title.Text = to_i(5)
                             End If
-                            If to_i.Length >= 6 Then
+                            If to_i.Length > 6 Then
                                 a_uc_menu.menu_link1.Text = to_i(6)
                             End If
-                            If to_i.Length >= 7 Then
+                            If to_i.Length > 7 Then
                                 a_uc_menu.url_target1.Text = to_i(7)
                             End If
-                            If to_i.Length >= 8 Then
+                            If to_i.Length > 8 Then
                                 a_uc_menu.data_tj.Text = to_i(8)
                             End If
                             If a_uc_menu.data_table.Text <> "" Then

@@ -8,10 +8,14 @@ Public Class MainWindowTests
         power.add(cut1, 50, 50, 100, 60, "0", "", "")
         power.add(cut1, 50, 120, 100, 60, "0", "", "")
         Field(Of ToolStripTextBox)(w, "file_name").Text = "home"
+        ' A menu item given only its title and link, on a static page, is listed.
+        Field(Of ToolStripComboBox)(w, "file_ext").Text = ".html"
+        power.dt.Rows(1)("is_menu") = "1" : power.dt.Rows(1)("is_menu_content") = "Home|news.html"
         WithDialogs(Sub() Command(w, "Generate", "Generate page (F5)"), Sub(f) Click(f, "No", "OK"))
         Dim code As String = Field(Of ScintillaNet.Scintilla)(w, "TextBox1").Text
         Assert.Contains("id=""home_" & power.dt.Rows(0)("name").ToString & """", code)
         Assert.Contains("id=""home_" & power.dt.Rows(1)("name").ToString & """", code)
+        Assert.Contains(">Home</font>", code)
     End Sub
 End Class
 
