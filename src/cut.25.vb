@@ -39,8 +39,8 @@ Partial Public Module cut
         divjs = ""
         divjs = divjs & _space_level & "<script>" & NL
         ' Handler names carry the row id, so several effects on one page keep distinct functions.
-        divjs = divjs & _space_level & "function onmouseover_" & a("id") & "(){ $$('" & div_name & "_" & a("name") & "_menu').style.display='block'; }" & NL
-        divjs = divjs & _space_level & "function onmouseout_" & a("id") & "(){ $$('" & div_name & "_" & a("name") & "_menu').style.display='none'; }" & NL
+        divjs = divjs & _space_level & "function onmouseover_" & a("id") & "(){ $$('" & Special_effects_id & "_menu').style.display='block'; }" & NL
+        divjs = divjs & _space_level & "function onmouseout_" & a("id") & "(){ $$('" & Special_effects_id & "_menu').style.display='none'; }" & NL
         divjs = divjs & _space_level & "$$(""" & Special_effects_id & """).onmouseover =onmouseover_" & a("id") & ";" & NL
         divjs = divjs & _space_level & "$$(""" & Special_effects_id & """).onmouseout =onmouseout_" & a("id") & ";" & NL
         divjs = divjs & _space_level & "</script>" & NL
