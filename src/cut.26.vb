@@ -42,7 +42,7 @@ Partial Public Module cut
                 ' id). It is counted into each item's footprint below.
                 x = getSubject(dt, "x", "upid=" & dr.Item("id")) - dr.Item("x")
                 ' Convert.ToInt16 throws OverflowException for any part above 32767.
-                w = Convert.ToInt16(getSubject(dt, "w", "upid=" & dr.Item("id"))) + Convert.ToInt16(getSubject(dt, "padding_left", "upid=" & dr.Item("id"))) + Convert.ToInt16(getSubject(dt, "padding_right", "upid=" & dr.Item("id"))) + Convert.ToInt16(getSubject(dt, "padding_right", "upid=" & dr.Item("id"))) + x
+                w = Convert.ToInt16(getSubject(dt, "w", "upid=" & dr.Item("id"))) + Convert.ToInt16(getSubject(dt, "padding_left", "upid=" & dr.Item("id"))) + Convert.ToInt16(getSubject(dt, "padding_right", "upid=" & dr.Item("id"))) + x
 
                 s = s & "//move_" & dr.Item("id") & "_code_start" & NL
                 ' Every script name carries the row id, so several carousels on one page don't
