@@ -55,7 +55,7 @@ Partial Public Module cut
             ' are trimmed.
             Dim arr() As String = a.Item("js_condition").ToString.Split(power.NL)
             For i As Integer = 0 To arr.Length - 1
-                If arr(i) <> "" Then
+                If arr(i).Trim <> "" Then
                     Dim current_condition As String = arr(i).Trim
                     ' Each condition line has the form: one marker character, then a control name,
                     ' then text starting at 不 or 为. A line with neither character makes Substring
@@ -294,6 +294,7 @@ Partial Public Module cut
         ' 最后一个黑点Y坐标 
         iBottomEdge = 0
 
+        NewBlackBeginFlag = False
         Dim yiyang As Integer = 0
         Dim isXYvalueNol As Boolean = False
         ' The column-by-column split runs only when the row pass added no region.
