@@ -111,7 +111,7 @@ Partial Public Module cut
                     If a.Item("is_pages_content") = "1" Then
                         code_cs &= "       public int i_" & a.Item("name") & "=0;" & NL
                         code_cs &= "       public int j_" & a.Item("name") & "=0;" & NL
-                        code_cs &= "       public DataTable dt_" & a.Item("name") & ";" & NL
+                        code_cs &= "       public DataTable dt_" & get_data_source_name(dt, a) & ";" & NL
                         code_cs &= "       public int pagesize = " & a.Item("data_top_num") & ";" & NL
                         code_cs &= "       " & NL
                         code_cs &= "       protected void Page_Load(object sender, System.EventArgs e)" & NL
@@ -281,6 +281,7 @@ Partial Public Module cut
                         ResultString &= _space_level & "     // 获取总数据量" & NL
                         ' The alias amount must match the key read from $r after getRow.
                         ResultString &= _space_level & "     $sql=""select count(*) as amount from " & a.Item("data_table").ToString() & " where 1=1"";" & NL
+                        ResultString &= _space_level & "     $tj="""";" & NL
                         If a.Item("data_tj").ToString <> "" Then
                             '有特殊条件约束
                             ResultString &= _space_level & "     $tj.="" " & a.Item("data_tj").ToString() & """;" & NL
@@ -292,7 +293,7 @@ Partial Public Module cut
                         Dim returnString As String = ""
                         For i As Integer = 0 To orginArr.Length - 1
                             Dim orginItem As String = orginArr(i)
-                            If orginItem.IndexOf("_REQUEST") <> -1 Then
+                            If orginItem.IndexOf("_REQUEST") <> -1 AndAlso orginItem.IndexOf("""]") > orginItem.IndexOf("""") Then
                                 Dim element As String = orginItem.Substring(orginItem.IndexOf("""") + 1, orginItem.IndexOf("""]") - orginItem.IndexOf("""") - 1)
                                 If returnString.IndexOf("$_REQUEST[""" & element & """]") = -1 Then
                                     returnString &= element & "="".$_REQUEST[""" & element & """]."".&"
@@ -351,9 +352,9 @@ Partial Public Module cut
                     Else
                         ResultString &= _space_level & "     " & NL
                         If a.Item("data_tj").ToString <> "" Then
-                            ResultString &= _space_level & "     sql=""select * from  SCOTT." & a.Item("data_table") & " where 1=1 " & a.Item("data_tj").ToString & data_order_field_2 & " and rownum <= " & a.Item("data_top_num") & """;" & NL
+                            ResultString &= _space_level & "     sql=""select * from  SCOTT." & a.Item("data_table") & " where 1=1 " & a.Item("data_tj").ToString & " and rownum <= " & a.Item("data_top_num") & data_order_field_2 & """;" & NL
                         Else
-                            ResultString &= _space_level & "     sql=""select * from  SCOTT." & a.Item("data_table") & data_order_field_2 & " and rownum <= " & a.Item("data_top_num") & """;" & NL
+                            ResultString &= _space_level & "     sql=""select * from  SCOTT." & a.Item("data_table") & " where rownum <= " & a.Item("data_top_num") & data_order_field_2 & """;" & NL
                         End If
                         ResultString &= _space_level & "     ResultSet rs_" & a.Item("name") & "=cls_db.OpenSql(sql);" & NL
                         ResultString &= _space_level & "     int i_" & a.Item("name") & "=0;" & NL
@@ -585,6 +586,7 @@ Partial Public Module cut
                         ResultString &= _space_level & "     $page_size = " & a.Item("data_top_num").ToString() & "; " & NL
                         ResultString &= _space_level & "     // 获取总数据量" & NL
                         ResultString &= _space_level & "     $sql=""select count(*) as amount from " & a.Item("data_table").ToString() & " where 1=1"";" & NL
+                        ResultString &= _space_level & "     $tj="""";" & NL
                         If a.Item("data_tj").ToString <> "" Then
                             '有特殊条件约束
                             ResultString &= _space_level & "     $tj.="" " & a.Item("data_tj").ToString() & """;" & NL
@@ -595,7 +597,7 @@ Partial Public Module cut
                         Dim returnString As String = ""
                         For i As Integer = 0 To orginArr.Length - 1
                             Dim orginItem As String = orginArr(i)
-                            If orginItem.IndexOf("_REQUEST") <> -1 Then
+                            If orginItem.IndexOf("_REQUEST") <> -1 AndAlso orginItem.IndexOf("""]") > orginItem.IndexOf("""") Then
                                 Dim element As String = orginItem.Substring(orginItem.IndexOf("""") + 1, orginItem.IndexOf("""]") - orginItem.IndexOf("""") - 1)
                                 If returnString.IndexOf("$_REQUEST[""" & element & """]") = -1 Then
                                     returnString &= element & "="".$_REQUEST[""" & element & """]."".&"
@@ -651,9 +653,9 @@ Partial Public Module cut
                         ResultString &= _space_level & "     " & NL
                         ResultString &= _space_level & "     <%" & NL
                         If a.Item("data_tj").ToString <> "" Then
-                            ResultString &= _space_level & "     sql=""select * from  SCOTT." & a.Item("data_table") & " where 1=1 " & a.Item("data_tj").ToString & data_order_field_2 & " and rownum <= " & a.Item("data_top_num") & """;" & NL
+                            ResultString &= _space_level & "     sql=""select * from  SCOTT." & a.Item("data_table") & " where 1=1 " & a.Item("data_tj").ToString & " and rownum <= " & a.Item("data_top_num") & data_order_field_2 & """;" & NL
                         Else
-                            ResultString &= _space_level & "     sql=""select * from  SCOTT." & a.Item("data_table") & data_order_field_2 & " and rownum <= " & a.Item("data_top_num") & """;" & NL
+                            ResultString &= _space_level & "     sql=""select * from  SCOTT." & a.Item("data_table") & " where rownum <= " & a.Item("data_top_num") & data_order_field_2 & """;" & NL
                         End If
                         ResultString &= _space_level & "     ResultSet rs_" & a.Item("name") & "=cls_db.OpenSql(sql);" & NL
                         ResultString &= _space_level & "     int i_" & a.Item("name") & "=0;" & NL
