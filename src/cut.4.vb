@@ -90,7 +90,7 @@ Partial Public Module cut
         End If
         '------------------------------------------------------
         Dim song_code As String = ""
-        ' Only these extensions produce a script. For .jsp or any extension not listed here, the
+        ' Only these extensions produce a script. For any extension not listed here, the
         ' function returns an empty string. An is_scroll_style value that no Case matches also
         ' yields an empty string.
         Select Case dt_system_set.Rows(0).Item("file_ext")
@@ -152,7 +152,7 @@ Partial Public Module cut
                         song_code &= _space_level & "<script> new Marquee(""" & div_data_ziduan_nuisance & """,2,20," & a("w") & "," & a("h") & ",20,4000,5000,152);</script>" & NL
                 End Select
 
-            Case ".php", ".php(Include)"
+            Case ".php", ".php(Include)", ".jsp", ".jsp(Include)"
                 Select Case a("is_scroll_style").ToString
 
                     Case "Mouseover Scrolling Effect"
