@@ -94,9 +94,8 @@ Partial Public Module cut
 
                     items = a("ctl_items").ToString.Split(power.NL)
                     For i = 0 To items.Length - 1
-                        ' Only empty lines are skipped here, with no Trim, so a line of spaces
-                        ' still goes through Split and needs a |.
-                        If items(i) <> "" Then
+                        ' Empty lines and lines holding only spaces, CR or LF are skipped here.
+                        If items(i).Trim <> "" Then
                             items(i) = items(i).Replace(Chr(13), "")
                             items(i) = items(i).Replace(Chr(10), "")
                             item = items(i).Split("|")
