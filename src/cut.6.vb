@@ -58,9 +58,9 @@ Partial Public Module cut
             Case ".jsp"
                 out &= "<input type=""submit"" name=""" & ctl_name & """ id=""" & ctl_name & """ value=""" & ctl_value & """ style='width:" & a("w") & "px;height:" & a("h") & "px;' />"
             Case ".aspx", ".ascx"
-                out &= "<asp:ImageButton ID=""" & ctl_name & """ runat=""server""  width='" & a("w") & "' height='" & a("h") & "' onclick=""" & ctl_name & "_Click"" style=""position:absolute;width:" & a("w") & "px;height:" & a("h") & "px;background:transparent;border:0px;"" />"
+                out &= "<asp:Button ID=""" & ctl_name & """ runat=""server"" Text=""" & ctl_value & """ width='" & a("w") & "' height='" & a("h") & "' onclick=""" & ctl_name & "_Click"" style=""position:absolute;width:" & a("w") & "px;height:" & a("h") & "px;"" />"
 
-                code_cs &= "    protected void " & ctl_name & "_Click(object sender, ImageClickEventArgs e)" & NL
+                code_cs &= "    protected void " & ctl_name & "_Click(object sender, EventArgs e)" & NL
                 code_cs &= "    {" & NL
                 code_cs &= "        " + a("server_click").ToString & NL
                 code_cs &= "    }" & NL
