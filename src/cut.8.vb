@@ -70,13 +70,16 @@ Partial Public Module cut
         ' function.
         _p2 &= " onblur=""inputBlur_" & get_up_form_id(dt, a) & "('" & _ctl_name & "')"""
         _p3 &= " onkeydown=""keyDown()"""
-        Dim _p4 As String = _p1 & _p2 & _p3
 
+        If js_file.IndexOf("gl_function.js") = -1 Then
+            js_file = js_file & "<script type=""text/javascript"" src=""" & all_path_is_absolute & "js/gl_function.js""></script>" & NL
+        End If
         If a("is_textbox_tip").ToString <> "" Then
             _p1 = "onfocus=""if(this.value=='" & a("is_textbox_tip").ToString & "') this.value='';setFocus('" & _ctl_name & "');"""
         Else
             _p1 = "onfocus=""setFocus('" & _ctl_name & "');"""
         End If
+        Dim _p4 As String = _p1 & _p2 & _p3
         Select Case dt_system_set.Rows(0)("file_ext")
             Case ".htm", ".html", ".htm(Include)", ".html(Include)"
                 _p &= "<input type=""password"" name=""" & _ctl_name & """ id=""" & _ctl_name & """ maxlength=""300"" value=""" & _ctl_value & """ " & _p4 & "/>"
