@@ -135,7 +135,7 @@ Public Class dlg_Special_effects_组合框
         ' item list is edited.
         _dlg.filenames = is_menu_content.Text
 
-        If _dlg.ShowDialog Then
+        If _dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             is_menu_content.Text = _dlg.filenames
         End If
     End Sub

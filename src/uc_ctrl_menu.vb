@@ -165,7 +165,7 @@ Public Class uc_ctrl_menu
     Private Sub bt_menu_content_item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_menu_content_item.Click
         Dim dd As New dlg_menu
         dd.filenames = Me.is_menu_content.Text
-        If dd.ShowDialog() Then
+        If dd.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Me.is_menu_content.Text = dd.filenames
         End If
     End Sub
