@@ -8,7 +8,7 @@ Public Class dlg_code_select_from_ds
         Try
             ' Current throws when the table has no rows; the catch reports that as no selection.
             Dim drv As DataRowView = Bind.Current
-            selectValue = drv("select_code")
+            selectValue = drv("select_code").ToString
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
@@ -76,7 +76,7 @@ Public Class dlg_code_select_from_ds
     Private Sub DataGrid3_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid3.DoubleClick
         Try
             Dim drv As DataRowView = Bind.Current
-            selectValue = drv("select_code")
+            selectValue = drv("select_code").ToString
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
