@@ -13,9 +13,9 @@ Public Class dlg_connet
         Dim col As DataColumn = New DataColumn()
         Dim sql As String = ""
 
-        ' SelectedValue is set only when an item is picked from the bound list. A typed name not
-        ' in the list gives Nothing, which CStr stores as "".
-        data_all._data_base = CStr(database.SelectedValue)
+        ' SelectedValue is set only when an item is picked from the bound list, so the box text
+        ' is stored; it holds either a typed name or the picked item.
+        data_all._data_base = CStr(database.Text)
         data_all._data_ip = ip.Text.Trim()
         data_all._data_password = password.Text.Trim()
         data_all._data_port = port.Text.Trim()
@@ -38,7 +38,7 @@ Public Class dlg_connet
             If jsp.Checked Then clsdb.codetype = "jsp"
             If caspnet.Checked Then clsdb.codetype = "caspnet"
             If caspnet.Checked Then clsdb.codetype = "caspnet"
-            clsdb.database = CStr(database.SelectedValue)
+            clsdb.database = CStr(database.Text)
             clsdb.ip = ip.Text.Trim()
             clsdb.password = password.Text.Trim()
             clsdb.port = port.Text.Trim()
@@ -55,7 +55,7 @@ Public Class dlg_connet
             If jsp.Checked Then clsdb.codetype = "jsp"
             If caspnet.Checked Then clsdb.codetype = "caspnet"
             If caspnet.Checked Then clsdb.codetype = "caspnet"
-            clsdb.database = CStr(database.SelectedValue)
+            clsdb.database = CStr(database.Text)
             clsdb.ip = ip.Text.Trim()
             clsdb.password = password.Text.Trim()
             clsdb.port = port.Text.Trim()
@@ -71,7 +71,7 @@ Public Class dlg_connet
             If jsp.Checked Then clsdb.codetype = "jsp"
             If caspnet.Checked Then clsdb.codetype = "caspnet"
             If caspnet.Checked Then clsdb.codetype = "caspnet"
-            clsdb.database = CStr(database.SelectedValue)
+            clsdb.database = CStr(database.Text)
             clsdb.ip = ip.Text.Trim()
             clsdb.password = password.Text.Trim()
             clsdb.port = port.Text.Trim()
@@ -88,7 +88,7 @@ Public Class dlg_connet
             If jsp.Checked Then clsdb.codetype = "jsp"
             If caspnet.Checked Then clsdb.codetype = "caspnet"
             If caspnet.Checked Then clsdb.codetype = "caspnet"
-            clsdb.database = CStr(database.SelectedValue)
+            clsdb.database = CStr(database.Text)
             clsdb.ip = ip.Text.Trim()
             clsdb.password = password.Text.Trim()
             clsdb.port = port.Text.Trim()
@@ -490,8 +490,7 @@ Public Class dlg_connet
             If jsp.Checked Then clsdb.codetype = "jsp"
             If caspnet.Checked Then clsdb.codetype = "caspnet"
             If caspnet.Checked Then clsdb.codetype = "caspnet"
-            ' Only the SQL2000 branch uses SelectedValue; the other branches use the typed text.
-            clsdb.database = CStr(database.SelectedValue)
+            clsdb.database = CStr(database.Text)
             clsdb.ip = ip.Text.Trim()
             clsdb.password = password.Text.Trim()
             clsdb.port = port.Text.Trim()

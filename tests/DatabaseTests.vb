@@ -56,6 +56,10 @@ Public Class DatabaseTests
         Assert.True(ds.Tables("news").Rows(2)("multi"))
         Assert.False(ds.Tables("news").Rows(0)("FormShow"))
         Assert.Equal(30, CInt(ds.Tables("users").Rows(1)("maxLen")))
+        ' A typed name, not picked from the list, is the database connected as well.
+        data_all.ds_data = New DataSet
+        ConnectDialog("Connect", pick:=False)
+        Assert.Equal("id,title,content,addtime", Fields(data_all.ds_data.Tables("news")))
     End Sub
 
     <Fact>
