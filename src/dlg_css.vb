@@ -86,7 +86,7 @@ Public Class dlg_css
 
         For i = 0 To words.Length - 1
             If words(i) <> "" Then
-                Dim tt() As String = words(i).Split(":")
+                Dim tt() As String = words(i).Split(New Char() {":"c}, 2)
 
                 If tt.Length >= 2 Then
                     ' Each segment after the first starts with the line break written after the
@@ -110,14 +110,12 @@ Public Class dlg_css
                     End If
 
                     If tt(0) = "font-weight" Then
-                        is_bold.Checked = True
+                        is_bold.Checked = (tt(1).Trim = "bold")
                         Continue For
-                    Else
-                        is_bold.Checked = False
                     End If
 
                     If tt(0) = "font-style" Then
-                        italic.Checked = True
+                        italic.Checked = (tt(1).Trim = "italic")
                         Continue For
                     End If
 
@@ -164,17 +162,19 @@ Public Class dlg_css
                         Continue For
                     End If
 
+                    other.Text &= tt(0) & ":" & tt(1) & ";"
+                    Continue For
+
                 End If
 
-                ' The text after the last ";" is usually just a line break, so this often sets
-                ' other to empty. Each match replaces the previous one.
+                ' The text after the last ";" is usually just a line break, which adds nothing.
                 If tt.Length = 1 And tt(0) <> "" Then
                     tt(0) = tt(0).Replace(NL, "")
                     tt(0) = tt(0).Replace(vbLf, "")
                     tt(0) = tt(0).Replace(vbCr, "")
                     tt(0) = tt(0).Trim
 
-                    other.Text = tt(0)
+                    If tt(0) <> "" Then other.Text &= tt(0)
                 End If
 
             End If

@@ -15,6 +15,30 @@ Public Class DialogTests
         Assert.Equal(before.Select(Function(v) CInt(v * 0.5)).ToArray(), New Integer() {r("x"), r("y"), r("w"), r("h")})
     End Sub
 
+    ''' <summary>Advance Setting ▸ the hover style's Set button: the style editor shows the weight, image and custom text of the style.</summary>
+    <Fact>
+    Public Sub Style_editor_shows_the_weight_image_and_custom_text_of_the_style()
+        Dim p = NewSlices(1)
+        Field(Of ToolStripMenuItem)(DivEdit(), "AToolStripMenuItem").PerformClick()
+        ShowTab(p.link_hover)
+        Dim shown As String = Nothing
+        WithDialogs(Sub() Field(Of Button)(p, "Button2").PerformClick(),
+                    Sub(f)
+                        Dim css = TryCast(f, dlg_css)
+                        If css IsNot Nothing Then
+                            shown = css.is_bold.Checked & " " & css.bg_pic.Text & " " & css.other.Text
+                            Click(f, "Cancel")
+                            Exit Sub
+                        End If
+                        CType(f, dlg_linkcss).link_hover_other_css.Text = "font-weight:bold;" & vbCrLf & "background-image: url(http://a/b.png);" & vbCrLf & "cursor:pointer;"
+                        f.BeginInvoke(Sub()
+                                          Field(Of Button)(f, "Button57").PerformClick()
+                                          Click(f, "Cancel")
+                                      End Sub)
+                    End Sub)
+        Assert.Equal("True http://a/b.png cursor:pointer;", shown)
+    End Sub
+
     ''' <summary>The menu item list through the panel's item button: Cancel keeps it, Confirm returns the edited list.</summary>
     <Fact>
     Public Sub Menu_dialog_returns_the_edited_list_only_on_confirm()
