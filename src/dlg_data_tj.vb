@@ -39,6 +39,7 @@ Public Class dlg_data_tj
         data_table.SelectedIndex = 0
         ComboBox1.SelectedIndex = 0
         template_item_field_id.Items.Clear()
+        ComboBox3.Items.Clear()
         dt_table = ds_data.Tables(data_table.Text)
         For i As Integer = 0 To dt_table.Rows.Count - 1
             template_item_field_id.Items.Add(dt_table.Rows(i)("field"))
@@ -51,7 +52,7 @@ Public Class dlg_data_tj
             template_item_field_id.SelectedIndex = 0
         End If
 
-        If _data_view = True Then
+        If _data_view = True AndAlso dt_table.Rows.Count = 0 Then
             Dim sql As String
             If _data_type = "oracle" Then
                 ' Oracle tables are read from the SCOTT schema.
@@ -145,8 +146,14 @@ Public Class dlg_data_tj
                 Else
                     Dim dr As DataRowView = Bind.Current
                     ' The value comes from the grid column that has the same name as the selected
-                    ' field. It is appended unquoted. For example: and age>30
-                    TextBox1.Text &= " and " & template_item_field_id.Text & ComboBox1.Text & dr(template_item_field_id.Text)
+                    ' field. Char and text values are quoted; others are appended unquoted. For
+                    ' example: and age>30
+                    Dim ftype As String = ds_data.Tables(data_table.Text).Rows(template_item_field_id.SelectedIndex)("type").ToString.ToLower()
+                    If ftype.IndexOf("char") <> -1 Or ftype.IndexOf("text") <> -1 Then
+                        TextBox1.Text &= " and " & template_item_field_id.Text & ComboBox1.Text & "'" & dr(template_item_field_id.Text).ToString.Replace("'", "''") & "'"
+                    Else
+                        TextBox1.Text &= " and " & template_item_field_id.Text & ComboBox1.Text & dr(template_item_field_id.Text)
+                    End If
                 End If
             End If
 
@@ -258,7 +265,8 @@ Public Class dlg_data_tj
             template_item_field_id.SelectedIndex = 0
         End If
 
-        If _data_view = True Then
+        ' When the table has fields, setting SelectedIndex above already ran data_refresh.
+        If _data_view = True AndAlso dt_table.Rows.Count = 0 Then
             Dim sql As String
             If _data_type = "oracle" Then
                 sql = "select * from  SCOTT." & data_table.Text
@@ -300,10 +308,10 @@ Public Class dlg_data_tj
 
                         ' Starting with 1=2 makes every appended clause an OR alternative. For
                         ' example: where 1=2 or name like '%ab%' or code like '%ab%'
-                        sql = "select * from " & ds_table & " where 1=2 " & temp
+                        sql = "select * from " & If(_data_type = "oracle", "SCOTT.", "") & ds_table & " where 1=2 " & temp
 
                     Else
-                        sql = "select * from " & ds_table
+                        sql = "select * from " & If(_data_type = "oracle", "SCOTT.", "") & ds_table
                     End If
 
                     Dim Ds As DataTable = data_all.GetDataTable(sql)
@@ -372,6 +380,10 @@ Public Class dlg_data_tj
         End If
 
         If ComboBox2.SelectedIndex = 1 Then
+            ComboBox3.Items.Clear()
+            For i As Integer = 0 To ds_data.Tables(data_table.Text).Rows.Count - 1
+                ComboBox3.Items.Add(ds_data.Tables(data_table.Text).Rows(i)("field"))
+            Next
             ComboBox3.Enabled = True
         End If
 
