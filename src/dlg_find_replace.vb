@@ -2,6 +2,7 @@ Public Class dlg_find_replace
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim i, j As Integer
         Dim replace_num As Integer = 0
+        If TextBox1.Text = "" Then Exit Sub
         ' selected_cut and all_cut share one group box, so only one branch runs.
         If selected_cut.Checked = True Then
             replace_num = 0
@@ -16,18 +17,16 @@ Public Class dlg_find_replace
                 If replace_all.Checked = True Then
                     For j = 0 To (power.dt.Columns.Count - 1)
                         If power.dt.Columns(j).DataType.ToString().IndexOf("System.String") <> -1 Then
-                            ' An empty search text makes String.Replace throw.
+                            ' Only cells that contain the search text add to the total.
+                            If power.dt.Rows(CInt(numbers(i)))(j).ToString().Contains(TextBox1.Text) Then replace_num += 1
                             power.dt.Rows(CInt(numbers(i)))(j) = power.dt.Rows(CInt(numbers(i)))(j).ToString().Replace(TextBox1.Text, TextBox2.Text)
-                            ' This counts cells processed, not matches, so cells left unchanged
-                            ' still add to the total.
-                            replace_num += 1
                         End If
                     Next
                 End If
 
                 If replace_word.Checked = True Then
+                    If power.dt.Rows(CInt(numbers(i)))("word").ToString().Contains(TextBox1.Text) Then replace_num += 1
                     power.dt.Rows(CInt(numbers(i)))("word") = power.dt.Rows(CInt(numbers(i)))("word").ToString().Replace(TextBox1.Text, TextBox2.Text)
-                    replace_num += 1
                 End If
             Next
             MessageBox.Show("Find and Replace " & CStr(replace_num) & " Div!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -38,15 +37,15 @@ Public Class dlg_find_replace
                 If replace_all.Checked = True Then
                     For j = 0 To (power.dt.Columns.Count - 1)
                         If power.dt.Columns(j).DataType.ToString().IndexOf("System.String") <> -1 Then
+                            If power.dt.Rows(i)(j).ToString().Contains(TextBox1.Text) Then replace_num += 1
                             power.dt.Rows(i)(j) = power.dt.Rows(i)(j).ToString().Replace(TextBox1.Text, TextBox2.Text)
-                            replace_num += 1
                         End If
                     Next
                 End If
 
                 If replace_word.Checked = True Then
+                    If power.dt.Rows(i)("word").ToString().Contains(TextBox1.Text) Then replace_num += 1
                     power.dt.Rows(i)("word") = power.dt.Rows(i)("word").ToString().Replace(TextBox1.Text, TextBox2.Text)
-                    replace_num += 1
                 End If
 
             Next
