@@ -192,6 +192,8 @@ Public Class dlg_flash_filesource
                 If c_img_ctrl.CheckBox1.Checked Then
                     has_next = True
                     Panel1.Controls.RemoveAt(i)
+                    If c_img_ctrl.PictureBox1.Image IsNot Nothing Then c_img_ctrl.PictureBox1.Image.Dispose()
+                    c_img_ctrl.Dispose()
                     Exit For
                 End If
             Next

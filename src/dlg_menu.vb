@@ -54,7 +54,7 @@ Public Class dlg_menu
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         For i As Integer = FlowLayoutPanel1.Controls.Count - 1 To 0 Step -1
-            If CType(FlowLayoutPanel1.Controls(i), uc_menu).CheckBox1.Checked Then FlowLayoutPanel1.Controls.RemoveAt(i)
+            If CType(FlowLayoutPanel1.Controls(i), uc_menu).CheckBox1.Checked Then FlowLayoutPanel1.Controls(i).Dispose()
         Next
     End Sub
 
