@@ -84,8 +84,8 @@ Public Class dlg_flash_filesource
                     pic_top = pic_top + c_img_ctrl.Height + 10
                 End If
 
-                c_img_ctrl.Left = pic_left
-                c_img_ctrl.Top = pic_top
+                c_img_ctrl.Left = pic_left + Panel1.AutoScrollPosition.X
+                c_img_ctrl.Top = pic_top + Panel1.AutoScrollPosition.Y
                 pic_left = pic_left + c_img_ctrl.Width + 10
             Next
         End If
@@ -207,8 +207,8 @@ Public Class dlg_flash_filesource
                 pic_top = pic_top + c_img_ctrl.Height + 10
             End If
 
-            c_img_ctrl.Left = pic_left
-            c_img_ctrl.Top = pic_top
+            c_img_ctrl.Left = pic_left + Panel1.AutoScrollPosition.X
+            c_img_ctrl.Top = pic_top + Panel1.AutoScrollPosition.Y
             pic_left = pic_left + c_img_ctrl.Width + 10
         Next
     End Sub

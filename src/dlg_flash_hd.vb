@@ -47,8 +47,8 @@ Public Class dlg_flash_hd
                 pic_left = 0
                 pic_top = pic_top + uc_pic.Height + 10
             End If
-            uc_pic.Left = pic_left
-            uc_pic.Top = pic_top
+            uc_pic.Left = pic_left + Panel1.AutoScrollPosition.X
+            uc_pic.Top = pic_top + Panel1.AutoScrollPosition.Y
             pic_left = pic_left + uc_pic.Width + 10
 
         End If
@@ -63,6 +63,7 @@ Public Class dlg_flash_hd
             For i As Integer = 0 To arrs.Length - 1
                 If arrs(i) <> "" Then
                     Dim uc_pic As uc_pic_list = New uc_pic_list
+                    If IO.File.Exists(arrs(i)) Then
                     Dim fs As IO.FileStream = New IO.FileStream(arrs(i), IO.FileMode.Open, IO.FileAccess.Read)
                     Dim mylen As Integer = CType(fs.Length, Integer)
                     Dim myData As [Byte]() = New [Byte](mylen - 1) {}
@@ -72,6 +73,7 @@ Public Class dlg_flash_hd
                     Dim MS As IO.MemoryStream = New IO.MemoryStream(abt)
                     Dim img As Image = Image.FromStream(MS)
                     uc_pic.PictureBox1.Image = img
+                    End If
                     uc_pic.CheckBox1.Text = arrs(i)
                     Panel1.Controls.Add(uc_pic)
                     If pic_left + uc_pic.Width > Panel1.Width Then
@@ -101,6 +103,9 @@ Public Class dlg_flash_hd
                 If uc_pic.CheckBox1.Checked = True Then
                     boo = True
                     Panel1.Controls.RemoveAt(i)
+                    Dim old_img As Image = uc_pic.PictureBox1.Image
+                    uc_pic.Dispose()
+                    If old_img IsNot Nothing Then old_img.Dispose()
                     Exit For
                 End If
             Next
@@ -111,8 +116,8 @@ Public Class dlg_flash_hd
                 pic_left = 0
                 pic_top = pic_top + uc_pic.Height + 10
             End If
-            uc_pic.Left = pic_left
-            uc_pic.Top = pic_top
+            uc_pic.Left = pic_left + Panel1.AutoScrollPosition.X
+            uc_pic.Top = pic_top + Panel1.AutoScrollPosition.Y
             pic_left = pic_left + uc_pic.Width + 10
         Next
     End Sub
