@@ -25,7 +25,7 @@ Public Class clsMssql
             Dim sqlCon As SqlConnection
             Dim sqladp As SqlDataAdapter
 
-            sqlCon = New SqlConnection("Data Source=" & ip & If(String.IsNullOrEmpty(port) OrElse port = "1433", "", "," & port) & ";database=" & database & ";user id=" & username & ";pwd=" & password)
+            sqlCon = New SqlConnection("Data Source=" & ip & mssql_port(port) & ";database=" & database & ";user id=" & username & ";pwd=" & password)
 
             sqladp = New SqlDataAdapter(sql, sqlCon)
 

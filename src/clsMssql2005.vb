@@ -28,7 +28,7 @@ Public Class clsMssql2005
             Dim sqlCon As SqlConnection
             Dim sqladp As SqlDataAdapter
 
-            sqlCon = New SqlConnection("Data Source=" & ip & If(String.IsNullOrEmpty(port) OrElse port = "1433", "", "," & port) & ";database=" & database & ";user id=" & username & ";pwd=" & password)
+            sqlCon = New SqlConnection("Data Source=" & ip & mssql_port(port) & ";database=" & database & ";user id=" & username & ";pwd=" & password)
 
             sqladp = New SqlDataAdapter(sql, sqlCon)
 
@@ -50,7 +50,7 @@ Public Class clsMssql2005
     ''' </summary>
     Public Function ExecuteSql(ByVal sql As String) As Boolean
         Dim cmd As SqlCommand
-        SqlCon = New SqlConnection("Data Source=" & ip & If(String.IsNullOrEmpty(port) OrElse port = "1433", "", "," & port) & ";Database=" & database & ";User Id=" & username & ";Pwd=" & password)
+        SqlCon = New SqlConnection("Data Source=" & ip & mssql_port(port) & ";Database=" & database & ";User Id=" & username & ";Pwd=" & password)
         cmd = New SqlCommand(sql, SqlCon)
         Try
             If SqlCon.State = ConnectionState.Open Then SqlCon.Close()

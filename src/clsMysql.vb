@@ -25,7 +25,7 @@ Public Class clsMysql
             Dim sqlCon As MySqlConnection
             Dim sqladp As MySqlDataAdapter
 
-            sqlCon = New MySqlConnection("Persist Security Info=False;database=" & database & ";server=" & ip & ";user id=" & username & ";Password=" & password & If(String.IsNullOrEmpty(port), "", ";port=" & port))
+            sqlCon = New MySqlConnection("Persist Security Info=False;database=" & database & ";server=" & ip & ";user id=" & username & ";Password=" & password & mysql_port(port))
 
             sqladp = New MySqlDataAdapter(sql, sqlCon)
 
@@ -52,7 +52,7 @@ Public Class clsMysql
             Dim sqlCon As MySqlConnection
             Dim sqladp As MySqlDataAdapter
 
-            sqlCon = New MySqlConnection("Persist Security Info=False;database=" & database & ";server=" & ip & ";user id=" & username & ";Password=" & password & If(String.IsNullOrEmpty(port), "", ";port=" & port))
+            sqlCon = New MySqlConnection("Persist Security Info=False;database=" & database & ";server=" & ip & ";user id=" & username & ";Password=" & password & mysql_port(port))
 
             sqladp = New MySqlDataAdapter(sql, sqlCon)
 

@@ -11,6 +11,16 @@ Public Module data_all
     Public ds_data As New DataSet
     Public dlg_out As New dlg_out
     Public dlg_out_edit As New dlg_out_edit
+
+    ''' <summary>",port" after an SQL Server name; left out when empty or the default 1433, so a named instance is still looked up.</summary>
+    Public Function mssql_port(ByVal port As String) As String
+        Return If(String.IsNullOrEmpty(port) OrElse port = "1433", "", "," & port)
+    End Function
+
+    ''' <summary>";port=" for a MySQL connection string; left out when empty.</summary>
+    Public Function mysql_port(ByVal port As String) As String
+        Return If(String.IsNullOrEmpty(port), "", ";port=" & port)
+    End Function
 #Region "获得指定的数据类型"
     ''' <summary>
     ''' Returns the stored type only when it is one of the five names tested below; any other value
@@ -49,7 +59,7 @@ Public Module data_all
             If _data_type = "mysql" Then
                 Dim conn As New MySql.Data.MySqlClient.MySqlConnection( _
       "Persist Security Info=False;database=" + _data_base + ";server=" + _data_ip _
-       + ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true" + If(String.IsNullOrEmpty(_data_port), "", ";port=" + _data_port))
+       + ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true" + mysql_port(_data_port))
 
                 Dim dpMyPe As New MySql.Data.MySqlClient.MySqlDataAdapter(sql, conn)
                 ' Fill skips start records and keeps up to size. For example, start 20 and size 10
@@ -63,7 +73,7 @@ Public Module data_all
             End If
             If _data_type = "mssql" Then
                 Dim conn As New SqlClient.SqlConnection( _
-         "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+         "Data Source=" + _data_ip + mssql_port(_data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
                 Dim dp_mssql As New SqlClient.SqlDataAdapter(sql, conn)
                 dp_mssql.Fill(ds_data, start, size, table)
                 conn.Close()
@@ -71,7 +81,7 @@ Public Module data_all
             End If
             If _data_type = "sql2005" Then
                 Dim conn As New SqlClient.SqlConnection( _
-         "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+         "Data Source=" + _data_ip + mssql_port(_data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
                 Dim dp_mssql As New SqlClient.SqlDataAdapter(sql, conn)
                 dp_mssql.Fill(ds_data, start, size, table)
                 conn.Close()
@@ -112,7 +122,7 @@ Public Module data_all
             If _data_type = "mysql" Then
                 Dim conn As New MySql.Data.MySqlClient.MySqlConnection( _
        "Persist Security Info=False;database=" + _data_base + ";server=" + _data_ip + _
-       ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true;CHARSET=utf8" + If(String.IsNullOrEmpty(_data_port), "", ";port=" + _data_port))
+       ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true;CHARSET=utf8" + mysql_port(_data_port))
                 ' The connection is opened here so that SET NAMES runs in the same session as the
                 ' query that follows.
                 conn.Open()
@@ -128,7 +138,7 @@ Public Module data_all
             End If
             If _data_type = "mssql" Then
                 Dim conn As New SqlClient.SqlConnection( _
-      "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+      "Data Source=" + _data_ip + mssql_port(_data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
                 Dim dp_mssql As New SqlClient.SqlDataAdapter(sql, conn)
                 dp_mssql.Fill(dt)
                 conn.Close()
@@ -136,7 +146,7 @@ Public Module data_all
             End If
             If _data_type = "sql2005" Then
                 Dim conn As New SqlClient.SqlConnection( _
-     "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+     "Data Source=" + _data_ip + mssql_port(_data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
                 Dim dp_mssql As New SqlClient.SqlDataAdapter(sql, conn)
                 dp_mssql.Fill(dt)
                 conn.Close()
@@ -191,7 +201,7 @@ Public Module data_all
         If _data_type = "mysql" Then
             Dim conn As New MySql.Data.MySqlClient.MySqlConnection( _
   "Persist Security Info=False;database=" + _data_base + ";server=" + _data_ip _
-   + ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true" + If(String.IsNullOrEmpty(_data_port), "", ";port=" + _data_port))
+   + ";user id=" + _data_username + ";Password=" + _data_password + ";Allow Zero Datetime=true" + mysql_port(_data_port))
             Dim dpMyPe As New MySql.Data.MySqlClient.MySqlCommand(sql, conn)
             Try
                 If conn.State = ConnectionState.Open Then
@@ -208,7 +218,7 @@ Public Module data_all
         End If
         If _data_type = "mssql" Then
             Dim conn As New SqlClient.SqlConnection( _
-  "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+  "Data Source=" + _data_ip + mssql_port(_data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
             Dim dp_mssql As New SqlClient.SqlCommand(sql, conn)
             Try
                 If conn.State = ConnectionState.Open Then
@@ -225,7 +235,7 @@ Public Module data_all
         End If
         If _data_type = "sql2005" Then
             Dim conn As New SqlClient.SqlConnection( _
-  "Data Source=" + _data_ip + If(String.IsNullOrEmpty(_data_port) OrElse _data_port = "1433", "", "," + _data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
+  "Data Source=" + _data_ip + mssql_port(_data_port) + ";database=" + _data_base + ";user id=" + _data_username + ";pwd=" + _data_password)
             Dim dp_mssql As New SqlClient.SqlCommand(sql, conn)
             Try
                 If conn.State = ConnectionState.Open Then
