@@ -31,6 +31,11 @@ Public Class dlg_pic_select
         Dim ipos As Integer = -106
         Dim arrStrPic() As String
         Dim ipos_top As Integer = 5
+        Do While Panel1.Controls.Count > 0
+            Dim oldCtl As Control = Panel1.Controls(0)
+            If TypeOf oldCtl Is uc_pic AndAlso DirectCast(oldCtl, uc_pic).PictureBox1.Image IsNot Nothing Then DirectCast(oldCtl, uc_pic).PictureBox1.Image.Dispose()
+            oldCtl.Dispose()
+        Loop
         Panel1.Controls.Clear()
         If selectedPath = "" Then Exit Sub
         arrStrPic = Directory.GetFiles(selectedPath)
@@ -39,8 +44,8 @@ Public Class dlg_pic_select
 
         For counter = 0 To arrStrPic.GetUpperBound(0)  '循环
             Dim filleinfo As New System.IO.FileInfo(arrStrPic(counter))
-            ' The extension match is case-sensitive, so ".JPG" or ".PNG" files are not listed.
-            If filleinfo.Extension = ".jpg" Or filleinfo.Extension = ".gif" Or filleinfo.Extension = ".bmp" Or filleinfo.Extension = ".png" Or filleinfo.Extension = ".jpeg" Then
+            ' The extension match ignores case, so ".JPG" or ".PNG" files are listed too.
+            If filleinfo.Extension.ToLowerInvariant() = ".jpg" Or filleinfo.Extension.ToLowerInvariant() = ".gif" Or filleinfo.Extension.ToLowerInvariant() = ".bmp" Or filleinfo.Extension.ToLowerInvariant() = ".png" Or filleinfo.Extension.ToLowerInvariant() = ".jpeg" Then
 
 
                 Dim pici As New uc_pic
@@ -151,7 +156,8 @@ Public Class dlg_pic_select
     End Sub
 
     Private Sub dlg_pic_select_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is cancelled so the instance and its fields survive between uses.
+        ' Closing a modeless form is cancelled so the instance and its fields survive between uses.
+        If Me.Modal Then Return
         e.Cancel = True
         Me.Hide()
     End Sub
@@ -178,6 +184,7 @@ Public Class dlg_pic_select
     End Sub
 
     Public Sub ok_return()
+        If selectedFile = "" Then Return
         If dt_system_set.Rows(0)("path_is_absolute") = "1" Then
             ' Example: site_path "C:\site", selectedFile "C:\site\img\a.jpg" gives "\img\a.jpg",
             ' then "img/a.jpg", and returns "/img/a.jpg". The relative form gives "../img/a.jpg".
