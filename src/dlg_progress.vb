@@ -35,6 +35,9 @@ Public Class dlg_progress
 
         For Each dr As DataRow In result_datatable.Rows
             Application.DoEvents()
+            If is_out_cancel = True Then
+                Exit Sub
+            End If
             Label1.Text = "Generating " & dr("id").ToString
             ' Value is set before counting up, so it stays from zero to the row count less one.
             ProgressBar1.Value = i
