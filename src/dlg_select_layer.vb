@@ -10,14 +10,14 @@ Public Class dlg_select_layer
     Private old_y As Integer 'Canvas y坐标
 
     ''' <summary>
-    ''' Restores the viewer position saved at load. OK only if a slice is selected, so Cancel with a
-    ''' selection still returns OK.
+    ''' Restores the viewer position saved at load. OK only if OK was pressed and a slice is selected,
+    ''' so Cancel with a selection returns Cancel.
     ''' </summary>
     Private Sub dlg_select_layer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Ctl_cut1._x = old_x
         Ctl_cut1._y = old_y
 
-        If Me._select_cut <> "" Then
+        If Me._select_cut <> "" AndAlso Me.DialogResult = DialogResult.OK Then
             Me.DialogResult = DialogResult.OK
         Else
             Me.DialogResult = DialogResult.Cancel
