@@ -56,6 +56,9 @@ Public Class dlg_show_pic
             e.Graphics.DrawString(t.Cells(i).Text, f, Brushes.Yellow, t.Cells(i).x + 5, t.Cells(i).y + 5)
         Next
 
+        p.Dispose()
+        f.Dispose()
+
     End Sub
 
     Private Sub dlg_show_pic_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
