@@ -31,8 +31,8 @@ Partial Public Class ctl_cut
                 End If
                 If dt.Rows(i).Item("select") = True Then
                     ' flag_select_index holds selected row indexes wrapped in commas, such as
-                    ' ",2,5,", so the commas around i keep index 2 from matching inside 12.
-                    flag_select_index = flag_select_index.Replace("," & i & ",", ",")
+                    ' ",2,5,". The removed index goes, and later ones move down with their rows.
+                    flag_select_index = shift_select_index(flag_select_index, i)
                     dt.Rows.Remove(dt.Rows(i))
                     is_break = True
                     Exit For

@@ -81,7 +81,7 @@ Public Class dlg_tab
                             End If
                         End If
                         If dt.Rows(i)("select") = True Then
-                            flag_select_index = flag_select_index.Replace("," & i & ",", ",")
+                            flag_select_index = shift_select_index(flag_select_index, i)
 
                             dt.Rows.Remove(dt.Rows(i))
                             is_exit = True
@@ -308,6 +308,7 @@ Public Class dlg_tab
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If Me.TabControl1.SelectedTab Is Nothing Then Exit Sub
 
         If MessageBox.Show("Do you want to delete this table page?", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
             Do
@@ -393,8 +394,14 @@ Public Class dlg_tab
     ''' Checks come first, so nothing is written when any caption is empty or repeated.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim retag As New System.Collections.Generic.Dictionary(Of System.Data.DataRow, String)
         For i As Integer = 0 To Me.TabControl1.TabPages.Count - 1
             Dim uc_tab_item_all1 As uc_tab_item_all = CType(Me.TabControl1.TabPages(i).Controls(0), uc_tab_item_all)
+            If uc_tab_item_all1.Uc_tab_item1.caption.Text.Contains(",") Or uc_tab_item_all1.Uc_tab_item1.url.Text.Contains(",") Then
+                Me.Label1.Text = "Title and link can't contain ','!"
+                uc_tab_item_all1.Uc_tab_item1.caption.Focus()
+                Exit Sub
+            End If
             If uc_tab_item_all1.Uc_tab_item1.caption.Text = "" Then
                 Me.Label1.Text = "Please input title!"
                 uc_tab_item_all1.Uc_tab_item1.caption.Focus()
@@ -423,9 +430,9 @@ Public Class dlg_tab
 
             For j As Integer = 0 To dt.Rows.Count - 1
                 ' Rows are tagged with the tab's old text, which is the match key. They must be
-                ' retagged before the page text is overwritten below, or the rows are orphaned.
+                ' matched before the page text is overwritten below, or the rows are orphaned.
                 If dt.Rows(j)("is_html_tab_item_father").ToString() = is_html_tab_item_father And dt.Rows(j)("is_html_tab_item_caption").ToString() = Me.TabControl1.TabPages(i).Text Then
-                    dt.Rows(j)("is_html_tab_item_caption") = uc_tab_item_all1.Uc_tab_item1.caption.Text
+                    retag(dt.Rows(j)) = uc_tab_item_all1.Uc_tab_item1.caption.Text
 
                 End If
             Next
@@ -434,6 +441,10 @@ Public Class dlg_tab
 
         Next
 
+
+        For Each kv As System.Collections.Generic.KeyValuePair(Of System.Data.DataRow, String) In retag
+            kv.Key("is_html_tab_item_caption") = kv.Value
+        Next
 
         save_dt()
         Me.Label1.Text = "Modify success!"

@@ -524,4 +524,20 @@ Partial Public Module power
             MessageBox.Show(ex.Message, "Information", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Drops the removed index from a comma list of row indices and moves the later indices down
+    ''' by one, so they still point at the same rows.
+    ''' </summary>
+    Public Function shift_select_index(ByVal list As String, ByVal removed As Integer) As String
+        Dim result As String = ""
+        If list.StartsWith(",") Then result = ","
+        For Each s As String In list.Split(CChar(","))
+            Dim n As Integer
+            If s = "" OrElse Not Integer.TryParse(s, n) OrElse n = removed Then Continue For
+            If n > removed Then n -= 1
+            result &= n & ","
+        Next
+        Return result
+    End Function
 End Module
