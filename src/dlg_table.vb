@@ -10,8 +10,8 @@ Public Class dlg_table
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If data_table.SelectedItem IsNot Nothing Then
             table_name = data_table.GetItemText(data_table.SelectedItem)
-            ' Confirm always returns an empty tj with the chosen table name.
-            tj = ""
+            ' Confirm returns the built condition in tj with the chosen table name.
+            tj = TextBox1.Text
         Else
             MessageBox.Show("Please select a table!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
