@@ -35,8 +35,8 @@ Public Class dlg_table_add
             For i As Integer = 0 To dt.Rows.Count - 1
                 data_table.Items.Add(dt.Rows(i)("name"))
             Next
-            ' Needs at least one row in "tables", or index 0 is out of range.
-            data_table.SelectedIndex = 0
+            ' Select the first table only when "tables" has at least one row.
+            If data_table.Items.Count > 0 Then data_table.SelectedIndex = 0
             flag_init = True
             is_load = True
         End If
