@@ -19,6 +19,9 @@ Public Class dlg_text_eidt1
     Private Sub dlg_text_eidt1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Load runs before the form is first shown, so htmlText must already be set by then.
         Me.TextEditorControl1.Text = Me.htmlText
+        Me.TextEditorControl1.Document.HighlightingStrategy = ICSharpCode.TextEditor.Document.HighlightingStrategyFactory.CreateHighlightingStrategy("XML")
+        Me.TextEditorControl1.Document.HighlightingStrategy = ICSharpCode.TextEditor.Document.HighlightingStrategyFactory.CreateHighlightingStrategy("JavaScript")
+        Me.TextEditorControl1.Document.HighlightingStrategy = ICSharpCode.TextEditor.Document.HighlightingStrategyFactory.CreateHighlightingStrategy("HTML")
         With power.dt_system_set
             ' Needs at least one row in dt_system_set, or Rows(0) throws; a file_ext that matches
             ' no case falls through with nothing done.
@@ -35,9 +38,6 @@ Public Class dlg_text_eidt1
             End Select
         End With
 
-        Me.TextEditorControl1.Document.HighlightingStrategy = ICSharpCode.TextEditor.Document.HighlightingStrategyFactory.CreateHighlightingStrategy("XML")
-        Me.TextEditorControl1.Document.HighlightingStrategy = ICSharpCode.TextEditor.Document.HighlightingStrategyFactory.CreateHighlightingStrategy("JavaScript")
-        Me.TextEditorControl1.Document.HighlightingStrategy = ICSharpCode.TextEditor.Document.HighlightingStrategyFactory.CreateHighlightingStrategy("HTML")
     End Sub
 
 
