@@ -123,6 +123,7 @@ Public Class Column
         g.DrawLine(p, Me.p2, Me.p4)
 
         g.DrawLine(p, Me.p3, Me.p4)
+        p.Dispose()
 
         For n = 0 To td.Count - 1
             td.Item(n).draw(g)
@@ -265,6 +266,7 @@ Public Class Row
         g.DrawLine(p, Me.p2, Me.p4)
 
         g.DrawLine(p, Me.p3, Me.p4)
+        p.Dispose()
 
         For n = 0 To td.Count - 1
             td.Item(n).draw(g)
@@ -366,6 +368,7 @@ End Class
         g.DrawLine(p, Me.p2, Me.p4)
 
         g.DrawLine(p, Me.p3, Me.p4)
+        p.Dispose()
 
     End Sub
 
