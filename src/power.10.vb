@@ -111,7 +111,7 @@ Partial Public Module power
             If file_path <> "" Then
                 '============切取各模块图片========================
                 If is_out_cancel Then Return False
-                If dlg.out_pic.Checked Then
+                If is_out_pic Then
                     If tmp <> "" Then
                         If Directory.Exists(file_path & "\images\" & tmp) = False Then MkDir(file_path & "\images\" & tmp)
                     Else
@@ -142,7 +142,7 @@ Partial Public Module power
                 Case ".aspx"
                     CreateTextFile(out_file_name)
                     writeText(out_file_name, 1, div_content)
-                    If dlg.out_cs.Checked Then
+                    If is_out_code Then
                         ' The template is read from the program folder. Its {file_name} and
                         ' {code_cs} placeholders are filled before it is written next to the page
                         ' as a .cs file.
@@ -155,7 +155,7 @@ Partial Public Module power
                 Case ".ascx"
                     CreateTextFile(out_file_name)
                     writeText(out_file_name, 1, div_content)
-                    If dlg.out_cs.Checked Then
+                    If is_out_code Then
                         Dim resx As String = ReadTextFile(System.Windows.Forms.Application.StartupPath & "\web.ascx.cs.bin")
                         CreateTextFile(out_file_name & ".cs")
                         resx = resx.Replace("{file_name}", tmp)
@@ -190,7 +190,7 @@ Partial Public Module power
         ' them.
         out_swf(file_path)
 
-        out_div1 = is_error
+        out_div1 = Not is_error
     End Function
 
     ''' <summary>
@@ -358,7 +358,7 @@ Partial Public Module power
             Dim out_file_html As String
             ' Only the file name is kept, so the page lands directly in copy_path.
             out_file_html = out_file_name.Substring(out_file_name.LastIndexOfAny("\/".ToCharArray()) + 1)
-            If File.Exists(out_file_html) Then
+            If File.Exists(copy_path & "\" & out_file_html) Then
                 If MessageBox.Show("File: " & out_file_html & " has existed in the current location. Do you want to overwrite?", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then
                     Return False
                 End If
@@ -369,7 +369,7 @@ Partial Public Module power
         out_js(file_path)
         out_swf(file_path)
 
-        out_div2 = is_error
+        out_div2 = Not is_error
     End Function
 
     ''' <summary>
