@@ -66,7 +66,7 @@ Partial Public Class ctl_cut
         Else
             Dim dt As DataTable
             dt = GetDataTableFromDataTable(power.dt, "is_html_tab_item='1' and " & _
-            "is_html_tab_item_father='" & _is_html_tab_item_father & "' and is_html_tab_item_caption='" & _is_html_tab_item_caption & "'", "")
+            "is_html_tab_item_father='" & _is_html_tab_item_father & "' and is_html_tab_item_caption='" & _is_html_tab_item_caption.Replace("'", "''") & "'", "")
             out_pic(dt, Me, div_name, False)
         End If
 
@@ -81,7 +81,7 @@ Partial Public Class ctl_cut
         Else
             Dim dt As DataTable
             dt = GetDataTableFromDataTable(power.dt, "is_html_tab_item='1' and " & _
-                "is_html_tab_item_father='" & _is_html_tab_item_father & "' and is_html_tab_item_caption='" & _is_html_tab_item_caption & "'", "")
+                "is_html_tab_item_father='" & _is_html_tab_item_father & "' and is_html_tab_item_caption='" & _is_html_tab_item_caption.Replace("'", "''") & "'", "")
             out_pic(dt, Me, div_name, True)
         End If
     End Sub

@@ -26,7 +26,7 @@ Partial Public Module power
         ' With a tab item shown, only rows of that tab item match; otherwise tab-item rows are
         ' excluded.
         If cut._is_show_tab_item Then
-            str = " and is_html_tab_item='1' and is_html_tab_item_father='" & cut._is_html_tab_item_father & "' and is_html_tab_item_caption='" & cut._is_html_tab_item_caption & "'"
+            str = " and is_html_tab_item='1' and is_html_tab_item_father='" & CStr(cut._is_html_tab_item_father).Replace("'", "''") & "' and is_html_tab_item_caption='" & CStr(cut._is_html_tab_item_caption).Replace("'", "''") & "'"
         Else
             str = " and is_html_tab_item<>'1'"
 
@@ -88,21 +88,21 @@ Partial Public Module power
         ElseIf Not cut._is_show_cut_bg And Not cut._is_show_cut_img And Not cut._is_show_cut_data_table And Not cut._is_show_cut_control And Not cut._is_show_cut_field Then
             dtn = GetDataTableFromDataTable(1, dt, "x<" & m.X / percent & " and x+w>" & m.X / percent & " and y<" & m.Y / percent & " and y+h>" & m.Y / percent & " and level in (" & dtgv_view & ") and cut_is_show='1' and design_is_visible = '1'" & str, "area asc")
         Else
-            ' Each enabled filter overwrites dtn, so only the last enabled one (field, then
-            ' control, data table, background, image) decides the result.
+            ' Each enabled filter is tried in turn (image, background, data table, control,
+            ' field) until one finds a row, so a row matching any enabled filter counts.
             If cut._is_show_cut_img Then
                 dtn = GetDataTableFromDataTable(1, dt, "x<" & m.X / percent & " and x+w>" & m.X / percent & " and y<" & m.Y / percent & " and y+h>" & m.Y / percent & " and level in (" & dtgv_view & ") and cut_is_show='1' and design_is_visible = '1' and is_img=true" & str, "area asc")
             End If
-            If cut._is_show_cut_bg Then
+            If cut._is_show_cut_bg AndAlso (dtn Is Nothing OrElse dtn.Rows.Count = 0) Then
                 dtn = GetDataTableFromDataTable(1, dt, "x<" & m.X / percent & " and x+w>" & m.X / percent & " and y<" & m.Y / percent & " and y+h>" & m.Y / percent & " and level in (" & dtgv_view & ") and cut_is_show='1' and design_is_visible = '1' and is_bg_out=true" & str, "area asc")
             End If
-            If cut._is_show_cut_data_table Then
+            If cut._is_show_cut_data_table AndAlso (dtn Is Nothing OrElse dtn.Rows.Count = 0) Then
                 dtn = GetDataTableFromDataTable(1, dt, "x<" & m.X / percent & " and x+w>" & m.X / percent & " and y<" & m.Y / percent & " and y+h>" & m.Y / percent & " and level in (" & dtgv_view & ") and cut_is_show='1' and design_is_visible = '1' and data_table<>''" & str, "area asc")
             End If
-            If cut._is_show_cut_control Then
+            If cut._is_show_cut_control AndAlso (dtn Is Nothing OrElse dtn.Rows.Count = 0) Then
                 dtn = GetDataTableFromDataTable(1, dt, "x<" & m.X / percent & " and x+w>" & m.X / percent & " and y<" & m.Y / percent & " and y+h>" & m.Y / percent & " and level in (" & dtgv_view & ") and cut_is_show='1' and design_is_visible = '1'  and (is_textbox = '1' Or is_textarea = '1' Or is_label = '1' Or is_combox = '1' Or is_radio = '1' Or is_data_list = '1' Or is_button_img = '1' Or is_checkbox = '1' Or is_data_repeater = '1' Or is_password = '1')" & str, "area asc")
             End If
-            If cut._is_show_cut_field Then
+            If cut._is_show_cut_field AndAlso (dtn Is Nothing OrElse dtn.Rows.Count = 0) Then
                 dtn = GetDataTableFromDataTable(1, dt, "x<" & m.X / percent & " and x+w>" & m.X / percent & " and y<" & m.Y / percent & " and y+h>" & m.Y / percent & " and level in (" & dtgv_view & ") and cut_is_show='1' and design_is_visible = '1'  and (template_item_field_title <> '' or img_field<>'')" & str, "area asc")
             End If
         End If

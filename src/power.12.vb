@@ -18,7 +18,7 @@ Partial Public Module power
         Dim str_tab As String = ""
         ' On a tab item, only regions of the same tab father and caption can be hit.
         If cut._is_show_tab_item = True Then
-            str_tab = " and is_html_tab_item='1' and is_html_tab_item_father='" & cut._is_html_tab_item_father & "' and is_html_tab_item_caption='" & cut._is_html_tab_item_caption & "'"
+            str_tab = " and is_html_tab_item='1' and is_html_tab_item_father='" & cut._is_html_tab_item_father & "' and is_html_tab_item_caption='" & cut._is_html_tab_item_caption.Replace("'", "''") & "'"
         End If
         For i As Integer = 0 To dt.Rows.Count - 1
             ' Area is recomputed before each query so that sorting on "area asc" puts the smallest

@@ -103,7 +103,7 @@ Partial Public Module power
         ' is_tab_item now holds "1" or "0", which converts to True or False here.
         If is_tab_item Then
             ' A tab item looks for its parent only among regions of the same tab page and caption.
-            dtx = GetDataTableFromDataTable(1, dt, "is_html_tab_item='1' and is_html_tab_item_father='" + is_html_tab_item_father + "' and is_html_tab_item_caption='" + is_html_tab_item_caption + "' and x<=" & new_x & " and y<=" & new_y & " and x+w>=" & new_x + new_w & " and y+h>=" & new_y + new_h & "", "level desc")
+            dtx = GetDataTableFromDataTable(1, dt, "is_html_tab_item='1' and is_html_tab_item_father='" + is_html_tab_item_father + "' and is_html_tab_item_caption='" + is_html_tab_item_caption.Replace("'", "''") + "' and x<=" & new_x & " and y<=" & new_y & " and x+w>=" & new_x + new_w & " and y+h>=" & new_y + new_h & "", "level desc")
         Else
             ' Regions that fully enclose the new one, deepest first. The first row becomes the
             ' parent.
@@ -249,7 +249,7 @@ Partial Public Module power
         Dim strid, str_tab_item As String
         str_tab_item = ""
         If cut._is_show_tab_item Then
-            str_tab_item = " and is_html_tab_item='1' and is_html_tab_item_father='" & cut._is_html_tab_item_father & "' and is_html_tab_item_caption='" & cut._is_html_tab_item_caption & "'"
+            str_tab_item = " and is_html_tab_item='1' and is_html_tab_item_father='" & cut._is_html_tab_item_father & "' and is_html_tab_item_caption='" & cut._is_html_tab_item_caption.Replace("'", "''") & "'"
         End If
 
         strid = ","
@@ -279,7 +279,7 @@ Partial Public Module power
         For i As Integer = 0 To dt.Rows.Count - 1
             Select_item = True
             If cut._is_show_tab_item Then
-                str_tab_item_1 = " and is_html_tab_item='1' and is_html_tab_item_father='" & cut._is_html_tab_item_father & "' and is_html_tab_item_caption='" & cut._is_html_tab_item_caption & "'"
+                str_tab_item_1 = " and is_html_tab_item='1' and is_html_tab_item_father='" & cut._is_html_tab_item_father & "' and is_html_tab_item_caption='" & cut._is_html_tab_item_caption.Replace("'", "''") & "'"
                 ' Rows outside the shown tab are skipped before the reset at the end, so their
                 ' select flag stays as it was.
                 If dt.Rows(i)("is_html_tab_item").ToString = "0" Or Not dt.Rows(i)("is_html_tab_item_father").ToString = cut._is_html_tab_item_father Or Not dt.Rows(i)("is_html_tab_item_caption").ToString = cut._is_html_tab_item_caption Then

@@ -955,7 +955,7 @@ Public Class uc_div_edit
 
         Dim dt_now As DataTable
         If Ctl_cut1._is_show_tab_item Then
-            dt_now = GetDataTableFromDataTable(dt, "is_html_tab_item='1' and is_html_tab_item_father='" & Ctl_cut1._is_html_tab_item_father & "' and is_html_tab_item_caption='" & Ctl_cut1._is_html_tab_item_caption & "'", "")
+            dt_now = GetDataTableFromDataTable(dt, "is_html_tab_item='1' and is_html_tab_item_father='" & Ctl_cut1._is_html_tab_item_father & "' and is_html_tab_item_caption='" & Ctl_cut1._is_html_tab_item_caption.Replace("'", "''") & "'", "")
         Else
             dt_now = GetDataTableFromDataTable(dt, "is_html_tab_item<>'1'", "")
         End If
@@ -1006,7 +1006,7 @@ Public Class uc_div_edit
             ' This is the same row filter as in refresh_tree, so node Tags and dt_now rows come
             ' from one set: the tab items of the current father and caption, or all non-tab rows.
             If Ctl_cut1._is_show_tab_item Then
-                dt_now = GetDataTableFromDataTable(dt, "is_html_tab_item='1' and is_html_tab_item_father='" & Ctl_cut1._is_html_tab_item_father & "' and is_html_tab_item_caption='" & Ctl_cut1._is_html_tab_item_caption & "'", "")
+                dt_now = GetDataTableFromDataTable(dt, "is_html_tab_item='1' and is_html_tab_item_father='" & Ctl_cut1._is_html_tab_item_father & "' and is_html_tab_item_caption='" & Ctl_cut1._is_html_tab_item_caption.Replace("'", "''") & "'", "")
             Else
                 dt_now = GetDataTableFromDataTable(dt, "is_html_tab_item<>'1'", "")
             End If
@@ -1172,7 +1172,7 @@ Public Class uc_div_edit
         Else
 
             Dim dt_now As DataTable
-            dt_now = GetDataTableFromDataTable(dt, "is_html_tab_item='1' and is_html_tab_item_father='" & Ctl_cut1._is_html_tab_item_father & "' and is_html_tab_item_caption='" & Ctl_cut1._is_html_tab_item_caption & "'", "")
+            dt_now = GetDataTableFromDataTable(dt, "is_html_tab_item='1' and is_html_tab_item_father='" & Ctl_cut1._is_html_tab_item_father & "' and is_html_tab_item_caption='" & Ctl_cut1._is_html_tab_item_caption.Replace("'", "''") & "'", "")
             out_pic(dt_now, Ctl_cut1, div_name, False)
         End If
     End Sub
@@ -1184,7 +1184,7 @@ Public Class uc_div_edit
             out_pic(dt_now, Ctl_cut1, div_name, True)
         Else
             Dim dt_now As DataTable
-            dt_now = GetDataTableFromDataTable(dt, "is_html_tab_item='1' and is_html_tab_item_father='" & Ctl_cut1._is_html_tab_item_father & "' and is_html_tab_item_caption='" & Ctl_cut1._is_html_tab_item_caption & "'", "")
+            dt_now = GetDataTableFromDataTable(dt, "is_html_tab_item='1' and is_html_tab_item_father='" & Ctl_cut1._is_html_tab_item_father & "' and is_html_tab_item_caption='" & Ctl_cut1._is_html_tab_item_caption.Replace("'", "''") & "'", "")
             out_pic(dt_now, Ctl_cut1, div_name, True)
         End If
 
@@ -1453,7 +1453,7 @@ Du:
         ' current tab item's rows.
         If Not PasteDiv(Ctl_cut1._is_html_tab_item_caption, Ctl_cut1._is_html_tab_item_father) Then
             Dim dt_new As DataTable
-            dt_new = GetDataTableFromDataTable(dt, "is_html_tab_item='1' and is_html_tab_item_father='" & Ctl_cut1._is_html_tab_item_father & "' and is_html_tab_item_caption='" & Ctl_cut1._is_html_tab_item_caption & "'", "")
+            dt_new = GetDataTableFromDataTable(dt, "is_html_tab_item='1' and is_html_tab_item_father='" & Ctl_cut1._is_html_tab_item_father & "' and is_html_tab_item_caption='" & Ctl_cut1._is_html_tab_item_caption.Replace("'", "''") & "'", "")
 
             power.refresh_tree(dt_new, Uc_property1.lbl_tip, TreeView1, Nothing)
         End If
