@@ -134,6 +134,7 @@ Partial Public Module power
 
     '——粘贴神兽——
     Public Function PasteDiv(ByVal Ctl_cut1 As ctl_cut) As Boolean
+        Dim dlg As dlg_Paste = Nothing
         Try
             Dim PL As String = ""
             PL = My.Computer.Clipboard.GetText
@@ -141,7 +142,7 @@ Partial Public Module power
                 Return False
             End If
 
-            Dim dlg As New dlg_Paste
+            dlg = New dlg_Paste
             If dlg.ShowDialog <> Windows.Forms.DialogResult.OK Then Return False
 
             ' Removes every occurrence of the marker, not only the leading one.
@@ -267,6 +268,8 @@ Partial Public Module power
         Catch ex As Exception
             WriteErr(ex, "")
             Return False
+        Finally
+            If dlg IsNot Nothing Then dlg.Dispose()
         End Try
     End Function
 
