@@ -31,7 +31,11 @@ Partial Public Module power
             AddHandler RARNET.Decompressor.Unpacking, AddressOf InProgress
             ' The archive is deleted only after UnPackAll returns. If it throws, the loop stops
             ' and the file stays.
-            Unpac.UnPackAll(str_path)
+            Try
+                Unpac.UnPackAll(str_path)
+            Finally
+                RemoveHandler RARNET.Decompressor.Unpacking, AddressOf InProgress
+            End Try
             Unpac = Nothing
 
             File.Delete(paths(i))
