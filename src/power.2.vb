@@ -326,6 +326,7 @@ Partial Public Module power
 
                         strid = strid & dt.Rows(i)("id") & ","
                         dt.Rows(i)("select") = True
+                        flag_select_index = flag_select_index & i & ","
                         Select_item = False
 
                     End If
