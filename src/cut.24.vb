@@ -45,7 +45,7 @@ Partial Public Module cut
         ' CSS. The fraction is made by prefixing "0.", so 80 gives "FILTER:alpha(opacity=80);
         ' -moz-opacity:0.80;opacity: 0.80;".
         If a("is_menu_FILTER_alpha").ToString <> "100" Then
-            menu_alpha = "FILTER:alpha(opacity=" & a("is_menu_FILTER_alpha") & "); -moz-opacity:0." & a("is_menu_FILTER_alpha") & ";opacity: 0." & a("is_menu_FILTER_alpha") & ";"
+            menu_alpha = "FILTER:alpha(opacity=" & a("is_menu_FILTER_alpha") & "); -moz-opacity:0." & a("is_menu_FILTER_alpha").ToString.PadLeft(2, "0"c) & ";opacity: 0." & a("is_menu_FILTER_alpha").ToString.PadLeft(2, "0"c) & ";"
         End If
         If a("is_menu_font_bold").ToString = "1" Then
             ' display:none keeps the pop-up hidden until script shows it. The absolute position

@@ -389,6 +389,9 @@ Partial Public Module power
                                     ' strip starts at 60.
                                     Dim dp As New Point(0, out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("now_h"))
                                     gr.DrawImage(bmp_src, dp)
+                                    gr.Dispose()
+                                    g.Dispose()
+                                    bmp_src.Dispose()
                                     CSS_css = CSS_css & "    background-position:0px -" & out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("now_h") & "px;" & NL
                                     ' now_h advances by the slice height, which is also the strip
                                     ' height drawn above.
@@ -423,6 +426,9 @@ Partial Public Module power
                                     ' the rule is "-12px 0px" and now_w becomes 16.
                                     Dim dp As New Point(out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("now_w"), 0)
                                     gr.DrawImage(bmp_src, dp)
+                                    gr.Dispose()
+                                    g.Dispose()
+                                    bmp_src.Dispose()
 
                                     CSS_css = CSS_css & "    background-position:-" & out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("now_w") & "px 0px;" & NL
                                     out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("now_w") = out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("now_w") + tmp_dt.Rows(i).Item("w")
@@ -451,6 +457,9 @@ Partial Public Module power
                                     ' now_h becomes 70.
                                     Dim dp As New Point(out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("w") - tmp_dt.Rows(i).Item("w"), out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("now_h"))
                                     gr.DrawImage(bmp_src, dp)
+                                    gr.Dispose()
+                                    g.Dispose()
+                                    bmp_src.Dispose()
                                     CSS_css = CSS_css & "    background-position:-" & out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("w") - tmp_dt.Rows(i).Item("w") & "px -" & out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("now_h") & "px;" & NL
                                     out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("now_h") = out_bgs.dt_tj.Rows(out_bgs.now_dt_tj_index).Item("now_h") + tmp_dt.Rows(i).Item("h")
                                 End If
@@ -483,7 +492,7 @@ Partial Public Module power
                         Case Else
                             CSS_css = CSS_css & "    text-align:left;" & NL
                     End Select
-                    If tmp_dt.Rows(0).Item("is_textbox").ToString = "1" Or tmp_dt.Rows(0).Item("is_password").ToString = "1" Or tmp_dt.Rows(0).Item("is_textarea").ToString = "1" Or tmp_dt.Rows(0).Item("is_combox").ToString = "1" Or tmp_dt.Rows(0).Item("is_button_img").ToString = "1" Or tmp_dt.Rows(0).Item("is_label").ToString = "1" Or tmp_dt.Rows(0).Item("is_radio").ToString = "1" Or tmp_dt.Rows(0).Item("is_checkbox").ToString = "1" Then
+                    If tmp_dt.Rows(i).Item("is_textbox").ToString = "1" Or tmp_dt.Rows(i).Item("is_password").ToString = "1" Or tmp_dt.Rows(i).Item("is_textarea").ToString = "1" Or tmp_dt.Rows(i).Item("is_combox").ToString = "1" Or tmp_dt.Rows(i).Item("is_button_img").ToString = "1" Or tmp_dt.Rows(i).Item("is_label").ToString = "1" Or tmp_dt.Rows(i).Item("is_radio").ToString = "1" Or tmp_dt.Rows(i).Item("is_checkbox").ToString = "1" Then
 
                     Else
                         If tmp_dt.Rows(i).Item("border_color").ToString <> "" Then
@@ -510,7 +519,7 @@ Partial Public Module power
                     ' Opacity is written in three forms for different browsers. For example, 60
                     ' gives alpha(opacity=60), -moz-opacity:0.60 and opacity: 0.60.
                     If tmp_dt.Rows(i).Item("FILTER_alpha").ToString <> "100" Then
-                        CSS_css = CSS_css & "     FILTER:alpha(opacity=" & tmp_dt.Rows(i).Item("FILTER_alpha") & "); -moz-opacity:0." & tmp_dt.Rows(i).Item("FILTER_alpha") & ";opacity: 0." & tmp_dt.Rows(i).Item("FILTER_alpha") & ";" & NL
+                        CSS_css = CSS_css & "     FILTER:alpha(opacity=" & tmp_dt.Rows(i).Item("FILTER_alpha") & "); -moz-opacity:0." & tmp_dt.Rows(i).Item("FILTER_alpha").ToString.PadLeft(2, "0"c) & ";opacity: 0." & tmp_dt.Rows(i).Item("FILTER_alpha").ToString.PadLeft(2, "0"c) & ";" & NL
                     End If
 
                     If check_up_div_filter(dt, tmp_dt.Rows(i)) = True Then
@@ -581,6 +590,7 @@ Partial Public Module power
                         out_css = out_css & add_word_begin_word(tmp_dt.Rows(i).Item("link_normal_other_css").ToString, "    ")
                         out_css = out_css & "}" & NL & NL
                         out_css = out_css & classname & ":visited{" & NL
+                        out_css = out_css & CSS_css
                         If tmp_dt.Rows(i).Item("link_visited").ToString <> "" Then
                             out_css = out_css & "    color:" & tmp_dt.Rows(i).Item("link_visited") & ";" & NL
                         End If
@@ -596,7 +606,6 @@ Partial Public Module power
                             Case "Hide Underline only when the Mouse Hovers over It."
                                 out_css = out_css & "    text-decoration: underline;" & NL
                         End Select
-                        out_css = out_css & CSS_css
                         out_css = out_css & add_word_begin_word(tmp_dt.Rows(i).Item("link_visited_other_css").ToString, "    ")
 
                         out_css = out_css & "}" & NL & NL
