@@ -160,7 +160,7 @@ Partial Public Module power
             If dt_result.Rows.Count <= 0 Then
                 Exit Do
             Else
-                dt_result_sub = GetDataTableFromDataTable(1, dt, "x<=" & dt_result.Rows(0).Item("x") & " and y<=" & dt_result.Rows(0).Item("y") & " and x+w>=" & dt_result.Rows(0).Item("x") + dt_result.Rows(0).Item("w") & " and y+h>=" & dt_result.Rows(0).Item("y") + dt_result.Rows(0).Item("h") & " and id<>" & dt_result.Rows(0).Item("id"), "area asc")
+                dt_result_sub = GetDataTableFromDataTable(1, dt, "x<=" & dt_result.Rows(0).Item("x") & " and y<=" & dt_result.Rows(0).Item("y") & " and x+w>=" & dt_result.Rows(0).Item("x") + dt_result.Rows(0).Item("w") & " and y+h>=" & dt_result.Rows(0).Item("y") + dt_result.Rows(0).Item("h") & " and id<>" & dt_result.Rows(0).Item("id") & " and is_deal=1", "area asc")
                 If dt_result_sub.Rows.Count > 0 Then
                     tmp_level = dt_result_sub.Rows(0).Item("level") + 1
                     tmp_rootid = ""

@@ -1,7 +1,7 @@
 Partial Public Module power
 
     Public function get_count(ByVal old_dt As DataTable, ByVal tj As String) 
-        Dim old_dt1 As DataTable = GetDataTableFromDataTable(dt, tj, "")
+        Dim old_dt1 As DataTable = GetDataTableFromDataTable(old_dt, tj, "")
         Return old_dt1.Rows.Count
     End Function
 
@@ -337,7 +337,7 @@ Partial Public Module power
                 old_dts = GetDataTableFromDataTable(1, dt, "x<=" & old_dt1.Rows(0).Item("x") & " and y<=" & old_dt1.Rows(0).Item("y") & _
                                                     " and x+w>=" & old_dt1.Rows(0).Item("x") + old_dt1.Rows(0).Item("w") & _
                                                     " and y+h>=" & old_dt1.Rows(0).Item("y") + old_dt1.Rows(0).Item("h") & _
-                                                    " and id<>" & old_dt1.Rows(0).Item("id"), "area asc")
+                                                    " and id<>" & old_dt1.Rows(0).Item("id") & " and is_deal=1", "area asc")
                 If old_dts.Rows.Count > 0 Then
 
                     level = old_dts.Rows(0).Item("level") + 1
