@@ -117,7 +117,7 @@ Partial Public Module power
 
 
             ' The menu top code is written before the region's opening tag. Its bottom counterpart
-            ' is written after the scroll wrapper is closed, so the menu encloses the whole
+            ' is written before the scroll wrapper is closed, so the menu encloses the whole
             ' region.
             If drr("is_menu").ToString = "1" Then
                 output = output & create_is_menu_content_code_top(dt, space_level, div_name, drr)
@@ -256,8 +256,8 @@ Partial Public Module power
                             Dim space_hide As String = ""
                             If check_buttom_is_have_swf_switch(dt, drr) = False Then
                                 output = output & NL & space_level & "     <!--{program_" & div_name & "_" & ds & "}start-->" & NL
-                                div_static_code = div_static_code & NL & space_hide & "       int j_" & drr("name") & "=i_" & drr("name") & "+" & drr("data_top_num").ToString & ";" & NL
-                                div_static_code = div_static_code & space_hide & "     while (i_" & drr("name") & "<j_" & drr("name") & " && dt_" & ds & ".Rows.Count>i_" & drr("name") & "){ " & NL
+                                div_static_code = div_static_code & NL & space_hide & "       int j_" & drr("name") & "=i_" & ds & "+" & drr("data_top_num").ToString & ";" & NL
+                                div_static_code = div_static_code & space_hide & "     while (i_" & ds & "<j_" & drr("name") & " && dt_" & ds & ".Rows.Count>i_" & ds & "){ " & NL
                                 div_static_code = div_static_code & space_hide & "         string item_" & div_name & "_" & drr("name") & "=tmplate_item_" & div_name & "_" & drr("name") & ";" & NL
                             End If
                         Case ".php", ".php(Include)"
@@ -717,6 +717,10 @@ Partial Public Module power
                 output = output & NL & space_level & "<script>set_style_now_link(""link_" & drr("name") & """,""link_" & drr("name") & "_now_url_css"");</script>"
             End If
 
+            If drr("is_menu").ToString = "1" Then
+                output = output & create_is_menu_content_code_bottom(dt, space_level, div_name, drr)
+            End If
+
             ' This closes the wrapper opened at the top of the loop for children of a scrolling
             ' parent. Each style must close exactly what its opening case wrote: </td></tr> for
             ' vertical styles and </td> for horizontal ones.
@@ -753,10 +757,6 @@ Partial Public Module power
 
                 output = output & create_is_scroll_code(dt, div_name, space_level, drr)
 
-            End If
-
-            If drr("is_menu").ToString = "1" Then
-                output = output & create_is_menu_content_code_bottom(dt, space_level, div_name, drr)
             End If
         Next
 
