@@ -241,6 +241,7 @@ Partial Module power
         ' Waiting after the streams are read ensures the output file is complete before deal_png
         ' copies it.
         p.WaitForExit()
+        p.Dispose()
         If output.Length <> 0 Then Return output
         If errors.Length <> 0 Then Return errors
         Return ""
@@ -374,6 +375,8 @@ Partial Module power
                         WriteErr(eer, "")
                     End Try
             End Select
+            desG.Dispose()
+            desImage.Dispose()
         End If
         Return True
     End Function
@@ -443,6 +446,8 @@ Partial Module power
                         out_pics(dt_captions_id, desImage, file_path, tmp, lbl, pb)
                     End If
                 Next
+                desG.Dispose()
+                desImage.Dispose()
 
 
             Else
