@@ -92,6 +92,7 @@ Partial Module power
             ' Reached only after an export ran, since every cancel returns earlier.
             Dim dlg_tip_ok As New dlg_tip_ok
             dlg_tip_ok.ShowDialog()
+            dlg_tip_ok.Dispose()
             Return True
       End Function
 
