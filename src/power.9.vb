@@ -1144,6 +1144,9 @@ Partial Public Module power
                     tmp_content = tmp_content & "if($keyword!="""")" & "{" & NL
                     tmp_content = tmp_content & "  $tj=$tj."" and (title like '%"".addslashes($keyword).""%' or content like '%"".addslashes($keyword).""%')"";" & NL
                     tmp_content = tmp_content & "}" & NL
+                    tmp_content = tmp_content & "if($cataid!="""")" & "{" & NL
+                    tmp_content = tmp_content & "  $tj=$tj."" and cataid="".intval($cataid);" & NL
+                    tmp_content = tmp_content & "}" & NL
                     tmp_content = tmp_content + "" & NL
                     tmp_content = tmp_content + "" & NL
                     tmp_content = tmp_content & "$sql.=$tj;" & NL
