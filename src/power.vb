@@ -84,8 +84,8 @@ Partial Public Module power
     Public _property_select_tab_index As Integer = 0
     Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
     Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Int32
-    Private Declare Function GetTempPath Lib "kernel32" Alias "GetTempPathA" (ByVal nBufferLength As Long, ByVal lpBuffer As String) As Long
-    Public Declare Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal lpszUrl As String, ByVal dwFlags As Long, ByVal dwReserved As Long) As Long
+    Private Declare Function GetTempPath Lib "kernel32" Alias "GetTempPathA" (ByVal nBufferLength As Int32, ByVal lpBuffer As String) As Int32
+    Public Declare Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal lpszUrl As String, ByVal dwFlags As Int32, ByVal dwReserved As Int32) As Int32
     Public Const FLAG_ICC_FORCE_CONNECTION = &H1
 
     Public ds As DataSet = New DataSet()
@@ -200,6 +200,7 @@ Partial Public Module power
         Catch ex As Exception
             MessageBox.Show("There are problems with your design document, please check it!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Application.Exit()
+            Return
         End Try
         dt = ds.Tables("design")
         dt_system_set = ds.Tables("system_set")
@@ -248,7 +249,7 @@ Partial Public Module power
             Next
             Return new_dt
         Catch ex As Exception
-            WriteErr(ex, sql)
+            WriteErr(ex, condition)
             ' When the filter or sort fails, the source table itself is returned, not a copy.
             Return old_dt
         End Try
@@ -268,6 +269,7 @@ Partial Public Module power
             conn.Close()
             Return True
         Catch ex As Exception
+            conn.Close()
             WriteErr(ex, sql)
             Return False
         End Try
@@ -293,7 +295,9 @@ Partial Public Module power
             ' len counts bytes in the system default code page, so a double-byte character uses
             ' two. The ellipsis is appended after the cut.
             bytestr = System.Text.Encoding.Default.GetBytes(str.ToCharArray)
-            Return System.Text.Encoding.Default.GetString(bytestr, 0, len) + "…"
+            Dim chars(len) As Char
+            Dim n As Integer = System.Text.Encoding.Default.GetDecoder().GetChars(bytestr, 0, len, chars, 0, False)
+            Return New String(chars, 0, n) + "…"
         Else
             Return str
         End If
@@ -461,7 +465,7 @@ Partial Public Module power
             ' The parent is the deepest existing region whose rectangle contains the new one, with
             ' shared edges allowed. A tab item only nests inside regions of the same tab father
             ' and caption.
-            dt_top = GetDataTableFromDataTable(1, dt, "is_html_tab_item='1' and is_html_tab_item_father='" & is_html_tab_item_father & "' and is_html_tab_item_caption='" & is_html_tab_item_caption & "' and x<=" & tmp_x & " and y<=" & tmp_y & " and x+w>=" & tmp_x + tmp_w & " and y+h>=" & tmp_y + tmp_h & "", "level desc")
+            dt_top = GetDataTableFromDataTable(1, dt, "is_html_tab_item='1' and is_html_tab_item_father='" & is_html_tab_item_father.Replace("'", "''") & "' and is_html_tab_item_caption='" & is_html_tab_item_caption.Replace("'", "''") & "' and x<=" & tmp_x & " and y<=" & tmp_y & " and x+w>=" & tmp_x + tmp_w & " and y+h>=" & tmp_y + tmp_h & "", "level desc")
         Else
             dt_top = GetDataTableFromDataTable(1, dt, "x<=" & tmp_x & " and y<=" & tmp_y & " and x+w>=" & tmp_x + tmp_w & " and y+h>=" & tmp_y + tmp_h & "", "level desc")
         End If
