@@ -13,7 +13,8 @@ Public Module repeater
         dt_repeater_index -= 1
         If dt_repeater_index >= 0 Then
             '去重做上一步
-            power.dt = dt_array(dt_repeater_index)
+            power.dt.Clear()
+            power.dt.Merge(CType(dt_array(dt_repeater_index), DataTable))
         Else
             ' Repeated undo stays on the oldest snapshot instead of going below zero.
             dt_repeater_index = 0
@@ -24,7 +25,8 @@ Public Module repeater
         dt_repeater_index += 1
         If dt_repeater_index < dt_array.Count Then
             '去重做下一步
-            power.dt = dt_array(dt_repeater_index)
+            power.dt.Clear()
+            power.dt.Merge(CType(dt_array(dt_repeater_index), DataTable))
         Else
             ' Repeated redo stays on the newest snapshot.
             dt_repeater_index = dt_array.Count - 1
@@ -146,6 +148,10 @@ Public Module repeater1
     End Function
     Public Sub put_operation(ByVal cata As String, ByVal id As String, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer)
         Dim dr As DataRow
+        Dim i As Integer
+        For i = dt_rp.Rows.Count - 1 To 0 Step -1
+            If dt_rp.Rows(i)("status") = 1 Then dt_rp.Rows.RemoveAt(i)
+        Next
         dr = dt_rp.NewRow
         dr("cata") = cata
         dr("id") = id
