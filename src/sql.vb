@@ -44,7 +44,7 @@ Class cls_sql
     Public Function IsEmpty(ByVal tablename) As Boolean
         Dim sql As String = "select count(*) as num from " & tablename
         Dim dt As DataTable = GetDataTable(sql)
-        If dt.Rows(0).Item("num") = 0 Then
+        If dt.Rows.Count > 0 AndAlso dt.Rows(0).Item("num") = 0 Then
             Return True
         End If
         Return False
@@ -265,11 +265,11 @@ Class cls_sql
 
         If maxwidth > datagrid.TableStyles(0).GridColumnStyles(col).Width And datagrid.TableStyles(0).GridColumnStyles(col).MappingName <> "id" Then
 
-            g.Dispose()
-
             datagrid.TableStyles(0).GridColumnStyles(col).Width = maxwidth
 
         End If
+
+        g.Dispose()
 
     End Sub
 End Class
