@@ -35,6 +35,7 @@ Public Class swf_jquery_right_round_dot
                     Dim _str_value() As String = _value(x).Split("|")
                     Dim _src As String
                     If _str_value.Length = 1 Then
+                        _str_value = New String() {"", "", _value(x)}
                         _src = _value(x)
                     Else
                         _src = _str_value(2)
@@ -83,6 +84,7 @@ Public Class swf_jquery_right_round_dot
                             Dim _str_value() As String = _value(x).Split("|")
                             Dim _src As String
                             If _str_value.Length = 1 Then
+                                _str_value = New String() {"", "", _value(x)}
                                 _src = _value(x)
                             Else
                                 _src = _str_value(2)
@@ -125,13 +127,13 @@ Public Class swf_jquery_right_round_dot
                             ' become %26 and the id pair is joined with %26 instead of a second
                             ' "?".
                             If a("data_link").ToString.IndexOf("?") <> -1 Then
-                                _link = """" & a("data_link").ToString.Replace("&", "%26") & "%26" & a("template_item_field_id") & "=" & """+dt_" & data_name & ".Rows[i][""" & a("link_field") & """]"
+                                _link = a("data_link").ToString.Replace("&", "%26") & "%26" & a("template_item_field_id") & "=" & """+dt_" & data_name & ".Rows[i][""" & a("link_field") & """]+"""
                             Else
                                 ' A "?id=value" pair is added only when both the id parameter name
                                 ' and the link field are set. Otherwise data_link is used as it
                                 ' stands.
                                 If (a("template_item_field_id") <> "") And (a("link_field") <> "") Then
-                                    _link = """" & a("data_link") & "?" & a("template_item_field_id") & "=" & """+dt_" & data_name & ".Rows[i][""" & a("link_field") & """]"
+                                    _link = a("data_link") & "?" & a("template_item_field_id") & "=" & """+dt_" & data_name & ".Rows[i][""" & a("link_field") & """]+"""
                                 Else
                                     _link = "" & a("data_link")
                                 End If
