@@ -58,13 +58,13 @@ Public Class swf_pixviewer
                     ' is added for them, so the three lists stay the same length.
                     mytext = mytext + _space_level + "        	  if rs_" & data_source_name & "(""" & a("img_field") & """) <> """" then" + NL
                     mytext = mytext + _space_level + "     	         imgUrl = imgUrl & """ & a("upload_path") & """ & rs_" & data_source_name & "(""" & a("img_field") & """) & ""|""" + NL
-                    mytext = mytext + _space_level + "     	         imgtext = imgtext & rs_" & data_source_name & "(""" & a("template_item_field_title") & """) & ""|""" + NL
+                    mytext = mytext + _space_level + "     	         imgtext = imgtext & Replace(rs_" & data_source_name & "(""" & a("template_item_field_title") & """) & """", """""""", """") & ""|""" + NL
                     If a("data_link").ToString <> "" Then
                         ' The base link already has a query string, so the next parameter is
                         ' joined with "%26" rather than a raw "&". A raw "&" would be read as the
                         ' start of a new FlashVars variable and cut the link short.
                         If a("data_link").ToString.IndexOf("?") <> -1 Then
-                            mytext_link = """" & a("data_link") & "%26" & a("template_item_field_id") & "=" & """ & rs_" & data_source_name & "(""" & a("link_field") & """)"
+                            mytext_link = """" & a("data_link").ToString.Replace("&", "%26") & "%26" & a("template_item_field_id") & "=" & """ & rs_" & data_source_name & "(""" & a("link_field") & """)"
                         Else
                             mytext_link = """" & a("data_link") & "?" & a("template_item_field_id") & "=" & """ & rs_" & data_source_name & "(""" & a("link_field") & """)"
                         End If
@@ -124,7 +124,7 @@ Public Class swf_pixviewer
                     ' caption strip as textheight. The same values are also passed on the embed
                     ' tag for browsers that do not use the object tag.
                     mytext = mytext + _space_level + "     document.write('<param name=""FlashVars"" value=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"">'); " + NL
-                    mytext = mytext + _space_level + "     document.write('<embed src=""pixviewer.swf"" wmode=""opaque"" FlashVars=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"" menu=""false"" bgcolor=""#" & s_bgcolor & """ quality=""high"" width=""'+ focus_width +'"" height=""'+ focus_height +'"" allowScriptAccess=""sameDomain"" type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" />'); document.write('</object>');" + NL
+                    mytext = mytext + _space_level + "     document.write('<embed src=""pixviewer.swf"" wmode=""opaque"" FlashVars=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"" menu=""false"" bgcolor=""#" & s_bgcolor & """ quality=""high"" width=""'+ focus_width +'"" height=""'+ swf_height +'"" allowScriptAccess=""sameDomain"" type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" />'); document.write('</object>');" + NL
                     mytext = mytext + _space_level + "     </script>" + NL
                 End If
             ElseIf file_ext = ".aspx" _
@@ -190,7 +190,7 @@ Public Class swf_pixviewer
                     mytext = mytext + _space_level + "     document.write('<param name=""allowScriptAccess"" value=""sameDomain""><param name=""movie"" value=""pixviewer.swf""><param name=""quality"" value=""high""><param name=""bgcolor"" value=""#" & s_bgcolor & """>'); " + NL
                     mytext = mytext + _space_level + "     document.write('<param name=""menu"" value=""false""><param name=wmode value=""opaque"">'); " + NL
                     mytext = mytext + _space_level + "     document.write('<param name=""FlashVars"" value=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"">'); " + NL
-                    mytext = mytext + _space_level + "     document.write('<embed src=""pixviewer.swf"" wmode=""opaque"" FlashVars=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"" menu=""false"" bgcolor=""#" & s_bgcolor & """ quality=""high"" width=""'+ focus_width +'"" height=""'+ focus_height +'"" allowScriptAccess=""sameDomain"" type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" />'); document.write('</object>');" + NL
+                    mytext = mytext + _space_level + "     document.write('<embed src=""pixviewer.swf"" wmode=""opaque"" FlashVars=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"" menu=""false"" bgcolor=""#" & s_bgcolor & """ quality=""high"" width=""'+ focus_width +'"" height=""'+ swf_height +'"" allowScriptAccess=""sameDomain"" type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" />'); document.write('</object>');" + NL
 
 
                     mytext = mytext + _space_level + "     </script>" + NL
@@ -208,11 +208,11 @@ Public Class swf_pixviewer
                     mytext = mytext + _space_level + "         while($r_" & data_source_name & "=$db->fetch_row($result_" & a("name") & ")){" + NL
                     mytext = mytext + _space_level + "        	  if($r_" & data_source_name & "[""" & a("img_field") & """] != """"){" + NL
                     mytext = mytext + _space_level + "     	         $imgUrl = $imgUrl . """ & a("upload_path") & """ . $r_" & data_source_name & "[""" & a("img_field") & """] . ""|"";" + NL
-                    mytext = mytext + _space_level + "     	         $imgtext = $imgtext . $r_" & data_source_name & "[""" & a("template_item_field_title") & """] . ""|"";" + NL
+                    mytext = mytext + _space_level + "     	         $imgtext = $imgtext . str_replace('""', '', $r_" & data_source_name & "[""" & a("template_item_field_title") & """]) . ""|"";" + NL
 
                     If a("data_link").ToString <> "" Then
                         If a("data_link").ToString.IndexOf("?") <> -1 Then
-                            mytext_link = """" & a("data_link") & "%26" & a("template_item_field_id") & "=" & """ . $r_" & data_source_name & "[""" & a("link_field") & """]"
+                            mytext_link = """" & a("data_link").ToString.Replace("&", "%26") & "%26" & a("template_item_field_id") & "=" & """ . $r_" & data_source_name & "[""" & a("link_field") & """]"
                         Else
                             mytext_link = """" & a("data_link") & "?" & a("template_item_field_id") & "=" & """ . $r_" & data_source_name & "[""" & a("link_field") & """]"
                         End If
@@ -249,7 +249,7 @@ Public Class swf_pixviewer
                     mytext = mytext + _space_level + "     document.write('<param name=""allowScriptAccess"" value=""sameDomain""><param name=""movie"" value=""pixviewer.swf""><param name=""quality"" value=""high""><param name=""bgcolor"" value=""#" & s_bgcolor & """>'); " + NL
                     mytext = mytext + _space_level + "     document.write('<param name=""menu"" value=""false""><param name=wmode value=""opaque"">'); " + NL
                     mytext = mytext + _space_level + "     document.write('<param name=""FlashVars"" value=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"">'); " + NL
-                    mytext = mytext + _space_level + "     document.write('<embed src=""pixviewer.swf"" wmode=""opaque"" FlashVars=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"" menu=""false"" bgcolor=""#" & s_bgcolor & """ quality=""high"" width=""'+ focus_width +'"" height=""'+ focus_height +'"" allowScriptAccess=""sameDomain"" type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" />'); document.write('</object>');" + NL
+                    mytext = mytext + _space_level + "     document.write('<embed src=""pixviewer.swf"" wmode=""opaque"" FlashVars=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"" menu=""false"" bgcolor=""#" & s_bgcolor & """ quality=""high"" width=""'+ focus_width +'"" height=""'+ swf_height +'"" allowScriptAccess=""sameDomain"" type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" />'); document.write('</object>');" + NL
 
                     mytext = mytext + _space_level + "     </script>" + NL
                 End If
@@ -295,7 +295,7 @@ Public Class swf_pixviewer
                     mytext = mytext + _space_level + "     document.write('<param name=""allowScriptAccess"" value=""sameDomain""><param name=""movie"" value=""pixviewer.swf""><param name=""quality"" value=""high""><param name=""bgcolor"" value=""#" & s_bgcolor & """>'); " + NL
                     mytext = mytext + _space_level + "     document.write('<param name=""menu"" value=""false""><param name=wmode value=""opaque"">'); " + NL
                     mytext = mytext + _space_level + "     document.write('<param name=""FlashVars"" value=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"">'); " + NL
-                    mytext = mytext + _space_level + "     document.write('<embed src=""pixviewer.swf"" wmode=""opaque"" FlashVars=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"" menu=""false"" bgcolor=""#" & s_bgcolor & """ quality=""high"" width=""'+ focus_width +'"" height=""'+ focus_height +'"" allowScriptAccess=""sameDomain"" type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" />'); document.write('</object>');" + NL
+                    mytext = mytext + _space_level + "     document.write('<embed src=""pixviewer.swf"" wmode=""opaque"" FlashVars=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"" menu=""false"" bgcolor=""#" & s_bgcolor & """ quality=""high"" width=""'+ focus_width +'"" height=""'+ swf_height +'"" allowScriptAccess=""sameDomain"" type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" />'); document.write('</object>');" + NL
 
                     mytext = mytext + _space_level + "     </script>" + NL
                 End If
@@ -399,7 +399,7 @@ Public Class swf_pixviewer
         mytext = mytext + _space_level + "     document.write('<param name=""allowScriptAccess"" value=""sameDomain""><param name=""movie"" value=""pixviewer.swf""><param name=""quality"" value=""high""><param name=""bgcolor"" value=""#" & s_bgcolor & """>'); " + NL
         mytext = mytext + _space_level + "     document.write('<param name=""menu"" value=""false""><param name=wmode value=""opaque"">'); " + NL
         mytext = mytext + _space_level + "     document.write('<param name=""FlashVars"" value=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"">'); " + NL
-        mytext = mytext + _space_level + "     document.write('<embed src=""pixviewer.swf"" wmode=""opaque"" FlashVars=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"" menu=""false"" bgcolor=""#" & s_bgcolor & """ quality=""high"" width=""'+ focus_width +'"" height=""'+ focus_height +'"" allowScriptAccess=""sameDomain"" type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" />'); document.write('</object>');" + NL
+        mytext = mytext + _space_level + "     document.write('<embed src=""pixviewer.swf"" wmode=""opaque"" FlashVars=""pics='+pics+'&links='+links+'&texts='+texts+'&borderwidth='+focus_width+'&borderheight='+focus_height+'&textheight='+text_height+'"" menu=""false"" bgcolor=""#" & s_bgcolor & """ quality=""high"" width=""'+ focus_width +'"" height=""'+ swf_height +'"" allowScriptAccess=""sameDomain"" type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" />'); document.write('</object>');" + NL
         mytext = mytext + _space_level + "     </script>" + NL
 
         Return mytext
