@@ -98,10 +98,11 @@ Partial Public Class systemSet
     Private Sub loadFile(ByVal tt As String)
         Try
             ' tt must start with "\" because it is appended directly to the startup folder.
-            ' template_file is set before the read, so it names this file even when the read
-            ' fails.
-            template_file = Application.StartupPath & tt
-            RichTextBox1.Text = power.ReadTextFile(template_file)
+            ' template_file is set only after the read succeeds, so a failed read keeps the
+            ' previous file.
+            Dim path As String = Application.StartupPath & tt
+            RichTextBox1.Text = power.ReadTextFile(path)
+            template_file = path
             Label33.Text = tt & " has been opened."
         Catch ex As Exception
             power.WriteErr(ex, "")
