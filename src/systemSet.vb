@@ -167,7 +167,7 @@ Partial Public Class systemSet
             str += "      margin:0px;" & NL
             ' For example, a font_size of 12 writes "font-size: 12px;".
             str += "      font-size: " & font_size.Value & "px;" & NL
-            str += "      font-family:" & font_family.Text & NL
+            str += "      font-family:" & font_family.Text.TrimEnd(";"c) & ";" & NL
             str += "      color:" & txt_fontcolor.color & ";" & NL
             ' A percentage of the font size. For example, 12px text gives 18px lines.
             str += "      line-height:150%;" & NL
@@ -214,7 +214,7 @@ Partial Public Class systemSet
             ' are one example.
             str += "body, table, tr, td, div, span {" & NL
             str += "	font-size:" & font_size.Value & "px;" & NL
-            str += "  font-family:" & font_family.Text & NL
+            str += "  font-family:" & font_family.Text.TrimEnd(";"c) & ";" & NL
             str += "	line-height:150%;	" & NL
             str += "}" & NL
             css_body.Text = str
