@@ -33,6 +33,7 @@ Public Class uc_code_editor
             htmlText = htmlText.Replace("</P>", "<br>")
             content_code.Text = htmlText
         End If
+        dlg.Dispose()
 
     End Sub
 
@@ -44,6 +45,7 @@ Public Class uc_code_editor
             ' The text editor's result is kept unchanged, unlike the HTML path.
             content_code.Text = htmlText
         End If
+        dlg.Dispose()
 
     End Sub
 
@@ -58,6 +60,7 @@ Public Class uc_code_editor
             ' The tag is appended at the end of the text, not at the caret.
             content_code.Text += "<img src=""" + dlg.return_file + """ >"
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub ToolStripMenuItem剪切_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem剪切.Click
