@@ -764,6 +764,7 @@ Public Class pic_Distinguish
         ' leave that band blank, which is why get_lines adds 25 px.
         gs2.DrawString("为了不出错添加的", New Font("Arial", 12, GraphicsUnit.Pixel), Brushes.Black, 0, big_bitmap.Height - 12 - 5)
         big_bitmap.Save(os_path(path), System.Drawing.Imaging.ImageFormat.Tiff)
+        gs2.Dispose() : big_bitmap.Dispose()
         ' A failure during recognition is swallowed, and the cell text then stays an empty string.
         Try
             Application.DoEvents()

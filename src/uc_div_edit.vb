@@ -1337,10 +1337,12 @@ Du:
             Graphics1.DrawImage(Ctl_cut1.pic_image, d1, s1, GraphicsUnit.Pixel)
             ' The total subtracts the two empty entries: ",3,7," splits into 4 entries, 2 of them
             ' real.
-            pic_d.dlg_progress.Label1.Text = "开始识别文字" & i + 1 & "/" & select_ids.Length - 2 & "..."
+            pic_d.dlg_progress.Label1.Text = "开始识别文字" & i & "/" & select_ids.Length - 2 & "..."
 
             ' The recognised text replaces the row's word column.
             dt.Rows(CType(select_ids(i), Integer)).Item("word") = pic_d.word_ocr(Bitmap1)
+            Graphics1.Dispose()
+            Bitmap1.Dispose()
 
         Next
         pic_d.dlg_progress.Hide()
@@ -1428,7 +1430,9 @@ Du:
         Graphics1.DrawImage(Ctl_cut1.pic_image, d1, s1, GraphicsUnit.Pixel)
 
 
+        Graphics1.Dispose()
         autoDraw(Ctl_cut1, Bitmap1, dt_new.Rows(0)("x"), dt_new.Rows(0)("y"))
+        Bitmap1.Dispose()
 
     End Sub
 
