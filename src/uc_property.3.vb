@@ -333,10 +333,10 @@ Partial Public Class uc_property
             Dim rect2 As New Rectangle(dt.Rows(Strings(ii))("x"), dt.Rows(Strings(ii))("y"), w, h) '原图中要获取的区域
             ' The white fill comes first, so any part of rect2 that lies outside newImage stays
             ' white in the sample instead of transparent.
-            g.Clear(Color.White) : g.DrawImage(newImage, rect1, rect2, GraphicsUnit.Pixel)
+            g.Clear(Color.White) : g.DrawImage(newImage, rect1, rect2, GraphicsUnit.Pixel) : g.Dispose()
 
             Dim istr As New pic_Distinguish() : istr.bmp = new_bmp : istr.init()
-            font_color.color = istr.getMaxColor() : font_size.Value = istr.get_height()
+            font_color.color = istr.getMaxColor() : font_size.Value = istr.get_height() : new_bmp.Dispose()
         Next
 
         ' The tip is shown after the loop even when every entry was blank and nothing was read.
