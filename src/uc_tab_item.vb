@@ -28,7 +28,9 @@ Public Class uc_tab_item
                     power._dlg_files.select_id.Text = str_select_id_arr(0)
                     power._dlg_files.lbl_up_data_div_name.Text = data_name
                     power._dlg_files.lbl_rs_name.Text = "上一级的有数据源的层是:" & data_name & " 数据源:" & data_table
-                    power._dlg_files.ComboBox1.SelectedIndex = 0
+                    If power._dlg_files.ComboBox1.Items.Count > 0 Then
+                        power._dlg_files.ComboBox1.SelectedIndex = 0
+                    End If
                 End If
             End If
         End If
