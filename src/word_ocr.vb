@@ -184,8 +184,8 @@ Module word_ocr
                 n_ck = dt_font.Rows.Count \ 12
                 key = ""
                 For k = 0 To n_ck - 1
-                    If flag_can(k) = True And _
-                    pic_table.Rows(i).Item(j).ToString <> dt_font.Rows(k * 12 + i)(j + 3).ToString Then
+                    If flag_can(k) = True AndAlso (i >= 12 OrElse j + 3 >= dt_font.Columns.Count OrElse _
+                    pic_table.Rows(i).Item(j).ToString <> dt_font.Rows(k * 12 + i)(j + 3).ToString) Then
                         ' A candidate that fails once stays excluded for the rest of the scan.
                         flag_can(k) = False
                     End If
