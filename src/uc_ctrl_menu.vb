@@ -168,6 +168,7 @@ Public Class uc_ctrl_menu
         If dd.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Me.is_menu_content.Text = dd.filenames
         End If
+        dd.Dispose()
     End Sub
 
     Private Sub bt_menu_content_html_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_menu_content_html.Click
@@ -183,6 +184,7 @@ Public Class uc_ctrl_menu
             str = str.Replace("</P>", "")
             Me.is_menu_content.Text = str
         End If
+        dd.Dispose()
     End Sub
 
     Private Sub bt_menu_content_data_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_menu_content_data.Click
@@ -253,6 +255,7 @@ Public Class uc_ctrl_menu
             Dim va As String = dd.htmlText
             Me.is_menu_content.Text = va
         End If
+        dd.Dispose()
     End Sub
 
     Private Sub NumericUpDown4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles padding_top.ValueChanged
