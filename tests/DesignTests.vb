@@ -70,6 +70,38 @@ Public Class DesignTests
         Assert.Equal("0,23,46,70", String.Join(",", power.dt.Rows.Cast(Of DataRow).Select(Function(r) r("y").ToString)))
     End Sub
 
+    ' Undo, a new slice, then Undo again: the step before the new slice comes back as it was, and is saved.
+    <Fact>
+    Public Sub Undo_after_a_slice_added_past_an_undo_goes_back_to_the_step_before_it()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        power.add(Cut1(w), 20, 30, 200, 40, "0", "", "")
+        power.add(Cut1(w), 20, 80, 90, 50, "0", "", "")
+        Command(w, "Edit", "Undo")
+        power.add(Cut1(w), 20, 140, 90, 50, "0", "", "")
+        Command(w, "Edit", "Undo")
+        Assert.Equal(1, power.dt.Rows.Count)
+        ' What Save writes is what Undo shows.
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "after_undo.gl.xml")
+        power.design_file_name = path
+        Command(w, "File", "Save")
+        WithDialogs(Sub() Command(w, "File", "Open..."), Sub(f) ChooseFile(f, path))
+        Assert.Equal(1, power.dt.Rows.Count)
+    End Sub
+
+    ' Two slices of the same place and size: one nests in the other, and both stay in the tree.
+    <Fact>
+    Public Sub Rebuild_nesting_keeps_two_slices_of_one_place_in_the_tree()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        power.add(Cut1(w), 20, 30, 200, 40, "0", "", "")
+        power.add(Cut1(w), 20, 30, 200, 40, "0", "", "")
+        Command(w, "Slices", "Rebuild nesting")
+        Dim tree As TreeView = Field(Of uc_div_edit)(w, "Uc_div_edit1").TreeView1
+        Assert.Equal(1, tree.Nodes(0).Nodes.Count)
+        Assert.Equal(1, tree.Nodes(0).Nodes(0).Nodes.Count)
+    End Sub
+
     <Fact>
     Public Sub A_history_version_is_listed_and_choosing_it_opens_it()
         Dim w = MainWindow()

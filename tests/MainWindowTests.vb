@@ -11,11 +11,14 @@ Public Class MainWindowTests
         ' A menu item given only its title and link, on a static page, is listed.
         Field(Of ToolStripComboBox)(w, "file_ext").Text = ".html"
         power.dt.Rows(1)("is_menu") = "1" : power.dt.Rows(1)("is_menu_content") = "Home|news.html"
+        ' An opacity of 5 is written as 0.05.
+        power.dt.Rows(0)("FILTER_alpha") = "5"
         WithDialogs(Sub() Command(w, "Generate", "Generate page (F5)"), Sub(f) Click(f, "No", "OK"))
         Dim code As String = Field(Of ScintillaNet.Scintilla)(w, "TextBox1").Text
         Assert.Contains("id=""home_" & power.dt.Rows(0)("name").ToString & """", code)
         Assert.Contains("id=""home_" & power.dt.Rows(1)("name").ToString & """", code)
         Assert.Contains(">Home</font>", code)
+        Assert.Contains("opacity: 0.05;", code)
     End Sub
 End Class
 

@@ -39,11 +39,13 @@ Public Class OptionsTests
                     s.text_decoration.SelectedIndex = 3
                     s.link_hover.color = "#a1b2c3"
                     s.css_body_create.Checked = True
+                    s.font_family.Text = "Tahoma, Geneva"
                     s.background_image.Text = "images/bg.png"
                 End Sub, "Button1")
         Assert.Contains("a:hover {" & NL & "	text-decoration: underline;" & NL & "	color: #a1b2c3;", cut.css_links)
         Assert.Contains("a:link {" & NL & "	color: " & cut.css_link_normal & ";" & NL & "	text-decoration: none;", cut.css_links)
         Assert.Contains("background-image: url(images/bg.png);", cut.css_body)
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(cut.css_body, "font-family:Tahoma, Geneva;\r?\n").Count)
         Options(Sub(s)
                     s.css_link_create.Checked = False
                     s.css_body_create.Checked = False

@@ -144,6 +144,29 @@ Public Class PanelTests
         Assert.Equal("../bg.png", power.dt.Rows(0)("is_menu_bg"))
     End Sub
 
+    ''' <summary>Video ▸ SWF / Embed Code: the code box's picture button inserts the chosen picture, an upper-case ".PNG" too.</summary>
+    <Fact>
+    Public Sub Picture_chosen_from_the_code_box_goes_in_as_an_img_tag()
+        Dim site As String = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_site_code")
+        IO.Directory.CreateDirectory(site)
+        Using b As New Bitmap(8, 8)
+            b.Save(IO.Path.Combine(site, "LOGO.PNG"), Imaging.ImageFormat.Png)
+        End Using
+        Dim p = NewSlices(2)
+        power.site_path = site
+        power.dt_system_set.Rows(0)("path_is_absolute") = "0"
+        p.isVedioType_swf.Checked = True
+        SelectRow(0)
+        SelectRow(1)
+        ShowTab(p.vedio_source1)
+        WithDialogs(Sub() Field(Of Button)(p.vedio_source1, "Button1").PerformClick(),
+                    Sub(f)
+                        Field(Of Panel)(f, "Panel1").Controls.Cast(Of uc_pic)().Single().RadioButton1.Checked = True
+                        Click(f, "Confirm")
+                    End Sub)
+        Assert.Equal("<img src=""../LOGO.PNG"" >", p.vedio_source1.Text)
+    End Sub
+
     <Fact>
     Public Sub Sliding_door_setting_is_saved()
         Dim p = NewSlices(1)
