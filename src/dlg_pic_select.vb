@@ -36,7 +36,6 @@ Public Class dlg_pic_select
             If TypeOf oldCtl Is uc_pic AndAlso DirectCast(oldCtl, uc_pic).PictureBox1.Image IsNot Nothing Then DirectCast(oldCtl, uc_pic).PictureBox1.Image.Dispose()
             oldCtl.Dispose()
         Loop
-        Panel1.Controls.Clear()
         If selectedPath = "" Then Exit Sub
         arrStrPic = Directory.GetFiles(selectedPath)
 
@@ -45,7 +44,8 @@ Public Class dlg_pic_select
         For counter = 0 To arrStrPic.GetUpperBound(0)  '循环
             Dim filleinfo As New System.IO.FileInfo(arrStrPic(counter))
             ' The extension match ignores case, so ".JPG" or ".PNG" files are listed too.
-            If filleinfo.Extension.ToLowerInvariant() = ".jpg" Or filleinfo.Extension.ToLowerInvariant() = ".gif" Or filleinfo.Extension.ToLowerInvariant() = ".bmp" Or filleinfo.Extension.ToLowerInvariant() = ".png" Or filleinfo.Extension.ToLowerInvariant() = ".jpeg" Then
+            Dim ext As String = filleinfo.Extension.ToLowerInvariant()
+            If ext = ".jpg" Or ext = ".gif" Or ext = ".bmp" Or ext = ".png" Or ext = ".jpeg" Then
 
 
                 Dim pici As New uc_pic

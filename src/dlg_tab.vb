@@ -394,7 +394,7 @@ Public Class dlg_tab
     ''' Checks come first, so nothing is written when any caption is empty or repeated.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim retag As New System.Collections.Generic.Dictionary(Of System.Data.DataRow, String)
+        Dim retag As New Dictionary(Of DataRow, String)
         For i As Integer = 0 To Me.TabControl1.TabPages.Count - 1
             Dim uc_tab_item_all1 As uc_tab_item_all = CType(Me.TabControl1.TabPages(i).Controls(0), uc_tab_item_all)
             If uc_tab_item_all1.Uc_tab_item1.caption.Text.Contains(",") Or uc_tab_item_all1.Uc_tab_item1.url.Text.Contains(",") Then
@@ -442,7 +442,7 @@ Public Class dlg_tab
         Next
 
 
-        For Each kv As System.Collections.Generic.KeyValuePair(Of System.Data.DataRow, String) In retag
+        For Each kv As KeyValuePair(Of DataRow, String) In retag
             kv.Key("is_html_tab_item_caption") = kv.Value
         Next
 

@@ -31,6 +31,17 @@ Public Module SliceHelper
         Return Nothing
     End Function
 
+    ''' <summary>A site folder (under the temp folder) holding one 8×8 picture file, made the site with relative paths.</summary>
+    Public Sub UsePictureSite(ByVal folder As String, ByVal file As String)
+        Dim site As String = IO.Path.Combine(IO.Path.GetTempPath(), folder)
+        IO.Directory.CreateDirectory(site)
+        Using b As New Bitmap(8, 8)
+            b.Save(IO.Path.Combine(site, file), Imaging.ImageFormat.Png)
+        End Using
+        power.site_path = site
+        power.dt_system_set.Rows(0)("path_is_absolute") = "0"
+    End Sub
+
     ''' <summary>Brings c's tab pages to the front, as a user opens them before using c.</summary>
     Public Sub ShowTab(ByVal c As Control)
         While c IsNot Nothing
@@ -124,14 +135,8 @@ Public Class PanelTests
 
     <Fact>
     Public Sub Image_chosen_in_the_picture_chooser_is_saved_as_the_menu_background()
-        Dim site As String = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_site_pic")
-        IO.Directory.CreateDirectory(site)
-        Using b As New Bitmap(8, 8)
-            b.Save(IO.Path.Combine(site, "bg.png"), Imaging.ImageFormat.Png)
-        End Using
         Dim p = NewSlices(1)
-        power.site_path = site
-        power.dt_system_set.Rows(0)("path_is_absolute") = "0"
+        UsePictureSite("welvidor_site_pic", "bg.png")
         ShowTab(p.is_menu_bg)
         Field(Of Button)(p.is_menu_bg, "Button1").PerformClick()
         Dim dlg = power.picDialog
@@ -147,14 +152,8 @@ Public Class PanelTests
     ''' <summary>Video ▸ SWF / Embed Code: the code box's picture button inserts the chosen picture, an upper-case ".PNG" too.</summary>
     <Fact>
     Public Sub Picture_chosen_from_the_code_box_goes_in_as_an_img_tag()
-        Dim site As String = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_site_code")
-        IO.Directory.CreateDirectory(site)
-        Using b As New Bitmap(8, 8)
-            b.Save(IO.Path.Combine(site, "LOGO.PNG"), Imaging.ImageFormat.Png)
-        End Using
         Dim p = NewSlices(2)
-        power.site_path = site
-        power.dt_system_set.Rows(0)("path_is_absolute") = "0"
+        UsePictureSite("welvidor_site_code", "LOGO.PNG")
         p.isVedioType_swf.Checked = True
         SelectRow(0)
         SelectRow(1)
