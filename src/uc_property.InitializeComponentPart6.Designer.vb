@@ -480,7 +480,7 @@ Partial Class uc_property
         Me.Button45.TabIndex = 2
         Me.Button45.Text = "Clear"
         Me.Button45.UseVisualStyleBackColor = True
-        'Button44's handler is empty (uc_property.3.vb), so the button is kept hidden.
+        'Button44's handler is empty (uc_property.control_events.vb), so the button is kept hidden.
         Me.Button44.Location = New System.Drawing.Point(615, 70)
         Me.Button44.Name = "Button44"
         Me.Button44.Visible = False
