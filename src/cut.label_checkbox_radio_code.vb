@@ -12,7 +12,6 @@ Partial Module cut
 
 #Region "§7.1.生成标签Lable"
     Public Function create_is_label_code(ByVal dt As DataTable, ByVal div_name As String, ByVal _space_level As String, ByVal a As DataRow) As String
-        Dim functionReturnValue As String
         Dim _Temp_text As String = ""
         Dim labelID As String = ""
         labelID = a("ctl_name")
@@ -30,14 +29,12 @@ Partial Module cut
                 _Temp_text = _Temp_text & "<asp:Label ID=""" & labelID & """ runat=""server"" width='" & a("w") & "'  height='" & a("h") & "' Text=""""></asp:Label>"
         End Select
 
-        functionReturnValue = _Temp_text
-        Return functionReturnValue
+        Return _Temp_text
     End Function
 #End Region
 
 #Region "§7.2.生成复选框is_checkbox"
     Public Function create_is_checkbox_code(ByVal dt As DataTable, ByVal div_name As String, ByVal _space_level As String, ByVal a As DataRow) As String
-        Dim functionReturnValue As String
         Dim _Temp_text As String = ""
         Dim action As String = ""
         Dim rows_data_src_name As String = ""
@@ -85,14 +82,12 @@ Partial Module cut
                 _Temp_text = _Temp_text & "<input name=""" & rows_field & """ id=""" & rows_field & """  type=""checkbox"" value=""" & rows_field_select & """ " & _Str & action & " />"
         End Select
 
-        functionReturnValue = _Temp_text
-        Return functionReturnValue
+        Return _Temp_text
     End Function
 #End Region
 
 #Region "§7.3.生成单选框is_radio"
     Public Function create_is_radio_code(ByVal dt As DataTable, ByVal div_name As String, ByVal _space_level As String, ByVal a As DataRow) As String
-        Dim functionReturnValue As String
         Dim _Temp_text As String = ""
         Dim action As String = ""
         Dim rows_data_src_name As String = ""
@@ -145,8 +140,7 @@ Partial Module cut
                 End If
         End Select
 
-        functionReturnValue = _Temp_text
-        Return functionReturnValue
+        Return _Temp_text
     End Function
 #End Region
 
@@ -157,8 +151,6 @@ Partial Module cut
     ''' is always a String.
     ''' </summary>
     Function create_js_action(ByVal dt As DataTable, ByVal div_name As String, ByVal a As DataRow)
-        Dim functionReturnValue As Object
-
         Dim result As String = ""
 
         ' repeat_level is module-level state and is reset here before the action scripts are
@@ -211,8 +203,7 @@ Partial Module cut
             End If
         End If
 
-        functionReturnValue = result
-        Return functionReturnValue
+        Return result
     End Function
 #End Region
 
@@ -222,7 +213,6 @@ Partial Module cut
     ''' check keeps later calls from adding it twice.
     ''' </summary>
     Function get_div_name(ByVal a As DataRow) As String
-        Dim functionReturnValue As String
 
         If js_file.IndexOf("jquery-1.8.2.min.js") = -1 Then
             js_file = js_file & "<script type=""text/javascript"" src=""" & all_path_is_absolute & "js/jquery-1.8.2.min.js""></script>" & NL
@@ -246,8 +236,7 @@ Partial Module cut
             div_name_new = "." & div_name_new
         End If
 
-        functionReturnValue = div_name_new
-        Return functionReturnValue
+        Return div_name_new
     End Function
 
 #End Region
