@@ -303,7 +303,8 @@ Partial Module power
             If IO.File.Exists(fn) Then
                 IO.File.Delete(fn)
             End If
-            XMLEncrypt.EncryptFile(design_file_name, "NewDataSet")
+            ds.WriteXml(fn, XmlWriteMode.WriteSchema)
+            XMLEncrypt.EncryptFile(fn, "NewDataSet")
         Catch ex As Exception
 
         End Try
