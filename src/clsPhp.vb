@@ -13,9 +13,9 @@ Public Class clsPhp
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("addCheckExist") = True Then
                 If LCase(dt.Rows(i)("Type")) Like "*text*" Or LCase(dt.Rows(i)("Type")) Like "*char*" Then
-                    router = router & "   $sql=""select select count(*) as num from " & dt.TableName & " where " & dt.Rows(i)("Field") & "='"".$" & dt.Rows(i)("Field") & ".""'"";" & vbCrLf
+                    router = router & "   $sql=""select count(*) as num from " & dt.TableName & " where " & dt.Rows(i)("Field") & "='"".$" & dt.Rows(i)("Field") & ".""'"";" & vbCrLf
                 Else
-                    router = router & "   $sql=""select select count(*) as num from " & dt.TableName & " where " & dt.Rows(i)("Field") & "=""" & ".$" & dt.Rows(i)("Field") & "."";" & vbCrLf
+                    router = router & "   $sql=""select count(*) as num from " & dt.TableName & " where " & dt.Rows(i)("Field") & "=""" & ".$" & dt.Rows(i)("Field") & ";" & vbCrLf
                 End If
                 router = router & "   $r=$db->getRow($sql);" & vbCrLf
                 router = router & "   if($r['num']>0){" & vbCrLf
@@ -113,9 +113,9 @@ Public Class clsPhp
             If dt.Rows(i)("add") Or dt.Rows(i)("edit") Then
 
                 If dt.Rows(i)("EditType") = "checkbox" Then
-                    router = router & "$" & dt.Rows(i)("Field") & "=arrayToString($_POST['" & dt.Rows(i)("Field") & "']);" & vbCrLf
+                    router = router & "$" & dt.Rows(i)("Field") & "=" & If(databaseType = "mysql", "addslashes", "") & "(arrayToString($_POST['" & dt.Rows(i)("Field") & "']));" & vbCrLf
                 Else
-                    router = router & "$" & dt.Rows(i)("Field") & "=$_POST['" & dt.Rows(i)("Field") & "'];" & vbCrLf
+                    router = router & "$" & dt.Rows(i)("Field") & "=" & If(databaseType = "mysql", "addslashes", "") & "($_POST['" & dt.Rows(i)("Field") & "']);" & vbCrLf
                 End If
 
             End If
@@ -124,7 +124,7 @@ Public Class clsPhp
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("add") Or dt.Rows(i)("edit") Then
                 If LCase(dt.Rows(i)("Type")) Like "*int*" Or LCase(dt.Rows(i)("Type")) Like "*float*" Or LCase(dt.Rows(i)("Type")) Like "*double*" Or LCase(dt.Rows(i)("Type")) Like "*decimal*" Then
-                    router = router & "if($" & dt.Rows(i)("Field") & "==''){$" & dt.Rows(i)("Field") & "='null';}" & vbCrLf
+                    router = router & "if($" & dt.Rows(i)("Field") & "==''){$" & dt.Rows(i)("Field") & "='null';}else{$" & dt.Rows(i)("Field") & "=floatval($" & dt.Rows(i)("Field") & ");}" & vbCrLf
                 End If
 
             End If
@@ -237,7 +237,7 @@ Public Class clsPhp
             If dt.Rows(i)("FormShow") = True Then
                 Select Case dt.Rows(i)("EditType").ToString()
                     Case "showValue"
-                        rowtmpstr = "<?=$" & dt.Rows(i)("Field") & "?>"
+                        rowtmpstr = "<?=htmlspecialchars($" & dt.Rows(i)("Field") & ")?>"
                     Case "textbox"
                         If dt.Rows(i)("multi") = True Then
                             If modFlag = True Then
@@ -615,7 +615,7 @@ Public Class clsPhp
         router = router & createUpdate()
         router = router & "   $result=$db->query($sql);" & vbCrLf
         router = router & "   $url=$_REQUEST['url'];" & vbCrLf
-        router = router & "   echo ""<script>alert('修改成功!');location.href='$url';</script>"";" & vbCrLf
+        router = router & "   echo ""<script>alert('修改成功!');location.href="".json_encode($url)."";</script>"";" & vbCrLf
         router = router & "   }" & vbCrLf
         router = router & "}" & vbCrLf & vbCrLf
 
@@ -624,7 +624,7 @@ Public Class clsPhp
 
         If CharacteTmp(0) <> "无" Then
 
-            router = router & "$" & CharacteTmp(0) & "=$_REQUEST['" & CharacteTmp(0) & "'];" & vbCrLf
+            router = router & "$" & CharacteTmp(0) & "=" & If(CharacteTmp(1) <> "1", "intval", If(databaseType = "mysql", "addslashes", "")) & "($_REQUEST['" & CharacteTmp(0) & "']);" & vbCrLf
             If CharacteTmp(1) = "1" Then
                 router = router & "   $sql=""select * from " & dt.TableName & " where " & CharacteTmp(0) & "='$" & CharacteTmp(0) & "'"";" & vbCrLf
             Else
@@ -666,7 +666,7 @@ Public Class clsPhp
         router = router & createUpdate()
         router = router & "   $result=$db->query($sql);" & vbCrLf
         router = router & "   $url=$_REQUEST['url'];" & vbCrLf
-        router = router & "   echo ""<script>alert('修改成功!');location.href='$url';</script>"";" & vbCrLf
+        router = router & "   echo ""<script>alert('修改成功!');location.href="".json_encode($url)."";</script>"";" & vbCrLf
         router = router & "   }" & vbCrLf
 
         router = router & "}" & vbCrLf & vbCrLf
@@ -677,7 +677,7 @@ Public Class clsPhp
         router = router & "if(isset($flag)&&$flag=='mod'){" & vbCrLf
         If CharacteTmp(0) <> "无" Then
 
-            router = router & "$" & CharacteTmp(0) & "=$_REQUEST['" & CharacteTmp(0) & "'];" & vbCrLf
+            router = router & "$" & CharacteTmp(0) & "=" & If(CharacteTmp(1) <> "1", "intval", If(databaseType = "mysql", "addslashes", "")) & "($_REQUEST['" & CharacteTmp(0) & "']);" & vbCrLf
             If CharacteTmp(1) = "1" Then
                 router = router & "   $sql=""select * from " & dt.TableName & " where " & CharacteTmp(0) & "='$" & CharacteTmp(0) & "'"";" & vbCrLf
             Else
@@ -963,7 +963,7 @@ Public Class clsPhp
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("dataListShow") = True Then
                 If dt.Rows(i)("viewValue") <> "" Then
-                    tmp = tmp & "<TD ALIGN=""CENTER""><? echo '" & dt.Rows(i)("viewValue") & "']?></td>" & vbCrLf
+                    tmp = tmp & "<TD ALIGN=""CENTER""><? echo " & dt.Rows(i)("viewValue") & "?></td>" & vbCrLf
                 Else
                     Select Case dt.Rows(i)("EditType").ToString()
                         Case "combox"
@@ -1008,7 +1008,7 @@ Public Class clsPhp
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("dataListShow") = True Then
                 If dt.Rows(i)("viewValue") <> "" Then
-                    router = router & "<TD ALIGN=""CENTER""><? echo '" & dt.Rows(i)("viewValue") & "']?></td>" & vbCrLf
+                    router = router & "<TD ALIGN=""CENTER""><? echo " & dt.Rows(i)("viewValue") & "?></td>" & vbCrLf
                 Else
                     Select Case dt.Rows(i)("EditType").ToString()
                         Case "combox"
@@ -1056,7 +1056,7 @@ Public Class clsPhp
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("dataListShow") = True Then
                 If dt.Rows(i)("viewValue") <> "" Then
-                    router = router & "<TD ALIGN=""CENTER""><? echo '" & dt.Rows(i)("viewValue") & "']?></td>" & vbCrLf
+                    router = router & "<TD ALIGN=""CENTER""><? echo " & dt.Rows(i)("viewValue") & "?></td>" & vbCrLf
                 Else
                     Select Case dt.Rows(i)("EditType").ToString()
                         Case "combox"
