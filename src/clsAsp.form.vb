@@ -27,7 +27,7 @@ Partial Public Class clsAsp
             If dt.Rows(i).Item("FormShow") = True Then
                 Select Case dt.Rows(i).Item("EditType").ToString
                     Case "showValue"
-                        str1 = "<%=" & dt.Rows(i).Item("Field") & "%>"
+                        str1 = "<%=Server.HTMLEncode(" & dt.Rows(i).Item("Field") & " & """")%>"
                     Case "datetimepicker"
                         tmpstr = ""
                         If dt.Rows(i).Item("Type") = "datetime" Then
@@ -160,7 +160,7 @@ Partial Public Class clsAsp
                                     tmptext = tmpvalue_one(1)
                                     tmpvalue_value = tmpvalue_one(0).Replace(vbLf, "")
                                     If modFlag = True Then
-                                        str1 = str1 & "<option value='" & tmpvalue_value & "'>"
+                                        str1 = str1 & "<option value='" & tmpvalue_value & "' <% if " & dt.Rows(i).Item("Field") & "=""" & tmpvalue_value & """ then response.write "" selected""%>>"
                                         str1 = str1 & tmptext & "</option>" & vbCrLf
                                     Else
                                         str1 = str1 & "<option value='" & tmpvalue_value & "'>" & tmptext & "</option>" & vbCrLf
