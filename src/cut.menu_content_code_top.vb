@@ -48,8 +48,8 @@ Partial Public Module cut
         re_Str = NL
 
         Dim this_style As String = "height:" & a("h") & "px;" + "position:relative;"
-        ' An explicit float wins over the level rules below; values other than left or right add
-        ' no float.
+        ' An explicit float takes the place of the level rules' float:left; values other than left
+        ' or right add no float. The display rules below apply either way.
         If a("float") <> "" Then
             Select Case a("float")
                 Case "left"
@@ -57,30 +57,29 @@ Partial Public Module cut
                 Case "right"
                     this_style &= "float:right;"
             End Select
-        Else
-            If (a("level") > 1 And (a("direct").ToString = "1" Or top_div_data_top_num_not_is_zero(dt, a("upid")))) Then '''水平
-                If a("float").ToString = "" Then
-                    this_style &= "float:left;"
-                End If
-                If a("display") = "1" Then
-                    this_style &= "display:inline;"
-                Else
-                    this_style &= "display:none;"
-                End If
-            ElseIf (a("level") > 1) Then
-                If a("display") = "1" Then
-                    this_style &= "display:inline-block;"
-                Else
-                    this_style &= "display:none;"
-                End If
+        End If
+        If (a("level") > 1 And (a("direct").ToString = "1" Or top_div_data_top_num_not_is_zero(dt, a("upid")))) Then '''水平
+            If a("float").ToString = "" Then
+                this_style &= "float:left;"
+            End If
+            If a("display") = "1" Then
+                this_style &= "display:inline;"
             Else
+                this_style &= "display:none;"
+            End If
+        ElseIf (a("level") > 1) Then
+            If a("display") = "1" Then
+                this_style &= "display:inline-block;"
+            Else
+                this_style &= "display:none;"
+            End If
+        Else
 
-                ' A top-level block that is shown gets no display rule.
-                If a("display") = "1" Then
+            ' A top-level block that is shown gets no display rule.
+            If a("display") = "1" Then
 
-                Else
-                    this_style &= "display:none;"
-                End If
+            Else
+                this_style &= "display:none;"
             End If
         End If
 
