@@ -17,14 +17,14 @@ Partial Public Module cut
         ' The page type comes from file_ext in the first row of dt_system_set. Any other value
         ' matches no case, so an empty string is returned.
         Select Case dt_system_set.Rows(0).Item("file_ext")
-            Case ".htm", ".html"
+            Case ".htm", ".html", ".htm(Include)", ".html(Include)"
                 ' Example: with div_name "top", name "b1" and out_format "png", src is
                 ' all_path_is_absolute & "images/top/top_b1.png". The id gets a "bt_" prefix, so
                 ' it can differ from name.
                 out &= "<input type=""image"" name=""" & ctl_name & """ id=""bt_" & div_name & "_" & a("name") & """ src=""" & all_path_is_absolute & "images/" & div_name & "/" & div_name & "_" & a("name") & "." & out_format & """ width='" & a("w") & "' height='" & a("h") & "'>"
             Case ".asp", ".asp(Include)"
                 out &= "<input type=""image"" name=""" & ctl_name & """ id=""bt_" & div_name & "_" & a("name") & """ src=""" & all_path_is_absolute & "images/" & div_name & "/" & div_name & "_" & a("name") & "." & out_format & """ width='" & a("w") & "' height='" & a("h") & "'>"
-            Case ".jsp"
+            Case ".jsp", ".jsp(Include)"
                 out &= "<input type=""image"" name=""" & ctl_name & """ id=""bt_" & div_name & "_" & a("name") & """ src=""" & all_path_is_absolute & "images/" & div_name & "/" & div_name & "_" & a("name") & "." & out_format & """ width='" & a("w") & "' height='" & a("h") & "'>"
             Case ".aspx", ".ascx"
                 ' onclick must match the method name written to code_cs just below, or the page
@@ -50,12 +50,12 @@ Partial Public Module cut
         Dim ctl_name As String = a("ctl_name")
         Dim ctl_value As String = a("ctl_value")
         Select Case dt_system_set.Rows(0).Item("file_ext")
-            Case ".htm", ".html"
+            Case ".htm", ".html", ".htm(Include)", ".html(Include)"
                 ' Unlike image buttons, id here is ctl_name itself.
                 out &= "<input type=""submit"" name=""" & ctl_name & """ id=""" & ctl_name & """ value=""" & ctl_value & """ style='width:" & a("w") & "px;height:" & a("h") & "px;' />"
             Case ".asp", ".asp(Include)"
                 out &= "<input type=""submit"" name=""" & ctl_name & """ id=""" & ctl_name & """ value=""" & ctl_value & """ style='width:" & a("w") & "px;height:" & a("h") & "px;' />"
-            Case ".jsp"
+            Case ".jsp", ".jsp(Include)"
                 out &= "<input type=""submit"" name=""" & ctl_name & """ id=""" & ctl_name & """ value=""" & ctl_value & """ style='width:" & a("w") & "px;height:" & a("h") & "px;' />"
             Case ".aspx", ".ascx"
                 out &= "<asp:Button ID=""" & ctl_name & """ runat=""server"" Text=""" & ctl_value & """ width='" & a("w") & "' height='" & a("h") & "' onclick=""" & ctl_name & "_Click"" style=""position:absolute;width:" & a("w") & "px;height:" & a("h") & "px;"" />"
