@@ -289,54 +289,57 @@ Partial Public Module cut
         hang_second = False
         is_draw_hengxiang = False
         Dim is_continue As Boolean = True
-        ' Returns when no row is flagged 1, since then no row band can close.
+        ' Skips the row pass when no row is flagged 1, since then no row band can close; the
+        ' column pass below still splits such an image.
         For i = 0 To pic_Dis_handel1.white_rows.Length - 1
             If pic_Dis_handel1.white_rows(i) = 1 Then
 
                 is_continue = False
             End If
         Next
-        If is_continue Then Return
-        For i = 0 To pic_Dis_handel1.white_rows.Length - 1
-            ' A band opens at the first row flagged 0, with p1.X set to the first column flagged 0
-            ' (0 if none). It closes at the next row flagged 1, with p2.X set to the last column
-            ' flagged 0 (the width if none). The closing row is left out of the height.
-            If pic_Dis_handel1.white_rows(i) = 0 And Not hang_first Then
-                hang_first = True
-                p1.Y = i
-                is_break = False
-                For indx = 0 To pic_Dis_handel1.white_columns.Length - 1
-                    If pic_Dis_handel1.white_columns(indx) = 0 Then
-                        p1.X = indx
-                        is_break = True
-                        Exit For
-                    End If
-                Next
-                If Not is_break Then p1.X = 0
-            End If
-            If hang_first And Not hang_second AndAlso pic_Dis_handel1.white_rows(i) = 1 Then
-                hang_second = True
-                p2.Y = i
-                is_break = False
-                For indx_2 = pic_Dis_handel1.white_columns.Length - 1 To 0 Step -1
-                    If pic_Dis_handel1.white_columns(indx_2) = 0 Then
-                        p2.X = indx_2
-                        is_break = True
-                        Exit For
-                    End If
-                Next
-                If Not is_break Then p2.X = bmp.Width
-            End If
+        If Not is_continue Then
+            For i = 0 To pic_Dis_handel1.white_rows.Length - 1
+                ' A band opens at the first row flagged 0, with p1.X set to the first column
+                ' flagged 0 (0 if none). It closes at the next row flagged 1, or after the last
+                ' row, with p2.X set to the last column flagged 0 (the width if none). A closing
+                ' row flagged 1 is left out of the height.
+                If pic_Dis_handel1.white_rows(i) = 0 And Not hang_first Then
+                    hang_first = True
+                    p1.Y = i
+                    is_break = False
+                    For indx = 0 To pic_Dis_handel1.white_columns.Length - 1
+                        If pic_Dis_handel1.white_columns(indx) = 0 Then
+                            p1.X = indx
+                            is_break = True
+                            Exit For
+                        End If
+                    Next
+                    If Not is_break Then p1.X = 0
+                End If
+                If hang_first And Not hang_second AndAlso (pic_Dis_handel1.white_rows(i) = 1 OrElse i = pic_Dis_handel1.white_rows.Length - 1) Then
+                    hang_second = True
+                    p2.Y = If(pic_Dis_handel1.white_rows(i) = 1, i, i + 1)
+                    is_break = False
+                    For indx_2 = pic_Dis_handel1.white_columns.Length - 1 To 0 Step -1
+                        If pic_Dis_handel1.white_columns(indx_2) = 0 Then
+                            p2.X = indx_2
+                            is_break = True
+                            Exit For
+                        End If
+                    Next
+                    If Not is_break Then p2.X = bmp.Width
+                End If
 
-            If hang_first And hang_second Then
+                If hang_first And hang_second Then
 
-                add_div(p1, p2, Ctl_cut1, old_bmp, bmp, old_x, old_y, True)
+                    add_div(p1, p2, Ctl_cut1, old_bmp, bmp, old_x, old_y, True)
 
-                is_draw_hengxiang = True
-                hang_first = False
-                hang_second = False
-            End If
-        Next
+                    is_draw_hengxiang = True
+                    hang_first = False
+                    hang_second = False
+                End If
+            Next
+        End If
         Dim p1_1, p2_1, p1_2, p2_2, p1_3, p2_3 As Point
         p1_1.X = 0
         p1_1.Y = 0
