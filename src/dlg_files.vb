@@ -265,8 +265,8 @@ Public Class dlg_files
         If data_all._data_view And data_table.Text <> "" Then
             ' The row index is the field combo's SelectedIndex, so the combo items must stay in
             ' the same order as this table's rows. A non-empty comboxTable makes the grid show
-            ' that referenced table instead.
-            If data_all.ds_data.Tables(data_table.Text).Rows(template_item_field_id.SelectedIndex)("comboxTable") <> "" Then
+            ' that referenced table instead; with no field chosen the grid shows the table itself.
+            If template_item_field_id.SelectedIndex <> -1 AndAlso data_all.ds_data.Tables(data_table.Text).Rows(template_item_field_id.SelectedIndex)("comboxTable") <> "" Then
                 Dim comboxTable As String = data_all.ds_data.Tables(data_table.Text).Rows(template_item_field_id.SelectedIndex)("comboxTable")
                 Dim key As String
                 If keyword.Text <> "" Then
