@@ -15,6 +15,13 @@ Partial Public Class clsVbnet
         Dim content_nouse As String
         Dim order_by_name As String
         order_by_name = "" '默认排序名
+        ' The list sorts on the first field whose orderby flag is set.
+        For dr = 0 To dt.Rows.Count() - 1
+            If dt.Rows(dr).Item("orderby") = True Then
+                order_by_name = dt.Rows(dr).Item("Field")
+                Exit For
+            End If
+        Next
         hd = ""
         hc = ""
         hp = ""
