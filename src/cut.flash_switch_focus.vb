@@ -239,30 +239,26 @@ Partial Public Module cut
                 Case ".jsp", ".jsp(Include)"
                     If a("data_table").ToString <> "" Then
                         create_code = create_code & _space_level & "     <%" & NL
-                        create_code = create_code & _space_level & "     if not rs_" & get_data_source_name(dt, a) & ".eof then" & NL
-                        create_code = create_code & _space_level & "         imgUrl=""""" & NL
-                        create_code = create_code & _space_level & "         imgtext=""""" & NL
-                        create_code = create_code & _space_level & "         imgLink=""""" & NL
-
-                        create_code = create_code & _space_level & "         do while not rs_" & get_data_source_name(dt, a) & ".eof" & NL
-                        create_code = create_code & _space_level & "        	  if rs_" & get_data_source_name(dt, a) & "(""" & a("img_field") & """) <> """" then" & NL
-                        create_code = create_code & _space_level & "     	         imgUrl = imgUrl & """ & a("upload_path") & """ & rs_" & get_data_source_name(dt, a) & "(""" & a("img_field") & """) & ""|""" & NL
-                        create_code = create_code & _space_level & "     	         imgtext = imgtext & rs_" & get_data_source_name(dt, a) & "(""" & a("template_item_field_title") & """) & ""|""" & NL
-                        create_code = create_code & _space_level & "     	         imgLink = imgLink & rs_" & get_data_source_name(dt, a) & "(""" & a("link_field").ToString.Replace("&", "%26") & """) & ""|""" & NL
-                        create_code = create_code & _space_level & "     	      end if" & NL
-                        create_code = create_code & _space_level & "            rs_" & get_data_source_name(dt, a) & ".movenext" & NL
-                        create_code = create_code & _space_level & "         loop" & NL
-                        create_code = create_code & _space_level & "         imgUrl = left(imgUrl,len(imgUrl) - 1)" & NL
-                        create_code = create_code & _space_level & "         imgtext =left(imgtext,len(imgtext) - 1)" & NL
-                        create_code = create_code & _space_level & "         imgLink = left(imgLink,len(imgLink) - 1)" & NL
+                        create_code = create_code & _space_level & "     String imgUrl_" & a("name") & " = """";" & NL
+                        create_code = create_code & _space_level & "     String imgtext_" & a("name") & " = """";" & NL
+                        create_code = create_code & _space_level & "     String imgLink_" & a("name") & " = """";" & NL
+                        create_code = create_code & _space_level & "     while (rs_" & get_data_source_name(dt, a) & ".next()) {" & NL
+                        create_code = create_code & _space_level & "        	  if (rs_" & get_data_source_name(dt, a) & ".getString(""" & a("img_field") & """) != null && !rs_" & get_data_source_name(dt, a) & ".getString(""" & a("img_field") & """).equals("""")) {" & NL
+                        create_code = create_code & _space_level & "     	         imgUrl_" & a("name") & " += """ & a("upload_path") & """ + rs_" & get_data_source_name(dt, a) & ".getString(""" & a("img_field") & """) + ""|"";" & NL
+                        create_code = create_code & _space_level & "     	         imgtext_" & a("name") & " += rs_" & get_data_source_name(dt, a) & ".getString(""" & a("template_item_field_title") & """) + ""|"";" & NL
+                        create_code = create_code & _space_level & "     	         imgLink_" & a("name") & " += rs_" & get_data_source_name(dt, a) & ".getString(""" & a("link_field").ToString.Replace("&", "%26") & """) + ""|"";" & NL
+                        create_code = create_code & _space_level & "     	      }" & NL
+                        create_code = create_code & _space_level & "         }" & NL
+                        create_code = create_code & _space_level & "         if (imgUrl_" & a("name") & ".length() > 0) {" & NL
+                        create_code = create_code & _space_level & "         imgUrl_" & a("name") & " = imgUrl_" & a("name") & ".substring(0, imgUrl_" & a("name") & ".length() - 1);" & NL
+                        create_code = create_code & _space_level & "         imgtext_" & a("name") & " = imgtext_" & a("name") & ".substring(0, imgtext_" & a("name") & ".length() - 1);" & NL
+                        create_code = create_code & _space_level & "         imgLink_" & a("name") & " = imgLink_" & a("name") & ".substring(0, imgLink_" & a("name") & ".length() - 1);" & NL
                         create_code = create_code & _space_level & "     " & NL
-
-                        create_code = create_code & _space_level & "     end if" & NL
-
+                        create_code = create_code & _space_level & "     }" & NL
                         create_code = create_code & _space_level & "     %>" & NL
-                        sw = "<%=imgUrl%>"
-                        swbtn = "<%=imgtext%>"
-                        sw_link = "<%=imgLink%>"
+                        sw = "<%=imgUrl_" & a("name") & "%>"
+                        swbtn = "<%=imgtext_" & a("name") & "%>"
+                        sw_link = "<%=imgLink_" & a("name") & "%>"
                     End If
             End Select
             '生成代码
@@ -279,11 +275,11 @@ Partial Public Module cut
         create_code = create_code & _space_level & "     <DIV id=focus_" & a("id") & " style=""PADDING:0px;BACKGROUND:#ffffff;MARGIN:0px auto; WIDTH:" & a("w") & "px; HEIGHT: " & a("h") & "px""></DIV>" & NL
         create_code = create_code & _space_level & "     <SCRIPT language=javascript type=text/javascript>" & NL
 
-        ' The lists are placed inside single-quoted JavaScript strings, so titles, paths and links
-        ' must not contain a single quote.
-        create_code = create_code & _space_level & "     var titles = '" & swbtn & "';" & NL
-        create_code = create_code & _space_level & "     var imgs='" & sw & "';" & NL
-        create_code = create_code & _space_level & "     var urls='" & sw_link & "';" & NL
+        ' The lists are placed inside single-quoted JavaScript strings, so backslashes, single
+        ' quotes and "</" in titles, paths and links are escaped there.
+        create_code = create_code & _space_level & "     var titles = '" & swbtn.Replace("\", "\\").Replace("'", "\'").Replace("</", "<\/") & "';" & NL
+        create_code = create_code & _space_level & "     var imgs='" & sw.Replace("\", "\\").Replace("'", "\'").Replace("</", "<\/") & "';" & NL
+        create_code = create_code & _space_level & "     var urls='" & sw_link.Replace("\", "\\").Replace("'", "\'").Replace("</", "<\/") & "';" & NL
         create_code = create_code & _space_level & "     var pw = " & a("w") & ";" & NL
         create_code = create_code & _space_level & "     var ph = " & a("h") & ";" & NL
         create_code = create_code & _space_level & "     var sizes = 14;" & NL
