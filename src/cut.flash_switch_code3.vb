@@ -289,36 +289,29 @@ Partial Public Module cut
                 End If
 
             ' Preview and publish behave differently here, as the existing note says. The JSP
-            ' output uses the same loop shape as the ASP output.
+            ' output builds the same three lists as the ASP output, in Java.
             Case ".jsp", ".jsp(Include)" '如果这三种方式都没有设置数据源，‘图片预览中将’没有图片不显示，只有发布页面时，才会获取到数据
                 If a("data_table").ToString <> "" Then
 
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     <%" & NL
-
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     if not rs_" & get_data_source_name(dt, a) & ".eof then" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgUrl=""""" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgtext=""""" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgLink=""""" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         do while not rs_" & get_data_source_name(dt, a) & ".eof" & NL
-
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "        	  if rs_" & get_data_source_name(dt, a) & "(""" & a("img_field") & """) <> """" then" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         imgUrl = imgUrl & """ & a("upload_path") & """ & rs_" & get_data_source_name(dt, a) & "(""" & a("img_field") & """) & ""|""" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         imgtext = imgtext & rs_" & get_data_source_name(dt, a) & "(""" & a("template_item_field_title") & """) & ""|""" & NL
-
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     String imgUrl_" & a("name") & " = """";" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     String imgtext_" & a("name") & " = """";" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     String imgLink_" & a("name") & " = """";" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     while (rs_" & get_data_source_name(dt, a) & ".next()) {" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "        	  if (rs_" & get_data_source_name(dt, a) & ".getString(""" & a("img_field") & """) != null && !rs_" & get_data_source_name(dt, a) & ".getString(""" & a("img_field") & """).equals("""")) {" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         imgUrl_" & a("name") & " += """ & a("upload_path") & """ + rs_" & get_data_source_name(dt, a) & ".getString(""" & a("img_field") & """) + ""|"";" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         imgtext_" & a("name") & " += rs_" & get_data_source_name(dt, a) & ".getString(""" & a("template_item_field_title") & """) + ""|"";" & NL
                     ' The JSP branch always takes links straight from link_field. data_link and
                     ' template_item_field_id are not used.
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         imgLink = imgLink & rs_" & get_data_source_name(dt, a) & "(""" & a("link_field").ToString.Replace("&", "%26") & """) & ""|""" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	      end if" & NL
-
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "            rs_" & get_data_source_name(dt, a) & ".movenext" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         loop" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgUrl = left(imgUrl,len(imgUrl) - 1)" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgtext =left(imgtext,len(imgtext) - 1)" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgLink = left(imgLink,len(imgLink) - 1)" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	         imgLink_" & a("name") & " += rs_" & get_data_source_name(dt, a) & ".getString(""" & a("link_field").ToString.Replace("&", "%26") & """) + ""|"";" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     	      }" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         }" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         if (imgUrl_" & a("name") & ".length() > 0) {" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgUrl_" & a("name") & " = imgUrl_" & a("name") & ".substring(0, imgUrl_" & a("name") & ".length() - 1);" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgtext_" & a("name") & " = imgtext_" & a("name") & ".substring(0, imgtext_" & a("name") & ".length() - 1);" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "         imgLink_" & a("name") & " = imgLink_" & a("name") & ".substring(0, imgLink_" & a("name") & ".length() - 1);" & NL
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     " & NL
-
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     end if" & NL
-
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     }" & NL
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     %>" & NL
 
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     <script type=""text/javascript"" charset=""gb2312"">" & NL
@@ -332,9 +325,9 @@ Partial Public Module cut
                     create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     " & NL
 
                     '传入参数
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     var pics=""<%=imgUrl%>""" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     var links=""<%=imgLink%>""" & NL
-                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     var texts=""<%=imgtext%>""" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     var pics=""<%=imgUrl_" & a("name") & "%>""" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     var links=""<%=imgLink_" & a("name") & "%>""" & NL
+                    create_flash_switch_code3 = create_flash_switch_code3 & _space_level & "     var texts=""<%=imgtext_" & a("name") & "%>""" & NL
 
                     create_flash_switch_code3 = create_flash_switch_code3 & create_flash_switch_js_Bcastr3(_space_level, is_swf_switch_color, is_swf_switch_bg_color, is_swf_show_title, is_swf_switch_button_color)
 
