@@ -257,23 +257,22 @@ Public Class swf_pixviewer
                 OrElse file_ext = ".jsp(Include)" Then
                 If (a("data_table").ToString <> "") Then
                     mytext = mytext + _space_level + "     <%" + NL
-                    mytext = mytext + _space_level + "     if not rs_" & cut.get_data_source_name(dt, a) & ".eof then" + NL
-                    mytext = mytext + _space_level + "         imgUrl=""""" + NL
-                    mytext = mytext + _space_level + "         imgtext=""""" + NL
-                    mytext = mytext + _space_level + "         imgLink=""""" + NL
-                    mytext = mytext + _space_level + "         do while not rs_" & cut.get_data_source_name(dt, a) & ".eof" + NL
-                    mytext = mytext + _space_level + "        	  if rs_" & cut.get_data_source_name(dt, a) & "(""" & a("img_field") & """) <> """" then" + NL
-                    mytext = mytext + _space_level + "     	         imgUrl = imgUrl & """ & a("upload_path") & """ & rs_" & cut.get_data_source_name(dt, a) & "(""" & a("img_field") & """) & ""|""" + NL
-                    mytext = mytext + _space_level + "     	         imgtext = imgtext & rs_" & cut.get_data_source_name(dt, a) & "(""" & a("template_item_field_title") & """) & ""|""" + NL
-                    mytext = mytext + _space_level + "     	         imgLink = imgLink & rs_" & cut.get_data_source_name(dt, a) & "(""" & a("link_field").ToString.Replace("&", "%26") & """) & ""|""" + NL
-                    mytext = mytext + _space_level + "     	      end if" + NL
-                    mytext = mytext + _space_level + "            rs_" & cut.get_data_source_name(dt, a) & ".movenext" + NL
-                    mytext = mytext + _space_level + "         loop" + NL
-                    mytext = mytext + _space_level + "         imgUrl = left(imgUrl,len(imgUrl) - 1)" + NL
-                    mytext = mytext + _space_level + "         imgtext =left(imgtext,len(imgtext) - 1)" + NL
-                    mytext = mytext + _space_level + "         imgLink = left(imgLink,len(imgLink) - 1)" + NL
+                    mytext = mytext + _space_level + "     String imgUrl_" & a("name") & " = """";" + NL
+                    mytext = mytext + _space_level + "     String imgtext_" & a("name") & " = """";" + NL
+                    mytext = mytext + _space_level + "     String imgLink_" & a("name") & " = """";" + NL
+                    mytext = mytext + _space_level + "     while (rs_" & cut.get_data_source_name(dt, a) & ".next()) {" + NL
+                    mytext = mytext + _space_level + "        	  if (rs_" & cut.get_data_source_name(dt, a) & ".getString(""" & a("img_field") & """) != null && !rs_" & cut.get_data_source_name(dt, a) & ".getString(""" & a("img_field") & """).equals("""")) {" + NL
+                    mytext = mytext + _space_level + "     	         imgUrl_" & a("name") & " += """ & a("upload_path") & """ + rs_" & cut.get_data_source_name(dt, a) & ".getString(""" & a("img_field") & """) + ""|"";" + NL
+                    mytext = mytext + _space_level + "     	         imgtext_" & a("name") & " += rs_" & cut.get_data_source_name(dt, a) & ".getString(""" & a("template_item_field_title") & """) + ""|"";" + NL
+                    mytext = mytext + _space_level + "     	         imgLink_" & a("name") & " += rs_" & cut.get_data_source_name(dt, a) & ".getString(""" & a("link_field").ToString.Replace("&", "%26") & """) + ""|"";" + NL
+                    mytext = mytext + _space_level + "     	      }" + NL
+                    mytext = mytext + _space_level + "         }" + NL
+                    mytext = mytext + _space_level + "         if (imgUrl_" & a("name") & ".length() > 0) {" + NL
+                    mytext = mytext + _space_level + "         imgUrl_" & a("name") & " = imgUrl_" & a("name") & ".substring(0, imgUrl_" & a("name") & ".length() - 1);" + NL
+                    mytext = mytext + _space_level + "         imgtext_" & a("name") & " = imgtext_" & a("name") & ".substring(0, imgtext_" & a("name") & ".length() - 1);" + NL
+                    mytext = mytext + _space_level + "         imgLink_" & a("name") & " = imgLink_" & a("name") & ".substring(0, imgLink_" & a("name") & ".length() - 1);" + NL
                     mytext = mytext + _space_level + "     " + NL
-                    mytext = mytext + _space_level + "     end if" + NL
+                    mytext = mytext + _space_level + "     }" + NL
                     mytext = mytext + _space_level + "     %>" + NL
 
                     mytext = mytext + _space_level + "     <script type=""text/javascript"" charset=""gb2312"">" + NL
@@ -287,9 +286,9 @@ Public Class swf_pixviewer
                     mytext = mytext + _space_level + "     var swf_height = focus_height+text_height" + NL
                     mytext = mytext + _space_level + "     " + NL
 
-                    mytext = mytext + _space_level + "     var pics=""<%=imgUrl%>""" + NL
-                    mytext = mytext + _space_level + "     var links=""<%=imgLink%>""" + NL
-                    mytext = mytext + _space_level + "     var texts=""<%=imgtext%>""" + NL
+                    mytext = mytext + _space_level + "     var pics=""<%=imgUrl_" & a("name") & "%>""" + NL
+                    mytext = mytext + _space_level + "     var links=""<%=imgLink_" & a("name") & "%>""" + NL
+                    mytext = mytext + _space_level + "     var texts=""<%=imgtext_" & a("name") & "%>""" + NL
 
                     mytext = mytext + _space_level + "     document.write('<object classid=""clsid:d27cdb6e-ae6d-11cf-96b8-444553540000"" codebase=""http://fpdownload.macromedia.com/pub/shockwave/cabs/flash/swflash.cab#version=6,0,0,0"" width=""'+ focus_width +'"" height=""'+ swf_height +'"">'); " + NL
                     mytext = mytext + _space_level + "     document.write('<param name=""allowScriptAccess"" value=""sameDomain""><param name=""movie"" value=""pixviewer.swf""><param name=""quality"" value=""high""><param name=""bgcolor"" value=""#" & s_bgcolor & """>'); " + NL
