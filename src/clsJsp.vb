@@ -326,40 +326,27 @@ Public Class clsJsp
         If temp(0) <> "无" Then
 
             If temp(1) = "1" Then
-                current = current & "   sql = ""select  * from SCOTT." + dt.TableName + " where " + temp(0) + "='""&" & temp(0) & "&""'""" & vbCrLf
+                current = current & "   sql = ""select  * from SCOTT." + dt.TableName + " where " + temp(0) + "='""+" & temp(0) & ".replace(""'"", ""''"")+""'"";" & vbCrLf
             Else
-                current = current & "   sql = ""select  * from SCOTT." + dt.TableName + " where " + temp(0) + "=""&" & temp(0) & vbCrLf
+                current = current & "   sql = ""select  * from SCOTT." + dt.TableName + " where " + temp(0) + "=""+Long.parseLong(" & temp(0) & ");" & vbCrLf
             End If
         Else
-            current = current & "   sql = ""select top 1 * from SCOTT." + dt.TableName + """" & vbCrLf
+            current = current & "   sql = ""select  * from SCOTT." + dt.TableName + " where rownum = 1"";" & vbCrLf
         End If
-        current = current & "    Set rsd = Server.CreateObject(""ADODB.RecordSet"")" & vbCrLf
-        current = current & "    rsd.Open sql,conn,1,3" & vbCrLf
-        current = current & "    If Not rsd.EOF Then" & vbCrLf
+        current = current & "    ResultSet rsd = cls_db.OpenSql(sql);" & vbCrLf
+        current = current & "    if (rsd.next()) {" & vbCrLf
         For i = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("upload") = True Then
-                current += "         sFileName = Server.MapPath(""../uppic/"" & Trim(rsd(""" & dt.Rows(i)("Field") & """)))" & vbCrLf
-                current = current & "         '''删除图片" & vbCrLf
-                current = current & "         fdel = CreateObject(""Scripting.FileSystemObject"")" & vbCrLf
-                current = current & "         If fdel.FileExists(sFileName) Then" & vbCrLf
-                current = current & "         fdel.DeleteFile(sFileName)" & vbCrLf
-                current = current & "         End If" & vbCrLf
-                current = current & "         fdel = Nothing" & vbCrLf & vbCrLf
+                current += "         //删除图片" & vbCrLf
+                current = current & "         new java.io.File(application.getRealPath(""../uppic/"" + rsd.getString(""" & dt.Rows(i)("Field") & """).trim())).delete();" & vbCrLf & vbCrLf
             End If
             If dt.Rows(i)("uploadVedio") = True Then
-                current += "         sFileName = Server.MapPath(""../Video/"" & Trim(rsd(""" & dt.Rows(i)("Field") & """)))" & vbCrLf
-                current = current & "         '''删除图片" & vbCrLf
-                current = current & "         fdel = CreateObject(""Scripting.FileSystemObject"")" & vbCrLf
-                current = current & "         If fdel.FileExists(sFileName) Then" & vbCrLf
-                current = current & "         fdel.DeleteFile(sFileName)" & vbCrLf
-                current = current & "         End If" & vbCrLf
-                current = current & "         fdel = Nothing" & vbCrLf & vbCrLf
+                current += "         //删除图片" & vbCrLf
+                current = current & "         new java.io.File(application.getRealPath(""../Video/"" + rsd.getString(""" & dt.Rows(i)("Field") & """).trim())).delete();" & vbCrLf & vbCrLf
             End If
         Next
-        current = current & "    rsd.Delete()" & vbCrLf
-        current = current & "    rsd.Update()" & vbCrLf
-        current = current & "    End If" & vbCrLf
-        current = current & "    Set rsd = Nothing" & vbCrLf
+        current = current & "    cls_db.ExecSql(""delete"" + sql.substring(sql.indexOf("" from "")));" & vbCrLf
+        current = current & "    }" & vbCrLf
         current = current & "   //--下面是del语句end--" & vbCrLf
         Return current
     End Function
