@@ -25,7 +25,7 @@ if (action.equals("add") || action.equals("mod")) {
     }
 }
 if (!{primaryKey}.equals("")) {
-    rs = cls_db.OpenSql("select * from {tablename} where {primaryKey}='" + {primaryKey} + "'");
+    rs = cls_db.OpenSql("select * from {tablename} where {primaryKey}='" + {primaryKey}.replace("'", "''") + "'");
     if (rs.next()) {
 {set_control_value}
     }
