@@ -72,7 +72,7 @@ Public Class swf_jquery_right_round_dot
             ' The first row of dt_system_set decides which server syntax is written. For ".jsp" no
             ' list markup is produced, and only the script block below is added.
             Select Case dt_system_set.Rows(0)("file_ext")
-                Case ".htm", ".html", ".htm(包含文件)", ".html(包含文件)"
+                Case ".htm", ".html", ".htm(Include)", ".html(Include)"
                     Dim lis_code As String = ""
                     Dim navs_code As String = ""
                     Dim x As Integer
@@ -232,7 +232,7 @@ Public Class swf_jquery_right_round_dot
                         c &= _space_level & vbTab & vbTab & "</div>" & NL
                         c &= _space_level & vbTab & "</div>" & NL
                     End If
-                Case ".asp", ".asp(包含文件)"
+                Case ".asp", ".asp(Include)"
                     Dim ix = 1
                     If a("data_table").ToString <> "" Then
                         c &= _space_level & "     <%" & NL
@@ -280,7 +280,7 @@ Public Class swf_jquery_right_round_dot
                         c &= _space_level & vbTab & vbTab & "</div>" & NL
                         c &= _space_level & vbTab & "</div>" & NL
                     End If
-                Case ".jsp", ".jsp(包含文件)"
+                Case ".jsp", ".jsp(Include)"
 
             End Select
         End If
