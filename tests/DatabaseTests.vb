@@ -85,6 +85,15 @@ Public Class DatabaseTests
                         Dim grid = AllControls(f).OfType(Of DataGridView).First()
                         grid.Rows(1).Cells("seekby").Value = True
                         grid.Rows(0).Cells("orderby").Value = True
+                        ' Title and id checked for repeats; content a combo box of inline values,
+                        ' listed by its text; addtime only shown.
+                        grid.Rows(1).Cells("addCheckExist").Value = True
+                        grid.Rows(0).Cells("addCheckExist").Value = True
+                        grid.Rows(2).Cells("EditType").Value = "combox"
+                        grid.Rows(2).Cells("comboxValue").Value = "1|One"
+                        grid.Rows(2).Cells("dataListShow").Value = True
+                        grid.Rows(3).Cells("EditType").Value = "showValue"
+                        grid.Rows(3).Cells("FormShow").Value = True
                         f.Close()
                     End Sub)
         power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_php")
@@ -95,8 +104,55 @@ Public Class DatabaseTests
         Assert.Contains(" order by id desc", list)
         Assert.Contains("while ($r = mysql_fetch_array($result))", list)
         Assert.Contains("echo $r['title']", list)
-        Assert.Contains("onsubmit='return saveIt();'", IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_add.php")))
+        Assert.Contains("<? echo get_content($r[""content""])?>", list)
+        Dim add As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_add.php"))
+        Assert.Contains("onsubmit='return saveIt();'", add)
+        Assert.Contains("$sql=""select count(*) as num from news where title='"".$title.""'"";", add)
+        Assert.Contains("$sql=""select count(*) as num from news where id="".$id;", add)
+        ' Posted and requested values reach the SQL escaped or as numbers, the return url as a
+        ' script string, a shown value encoded.
+        Assert.Contains("$title=addslashes($_POST['title']);", add)
+        Assert.Contains("$id=intval($_REQUEST['id']);", add)
+        Assert.Contains("location.href="".json_encode($url)."";", add)
+        Assert.Contains("<?=htmlspecialchars($addtime)?>", add)
         power.site_path = ""
+    End Sub
+
+    ' The asp add/edit page: a shown value is HTML-encoded, and a list box of fixed values marks
+    ' the stored one.
+    <Fact>
+    Public Sub Asp_add_page_encodes_a_shown_value_and_selects_the_stored_list_item()
+        Dim w = NewsAfterConnect("asp")
+        WithDialogs(Sub() Command(w, "Database", "Field settings..."),
+                    Sub(f)
+                        Dim grid = AllControls(f).OfType(Of DataGridView).First()
+                        grid.Rows(1).Cells("EditType").Value = "showValue"
+                        grid.Rows(1).Cells("FormShow").Value = True
+                        grid.Rows(2).Cells("EditType").Value = "listbox"
+                        grid.Rows(2).Cells("listValue").Value = "1|One"
+                        grid.Rows(2).Cells("FormShow").Value = True
+                        f.Close()
+                    End Sub)
+        power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_asp")
+        IO.Directory.CreateDirectory(power.site_path)
+        WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
+        Dim add As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_add.asp"))
+        Assert.Contains("<%=Server.HTMLEncode(title & """")%>", add)
+        Assert.Contains("<option value='1' <% if content=""1"" then response.write "" selected""%>>One</option>", add)
+        power.site_path = ""
+    End Sub
+
+    ' The file dialog's data tab: a keyword typed before any field is chosen searches the table.
+    <Fact>
+    Public Sub File_dialog_keyword_before_a_field_searches_the_picked_table()
+        NewsAfterConnect()
+        data_all._data_view = True
+        Using d As New dlg_files
+            d.data_table.Text = "news"
+            d.keyword.Text = "Fir"
+            Assert.Equal("First", CType(d.DataGrid3.DataSource, DataTable).Rows(0)("title"))
+        End Using
+        data_all._data_view = False
     End Sub
 
     <Fact>
@@ -110,6 +166,24 @@ Public Class DatabaseTests
         Assert.DoesNotContain(seen, Function(s) s.Contains("js_condition"))
         Dim code As String = Field(Of ScintillaNet.Scintilla)(w, "TextBox1").Text
         Assert.Contains("f_title=cls_db.filterHtml(request.getParameter(""txt_title""));", code)
+    End Sub
+
+    ' The jsp list page deletes the requested row in Java, its key read as a number.
+    <Fact>
+    Public Sub Jsp_data_code_list_deletes_the_requested_row()
+        Dim w = NewsAfterConnect("jsp")
+        WithDialogs(Sub() Command(w, "Database", "Field settings..."),
+                    Sub(f)
+                        AllControls(f).OfType(Of DataGridView).First().Rows(1).Cells("seekby").Value = True
+                        f.Close()
+                    End Sub)
+        power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_jsp")
+        IO.Directory.CreateDirectory(power.site_path)
+        WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
+        Dim list As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_list.jsp"))
+        Assert.Contains("sql = ""select  * from SCOTT.news where id=""+Long.parseLong(id);", list)
+        Assert.Contains("cls_db.ExecSql(""delete"" + sql.substring(sql.indexOf("" from "")));", list)
+        power.site_path = ""
     End Sub
 
     <Fact>

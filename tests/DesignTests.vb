@@ -28,6 +28,35 @@ Public Class DesignTests
         Assert.Equal("90", power.dt.Rows(1)("w").ToString)
         Assert.Equal("next.html", power.dt.Rows(1)("url").ToString)
         Assert.Equal(2, Field(Of uc_div_edit)(w, "Uc_div_edit1").TreeView1.Nodes(0).Nodes.Count)
+        ' save_dt2 writes the design into the file it is given.
+        Dim copy As String = IO.Path.Combine(IO.Path.GetTempPath(), "round_trip_copy.gl.xml")
+        power.save_dt2(copy)
+        Assert.True(IO.File.Exists(copy))
+        Command(w, "File", "New")
+        WithDialogs(Sub() Command(w, "File", "Open..."), Sub(f) ChooseFile(f, copy))
+        Assert.Equal(2, power.dt.Rows.Count)
+    End Sub
+
+    ' Two blocks side by side, and a third down to the picture's bottom edge: the bands of rows
+    ' are split again by columns, and the last band is kept.
+    <Fact>
+    Public Sub Image_split_registers_the_bottom_band_and_splits_a_band_by_columns()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        Dim x As Integer = Cut1(w)._x, y As Integer = Cut1(w)._y
+        Cut1(w)._x = 0 : Cut1(w)._y = 0
+        Using b As New Bitmap(100, 60), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Black, 10, 10, 30, 20)
+            g.FillRectangle(Brushes.Black, 60, 10, 30, 20)
+            g.FillRectangle(Brushes.Black, 10, 40, 80, 20)
+            cut.autoDraw2(Cut1(w), b, cut.SetBitMapToBlackAndWhite(b), 0, 0)
+        End Using
+        Cut1(w)._x = x : Cut1(w)._y = y
+        Dim slices = power.dt.Rows.Cast(Of DataRow).Select(Function(r) r("x") & "," & r("y") & "," & r("w") & "," & r("h")).ToList()
+        Assert.Equal(4, slices.Count)
+        Assert.Contains("10,40,79,20", slices)
+        Assert.Contains("10,10,30,19", slices)
     End Sub
 
     <Fact>

@@ -11,6 +11,8 @@ Public Class MainWindowTests
         ' A menu item given only its title and link, on a static page, is listed.
         Field(Of ToolStripComboBox)(w, "file_ext").Text = ".html"
         power.dt.Rows(1)("is_menu") = "1" : power.dt.Rows(1)("is_menu_content") = "Home|news.html"
+        ' A hidden menu block floated left keeps its hidden style.
+        power.dt.Rows(1)("float") = "left" : power.dt.Rows(1)("display") = "0"
         ' An opacity of 5 is written as 0.05.
         power.dt.Rows(0)("FILTER_alpha") = "5"
         WithDialogs(Sub() Command(w, "Generate", "Generate page (F5)"), Sub(f) Click(f, "No", "OK"))
@@ -19,6 +21,53 @@ Public Class MainWindowTests
         Assert.Contains("id=""home_" & power.dt.Rows(1)("name").ToString & """", code)
         Assert.Contains(">Home</font>", code)
         Assert.Contains("opacity: 0.05;", code)
+        Assert.Contains("float:left;display:none;", code)
+    End Sub
+
+    ' On an include page a button slice keeps its button, and a showcase title with a quote stays
+    ' inside its script string.
+    <Fact>
+    Public Sub Include_page_keeps_its_button_and_a_quoted_showcase_title()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        Dim cut1 As ctl_cut = Field(Of uc_div_edit)(w, "Uc_div_edit1").Ctl_cut1
+        power.add(cut1, 50, 50, 100, 60, "0", "", "")
+        power.add(cut1, 50, 120, 100, 60, "0", "", "")
+        Dim ext As ToolStripComboBox = Field(Of ToolStripComboBox)(w, "file_ext")
+        Dim old As String = ext.Text
+        ext.Text = ".html(Include)"
+        power.dt.Rows(0)("is_button") = "1" : power.dt.Rows(0)("ctl_name") = "go" : power.dt.Rows(0)("ctl_value") = "Go"
+        power.dt.Rows(1)("is_swf_switch") = "1" : power.dt.Rows(1)("is_swf_switch_type") = "Focus"
+        power.dt.Rows(1)("is_swf_files") = "It's new|news.html|a.jpg"
+        WithDialogs(Sub() Command(w, "Generate", "Generate page (F5)"), Sub(f) Click(f, "No", "OK"))
+        ext.Text = old
+        Dim code As String = Field(Of ScintillaNet.Scintilla)(w, "TextBox1").Text
+        Assert.Contains("<input type=""submit"" name=""go"" id=""go"" value=""Go""", code)
+        Assert.Contains("var titles = 'It\'s new';", code)
+    End Sub
+
+    ' On a jsp page the showcases that read a data table walk its rows in Java.
+    <Fact>
+    Public Sub Jsp_page_showcases_read_their_table_rows_in_java()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        Dim cut1 As ctl_cut = Field(Of uc_div_edit)(w, "Uc_div_edit1").Ctl_cut1
+        Dim ext As ToolStripComboBox = Field(Of ToolStripComboBox)(w, "file_ext")
+        Dim old As String = ext.Text
+        ext.Text = ".jsp"
+        For Each type As String In {"Focus", "Bcastr3", "Pixviewer"}
+            power.add(cut1, 50, 50 + 70 * power.dt.Rows.Count, 100, 60, "0", "", "")
+            Dim r As DataRow = power.dt.Rows(power.dt.Rows.Count - 1)
+            r("is_swf_switch") = "1" : r("is_swf_switch_type") = type
+            r("data_table") = "news" : r("img_field") = "pic" : r("template_item_field_title") = "title" : r("link_field") = "id"
+        Next
+        WithDialogs(Sub() Command(w, "Generate", "Generate page (F5)"), Sub(f) Click(f, "No", "OK"))
+        ext.Text = old
+        Dim code As String = Field(Of ScintillaNet.Scintilla)(w, "TextBox1").Text
+        For Each r As DataRow In power.dt.Rows
+            Assert.Contains("while (rs_" & r("name").ToString & ".next()) {", code)
+        Next
+        Assert.DoesNotContain(".movenext", code)
     End Sub
 End Class
 
