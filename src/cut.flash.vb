@@ -111,7 +111,7 @@ Partial Public Module cut
         Return str_content
     End Function
     Private Function js_str_escape(ByVal s As String) As String
-        Return s.Replace("\", "\\").Replace("""", "\""").Replace("<", "\x3C").Replace(vbCr, "\r").Replace(vbLf, "\n")
+        Return s.Replace("\", "\\").Replace("""", "\""").Replace("'", "\'").Replace("<", "\x3C").Replace(vbCr, "\r").Replace(vbLf, "\n")
     End Function
 
 End Module

@@ -81,6 +81,11 @@ Partial Public Module cut
             If swbtn <> "" Then
                 swbtn = swbtn.Substring(0, swbtn.Length - 1)
             End If
+            ' The lists go into single-quoted script strings below, so they are escaped for
+            ' them here. The server script of the other branch is written as it stands.
+            sw = js_str_escape(sw)
+            sw_link = js_str_escape(sw_link)
+            swbtn = js_str_escape(swbtn)
         Else
             ' With no uploaded files, the lists are filled at request time by server script chosen
             ' from the site's page extension. Static HTML pages get no script, so their lists stay
@@ -275,11 +280,10 @@ Partial Public Module cut
         create_code = create_code & _space_level & "     <DIV id=focus_" & a("id") & " style=""PADDING:0px;BACKGROUND:#ffffff;MARGIN:0px auto; WIDTH:" & a("w") & "px; HEIGHT: " & a("h") & "px""></DIV>" & NL
         create_code = create_code & _space_level & "     <SCRIPT language=javascript type=text/javascript>" & NL
 
-        ' The lists are placed inside single-quoted JavaScript strings, so backslashes, single
-        ' quotes and "</" in titles, paths and links are escaped there.
-        create_code = create_code & _space_level & "     var titles = '" & swbtn.Replace("\", "\\").Replace("'", "\'").Replace("</", "<\/") & "';" & NL
-        create_code = create_code & _space_level & "     var imgs='" & sw.Replace("\", "\\").Replace("'", "\'").Replace("</", "<\/") & "';" & NL
-        create_code = create_code & _space_level & "     var urls='" & sw_link.Replace("\", "\\").Replace("'", "\'").Replace("</", "<\/") & "';" & NL
+        ' The lists are placed inside single-quoted JavaScript strings.
+        create_code = create_code & _space_level & "     var titles = '" & swbtn & "';" & NL
+        create_code = create_code & _space_level & "     var imgs='" & sw & "';" & NL
+        create_code = create_code & _space_level & "     var urls='" & sw_link & "';" & NL
         create_code = create_code & _space_level & "     var pw = " & a("w") & ";" & NL
         create_code = create_code & _space_level & "     var ph = " & a("h") & ";" & NL
         create_code = create_code & _space_level & "     var sizes = 14;" & NL
