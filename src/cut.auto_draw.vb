@@ -301,8 +301,8 @@ Partial Public Module cut
             For i = 0 To pic_Dis_handel1.white_rows.Length - 1
                 ' A band opens at the first row flagged 0, with p1.X set to the first column
                 ' flagged 0 (0 if none). It closes at the next row flagged 1, or after the last
-                ' row, with p2.X set to the last column flagged 0 (the width if none). A closing
-                ' row flagged 1 is left out of the height.
+                ' row, with p2.X set one past the last column flagged 0 (the width if none). A
+                ' closing row flagged 1 is left out of the height.
                 If pic_Dis_handel1.white_rows(i) = 0 And Not hang_first Then
                     hang_first = True
                     p1.Y = i
@@ -322,7 +322,7 @@ Partial Public Module cut
                     is_break = False
                     For indx_2 = pic_Dis_handel1.white_columns.Length - 1 To 0 Step -1
                         If pic_Dis_handel1.white_columns(indx_2) = 0 Then
-                            p2.X = indx_2
+                            p2.X = indx_2 + 1
                             is_break = True
                             Exit For
                         End If
@@ -389,7 +389,7 @@ Partial Public Module cut
                     For indx_2 = pic_Dis_handel1.white_rows.Length - 1 To 0 Step -1
                         If pic_Dis_handel1.white_rows(indx_2) = 0 Then
 
-                            p2_1.Y = indx_2
+                            p2_1.Y = indx_2 + 1
                             is_break = True
                             Exit For
                         End If
@@ -422,7 +422,7 @@ Partial Public Module cut
                         a1 = False
                         For indx_2 = pic_Dis_handel1.white_rows.Length - 1 To 0 Step -1
                             If pic_Dis_handel1.white_rows(indx_2) = 0 Then
-                                p2_1.Y = indx_2
+                                p2_1.Y = indx_2 + 1
                                 a1 = True
                                 Exit For
                             End If
