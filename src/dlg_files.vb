@@ -290,6 +290,7 @@ Public Class dlg_files
                     sql = "select * from " & comboxTable
                 End If
                 Dim ds_con As DataTable = Query(sql, all.nowTable)
+                If ds_con Is Nothing Then Exit Sub
                 Me.DataGrid3.DataSource = ds_con
                 ' Bind follows the grid's current row; put_text reads its "id" column.
                 Bind = Me.BindingContext(ds_con)
@@ -309,6 +310,7 @@ Public Class dlg_files
                     sql = "select * from " & tmp_table
                 End If
                 Dim ds_con As DataTable = Query(sql, all.nowTable)
+                If ds_con Is Nothing Then Exit Sub
                 Me.DataGrid3.DataSource = ds_con
                 Bind = Me.BindingContext(ds_con)
             End If
