@@ -395,9 +395,9 @@ Partial Module power
                 Dim sp As String
                 ' Removes every occurrence of site_path from out_path, then turns backslashes into
                 ' slashes and adds a trailing slash. For example, out_path "D:\site\out\img" with
-                ' site_path "D:\site" gives "/out/img/". String.Replace throws ArgumentException
-                ' when site_path is empty, so this branch needs a non-empty site_path.
-                sp = dt_system_set.Rows(0).Item("out_path").ToString.Replace(dt_system_set.Rows(0).Item("site_path").ToString, "")
+                ' site_path "D:\site" gives "/out/img/". An empty site_path removes nothing.
+                sp = dt_system_set.Rows(0).Item("out_path").ToString
+                If dt_system_set.Rows(0).Item("site_path").ToString <> "" Then sp = sp.Replace(dt_system_set.Rows(0).Item("site_path").ToString, "")
                 all_path_is_absolute = sp.Replace("\", "/") & "/"
 
             Else
