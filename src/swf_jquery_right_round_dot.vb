@@ -181,53 +181,49 @@ Public Class swf_jquery_right_round_dot
                         c &= _space_level & vbTab & vbTab & "</div>" & NL
                         c &= _space_level & vbTab & "</div>" & NL
                     End If
-                Case ".php", ".php(包含文件)"
+                Case ".php", ".php(Include)"
                     Dim ix = 1
                     If a("data_table").ToString <> "" Then
-                        c &= _space_level & "     <%" & NL
-                        c &= _space_level & "     lis_" & data_name & " = """"" & NL
-                        c &= _space_level & "     navs_" & data_name & " = """"" & NL
-                        c &= _space_level & "     if (not rs_" & data_name & ".eof) then" & NL
-                        c &= _space_level & "         i= 0" & NL
-                        c &= _space_level & "         do while not rs_" & data_name & ".eof" & NL
+                        c &= _space_level & "     <?php" & NL
+                        c &= _space_level & "     $lis_" & data_name & " = """";" & NL
+                        c &= _space_level & "     $navs_" & data_name & " = """";" & NL
+                        c &= _space_level & "         $i = 0;" & NL
+                        c &= _space_level & "         while($r_" & data_name & "=$db->fetch_row($result_" & data_name & ")){" & NL
                         If a("data_link").ToString <> "" Then
                             If a("data_link").ToString.IndexOf("?") <> -1 Then
-                                _link = """" & a("data_link").ToString.Replace("&", "%26") & "%26" & a("template_item_field_id") & "=" & """&rs_" & data_name & "(""" & a("link_field") & """)&"""
+                                _link = a("data_link").ToString.Replace("&", "%26") & "%26" & a("template_item_field_id") & "=" & """ . $r_" & data_name & "[""" & a("link_field") & """] . """
                             Else
                                 If (a("template_item_field_id") <> "") And (a("link_field") <> "") Then
-                                    _link = """" & a("data_link") & "?" & a("template_item_field_id") & "=" & """&rs_" & data_name & "(""" & a("link_field") & """)&"""
+                                    _link = a("data_link") & "?" & a("template_item_field_id") & "=" & """ . $r_" & data_name & "[""" & a("link_field") & """] . """
                                 Else
                                     _link = "" & a("data_link")
                                 End If
                             End If
                         Else
-                            _link = """&rs_" & data_name & "(""" & a("link_field").ToString.Replace("&", "%26") & """)&"""
+                            _link = """ . $r_" & data_name & "[""" & a("link_field").ToString.Replace("&", "%26") & """] . """
                         End If
                         _link = _link.Replace("<%=", """+")
                         _link = _link.Replace("%>", "+""")
-                        _src_code = a("upload_path") & """ & rs_" & data_name & "(""" & a("img_field") & """)&"""
-                        _title = """&rs_" & data_name & "(""" & a("template_item_field_title") & """)&"""
-                        c &= _space_level & replace_more_par(vbTab & vbTab & vbTab & vbTab & "lis_{0}=lis_{0}&""<li><a href='{1}'><img src='{2}' width='{3}' height='{4}' alt='{5}'/><span>{6}</span></a></li>""" & NL, data_name, _link, _src_code, a("w"), a("h"), _title, _title)
-                        c &= _space_level & vbTab & vbTab & vbTab & vbTab & "if i = 0 then" & NL
-                        c &= _space_level & vbTab & vbTab & vbTab & vbTab & "    navs_" & data_name & " =navs_" & data_name & " & ""<li class='on'>1</li>""" & NL
-                        c &= _space_level & vbTab & vbTab & vbTab & vbTab & "else" & NL
-                        c &= _space_level & vbTab & vbTab & vbTab & vbTab & "    navs_" & data_name & " =navs_" & data_name & " & ""<li>""&(i+1)&""</li>""" & NL
-                        c &= _space_level & vbTab & vbTab & vbTab & vbTab & "end if" & NL
-                        ' The recordset must advance before the loop test, or "do while not eof"
-                        ' never ends. i is raised after the move, so the first row sees i = 0 and
-                        ' gets the "on" dot.
-                        c &= _space_level & vbTab & vbTab & vbTab & "    rs_" & data_name & ".movenext()" & NL
-                        c &= _space_level & vbTab & vbTab & vbTab & "    i=i+1" & NL
-                        c &= _space_level & "         loop" & NL
-                        c &= _space_level & "     end if" & NL
-                        c &= _space_level & "     %>" & NL
+                        _src_code = a("upload_path") & """ . $r_" & data_name & "[""" & a("img_field") & """] . """
+                        _title = """ . $r_" & data_name & "[""" & a("template_item_field_title") & """] . """
+                        c &= _space_level & replace_more_par(vbTab & vbTab & vbTab & vbTab & "$lis_{0} .= ""<li><a href='{1}'><img src='{2}' width='{3}' height='{4}' alt='{5}'/><span>{6}</span></a></li>"";" & NL, data_name, _link, _src_code, a("w"), a("h"), _title, _title)
+                        c &= _space_level & vbTab & vbTab & vbTab & vbTab & "if ($i == 0) {" & NL
+                        c &= _space_level & vbTab & vbTab & vbTab & vbTab & "    $navs_" & data_name & " .= ""<li class='on'>1</li>"";" & NL
+                        c &= _space_level & vbTab & vbTab & vbTab & vbTab & "} else {" & NL
+                        c &= _space_level & vbTab & vbTab & vbTab & vbTab & "    $navs_" & data_name & " .= ""<li>"".($i+1).""</li>"";" & NL
+                        c &= _space_level & vbTab & vbTab & vbTab & vbTab & "}" & NL
+                        ' fetch_row moves to the next row in the loop test. $i is raised after
+                        ' the row, so the first row sees 0 and gets the "on" dot.
+                        c &= _space_level & vbTab & vbTab & vbTab & "    $i++;" & NL
+                        c &= _space_level & "         }" & NL
+                        c &= _space_level & "     ?>" & NL
                         c &= _space_level & vbTab & "<div class=""w_ctr_" & a("id") & """>" & NL
                         c &= _space_level & vbTab & vbTab & "<div class=""JQ-slide"">" & NL
                         c &= _space_level & vbTab & vbTab & vbTab & "<ul class=""JQ-slide-content"">" & NL
-                        c &= _space_level & vbTab & vbTab & vbTab & "    <%=lis_" & data_name & "%>" & NL
+                        c &= _space_level & vbTab & vbTab & vbTab & "    <?php echo $lis_" & data_name & "; ?>" & NL
                         c &= _space_level & vbTab & vbTab & vbTab & "</ul>" & NL
                         c &= _space_level & vbTab & vbTab & vbTab & "<ul class=""JQ-slide-nav"">" & NL
-                        c &= _space_level & vbTab & vbTab & vbTab & "    <%=navs_" & data_name & "%>" & NL
+                        c &= _space_level & vbTab & vbTab & vbTab & "    <?php echo $navs_" & data_name & "; ?>" & NL
                         c &= _space_level & vbTab & vbTab & vbTab & "</ul>" & NL
                         c &= _space_level & vbTab & vbTab & "</div>" & NL
                         c &= _space_level & vbTab & "</div>" & NL
