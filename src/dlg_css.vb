@@ -83,6 +83,7 @@ Public Class dlg_css
         ' call create_css and rewrite RichTextBox1, but the loop keeps working on this array.
         Dim words() As String = RichTextBox1.Text.Split(";")
         Dim i As Integer
+        Dim size As Decimal
 
         For i = 0 To words.Length - 1
             If words(i) <> "" Then
@@ -101,11 +102,10 @@ Public Class dlg_css
                         Continue For
                     End If
 
-                    If tt(0) = "font-size" Then
-                        ' "14px" becomes "14" and converts to Decimal. The value must lie inside
-                        ' the control's range, which defaults to 0 to 100, or an exception is
-                        ' raised.
-                        font_size.Value = tt(1).Replace("px", "")
+                    ' "14px" becomes 14. A size in another unit or outside the control's range
+                    ' is kept with the custom text below.
+                    If tt(0) = "font-size" AndAlso Decimal.TryParse(tt(1).Replace("px", ""), size) AndAlso size >= font_size.Minimum AndAlso size <= font_size.Maximum Then
+                        font_size.Value = size
                         Continue For
                     End If
 
