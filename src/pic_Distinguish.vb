@@ -874,9 +874,9 @@ Public Class pic_Distinguish
         Bl_over = False
         For r = top_right_row To pic_dt_2_color.Rows.Count - 1
             Bl_over = False
-            ' Only columns from right_col onward are checked, so this finds the next row with
-            ' black at or right of the right edge.
-            For c = top_right_col To pic_dt_2_color.Columns.Count - 1
+            ' Columns from left_col onward are checked, so this finds the next row with black
+            ' anywhere in the blocks' span: the second block's top.
+            For c = top_left_col To pic_dt_2_color.Columns.Count - 1
                 If pic_dt_2_color.Rows(r).Item(c) = 0 Then
                     Bl_over = True
                     Exit For
