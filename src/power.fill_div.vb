@@ -261,6 +261,12 @@ Partial Public Module power
                                 div_static_code = div_static_code & space_hide & "         string item_" & div_name & "_" & drr("name") & "=tmplate_item_" & div_name & "_" & drr("name") & ";" & NL
                             End If
                         Case ".php", ".php(Include)"
+                            Dim space_hide As String = ""
+                            If check_buttom_is_have_swf_switch(dt, drr) = False Then
+                                output = output & NL & space_level & "     <!--{program_" & div_name & "_" & ds & "}start-->" & NL
+                                div_static_code = div_static_code & NL & space_hide & "      $j_" & drr("name") & "=$i_" & drr("name") & "+" & drr("data_top_num").ToString & ";" & NL
+                                div_static_code = div_static_code & space_hide & "      while($i_" & drr("name") & "<$j_" & drr("name") & " && $r_" & ds & "=$db->fetch_row($result_" & ds & ")){ " & NL
+                            End If
                         Case ".jsp", ".jsp(Include)"
                     End Select
                 Else
