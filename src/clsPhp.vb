@@ -323,7 +323,7 @@ Public Class clsPhp
                             rowtmpstr = rowtmpstr & "</select>" & vbCrLf
                         End If
                     Case "listbox"
-                        If dt.Rows(i)("listTavle") = "" Then
+                        If dt.Rows(i)("listTable") = "" Then
                             rowtmpstr = vbCrLf & "<select name=" & dt.Rows(i)("Field") & " id=" & dt.Rows(i)("Field") & " size=4>" & vbCrLf
                             Dim tmpcomboxValue As String = dt.Rows(i)("listValue")
                             Dim tmpcombox() As String = tmpcomboxValue.Split(Chr(13))
@@ -335,7 +335,7 @@ Public Class clsPhp
                                     Dim tmptext As String = tmpcombox2(1)
                                     Dim tmpvalue As String = tmpcombox2(0).Replace(Chr(10), "")
                                     If modFlag = True Then
-                                        rowtmpstr = rowtmpstr & "<option value='" & tmpvalue & "'>"
+                                        rowtmpstr = rowtmpstr & "<option value='" & tmpvalue & "' <? if($" & dt.Rows(i)("Field") & "==""" & tmpvalue & """){echo ' selected';}?>>"
                                         rowtmpstr = rowtmpstr & tmptext & "</option>" & vbCrLf
 
                                     Else
@@ -350,7 +350,7 @@ Public Class clsPhp
                             rowtmpstr = rowtmpstr & "</select>" & vbCrLf
                         Else
                             rowtmpstr = "<select name=" & dt.Rows(i)("Field") & " id=" & dt.Rows(i)("Field") & " size=4>" & vbCrLf
-                            rowtmpstr = rowtmpstr & "<?=" & dt.Rows(i)("comboxTable") & "?>" & vbCrLf
+                            rowtmpstr = rowtmpstr & "<?=createCombox(""" & dt.Rows(i)("listTable") & """,""" & dt.Rows(i)("listTableRelationField") & """,""" & dt.Rows(i)("listTableTitleField") & """,""" & dt.Rows(i)("listTabletjField") & """,""" & dt.Rows(i)("listTableOrderbyField") & """,$" & dt.Rows(i)("Field") & ")?>" & vbCrLf
                             rowtmpstr = rowtmpstr & "</select>" & vbCrLf
                         End If
                     Case "optionbox"
@@ -729,7 +729,7 @@ Public Class clsPhp
                         tmp = tmp & "         $sql = ""select  * from " & dt.TableName & " where " & CharacteTmp(0) & "=""" & ".$news[$i];" & vbCrLf
                     End If
                 Else
-                    tmp = tmp & "         $sql = ""select top 1 * from " & dt.TableName & """" & vbCrLf
+                    tmp = tmp & "         $sql = ""select top 1 * from " & dt.TableName & """;" & vbCrLf
                 End If
                 tmp = tmp & "         $r=$db->getRow($sql);" & vbCrLf
                 tmp = tmp & "         $result = @unlink ('../uppic/'.$r['" & dt.Rows(i)("Field") & "']);" & vbCrLf
@@ -803,7 +803,7 @@ Public Class clsPhp
                         router = router & "         $sql = ""select  * from " & dt.TableName & " where " & CharacteTmp(0) & "=$" & CharacteTmp(0) & """;" & vbCrLf
                     End If
                 Else
-                    router = router & "         $sql = ""select top 1 * from " & dt.TableName & """" & vbCrLf
+                    router = router & "         $sql = ""select top 1 * from " & dt.TableName & """;" & vbCrLf
                 End If
                 router = router & "         $r=$db->getRow($sql);" & vbCrLf
                 router = router & "         $result = @unlink ('../uppic/'.$r['" & dt.Rows(i)("Field") & "']);" & vbCrLf
