@@ -174,7 +174,7 @@ Partial Public Class clsAsp
                         Else
                             '从数据库直接取值
                             str1 = "<select name=" & dt.Rows(i).Item("Field") & " id=" & dt.Rows(i).Item("Field") & " size=4>" & vbCrLf
-                            str1 += "<%=" + dt.Rows(i).Item("listTable") + "%>" + vbCrLf
+                            str1 += "<%=createCombox(""" & dt.Rows(i).Item("listTable") & """,""" & dt.Rows(i).Item("listTableRelationField") & """,""" & dt.Rows(i).Item("listTableTitleField") & """,""" & dt.Rows(i).Item("listTabletjField") & """,""" & dt.Rows(i).Item("listTableOrderbyField") & """," & dt.Rows(i).Item("field") & ")%>" & vbCrLf
                             str1 = str1 & "</select>" & vbCrLf
                         End If
 
