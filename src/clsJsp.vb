@@ -269,7 +269,7 @@ Public Class clsJsp
                             controlHTML &= "</select>"
                         Else
                             controlHTML = "<select name=" & dt.Rows(i)("Field") & " id=" & dt.Rows(i)("Field") & " size=4>"
-                            controlHTML += "<%=" + dt.Rows(i)("listTable") + "%>"
+                            controlHTML += "<%=cls_db.createCombox(""SCOTT." & dt.Rows(i)("listTable") & """,""" & dt.Rows(i)("listTableTitleField") & """,""" & dt.Rows(i)("listTableRelationField") & """,""" & dt.Rows(i)("listTabletjField") & """, """ & dt.Rows(i)("listTableOrderbyField") & """," & dt.Rows(i)("Field") & ")%>"
                             controlHTML &= "</select>"
                         End If
                     Case "optionbox"
