@@ -118,6 +118,32 @@ Public Class DatabaseTests
         power.site_path = ""
     End Sub
 
+    ' The php add/edit page: a list box of fixed values marks the stored item, and one of a list
+    ' table gets its options from it.
+    <Fact>
+    Public Sub Php_form_list_boxes_mark_the_stored_item_and_read_their_list_table()
+        Dim w = NewsAfterConnect("php")
+        WithDialogs(Sub() Command(w, "Database", "Field settings..."),
+                    Sub(f)
+                        Dim grid = AllControls(f).OfType(Of DataGridView).First()
+                        For Each i As Integer In {1, 2}
+                            grid.Rows(i).Cells("EditType").Value = "listbox"
+                            grid.Rows(i).Cells("FormShow").Value = True
+                        Next
+                        grid.Rows(1).Cells("listValue").Value = "1|One"
+                        grid.Rows(2).Cells("listTable").Value = "code_cata"
+                        f.Close()
+                    End Sub)
+        power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_php_list")
+        If IO.Directory.Exists(power.site_path) Then IO.Directory.Delete(power.site_path, True)
+        IO.Directory.CreateDirectory(power.site_path)
+        WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
+        Dim add As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_add.php"))
+        Assert.Contains("<option value='1' <? if($title==""1""){echo ' selected';}?>>One</option>", add)
+        Assert.Contains("<?=createCombox(""code_cata"",", add)
+        power.site_path = ""
+    End Sub
+
     ' The asp add/edit page: a shown value is HTML-encoded, and a list box of fixed values marks
     ' the stored one.
     <Fact>
@@ -131,6 +157,10 @@ Public Class DatabaseTests
                         grid.Rows(2).Cells("EditType").Value = "listbox"
                         grid.Rows(2).Cells("listValue").Value = "1|One"
                         grid.Rows(2).Cells("FormShow").Value = True
+                        ' A list box of a list table gets its options from it.
+                        grid.Rows(3).Cells("EditType").Value = "listbox"
+                        grid.Rows(3).Cells("listTable").Value = "code_cata"
+                        grid.Rows(3).Cells("FormShow").Value = True
                         f.Close()
                     End Sub)
         power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_asp")
@@ -139,6 +169,7 @@ Public Class DatabaseTests
         Dim add As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_add.asp"))
         Assert.Contains("<%=Server.HTMLEncode(title & """")%>", add)
         Assert.Contains("<option value='1' <% if content=""1"" then response.write "" selected""%>>One</option>", add)
+        Assert.Contains("<%=createCombox(""code_cata"",", add)
         power.site_path = ""
     End Sub
 
@@ -151,6 +182,12 @@ Public Class DatabaseTests
             d.data_table.Text = "news"
             d.keyword.Text = "Fir"
             Assert.Equal("First", CType(d.DataGrid3.DataSource, DataTable).Rows(0)("title"))
+            ' A query that can't run leaves the grid as it was.
+            Dim type As String = data_all._data_type
+            data_all._data_type = "none"
+            d.keyword.Text = "Sec"
+            data_all._data_type = type
+            Assert.Equal(1, CType(d.DataGrid3.DataSource, DataTable).Rows.Count)
         End Using
         data_all._data_view = False
     End Sub
@@ -168,13 +205,19 @@ Public Class DatabaseTests
         Assert.Contains("f_title=cls_db.filterHtml(request.getParameter(""txt_title""));", code)
     End Sub
 
-    ' The jsp list page deletes the requested row in Java, its key read as a number.
+    ' The jsp list page deletes the requested row in Java, its key read as a number; the add page's
+    ' list box of a list table gets its options from it.
     <Fact>
     Public Sub Jsp_data_code_list_deletes_the_requested_row()
         Dim w = NewsAfterConnect("jsp")
         WithDialogs(Sub() Command(w, "Database", "Field settings..."),
                     Sub(f)
-                        AllControls(f).OfType(Of DataGridView).First().Rows(1).Cells("seekby").Value = True
+                        Dim grid = AllControls(f).OfType(Of DataGridView).First()
+                        grid.Rows(1).Cells("seekby").Value = True
+                        ' A list box of a list table gets its options from it.
+                        grid.Rows(2).Cells("EditType").Value = "listbox"
+                        grid.Rows(2).Cells("listTable").Value = "code_cata"
+                        grid.Rows(2).Cells("FormShow").Value = True
                         f.Close()
                     End Sub)
         power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_jsp")
@@ -183,6 +226,7 @@ Public Class DatabaseTests
         Dim list As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_list.jsp"))
         Assert.Contains("sql = ""select  * from SCOTT.news where id=""+Long.parseLong(id);", list)
         Assert.Contains("cls_db.ExecSql(""delete"" + sql.substring(sql.indexOf("" from "")));", list)
+        Assert.Contains("<%=cls_db.createCombox(""SCOTT.code_cata"",", IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_add.jsp")))
         power.site_path = ""
     End Sub
 

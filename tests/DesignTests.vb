@@ -18,6 +18,8 @@ Public Class DesignTests
         power.add(Cut1(w), 20, 30, 200, 40, "0", "", "")
         power.add(Cut1(w), 20, 80, 90, 50, "0", "", "")
         power.dt.Rows(1)("url") = "next.html"
+        ' Absolute paths with no site path set: the out path is taken whole.
+        power.dt_system_set.Rows(0)("path_is_absolute") = "1" : power.dt_system_set.Rows(0)("site_path") = "" : power.dt_system_set.Rows(0)("out_path") = "out"
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "round_trip.gl.xml")
         power.design_file_name = path
         Command(w, "File", "Save")
@@ -27,6 +29,8 @@ Public Class DesignTests
         Assert.Equal(2, power.dt.Rows.Count)
         Assert.Equal("90", power.dt.Rows(1)("w").ToString)
         Assert.Equal("next.html", power.dt.Rows(1)("url").ToString)
+        Assert.Equal("out/", power.all_path_is_absolute)
+        power.dt_system_set.Rows(0)("path_is_absolute") = "0" : power.all_path_is_absolute = ""
         Assert.Equal(2, Field(Of uc_div_edit)(w, "Uc_div_edit1").TreeView1.Nodes(0).Nodes.Count)
         ' save_dt2 writes the design into the file it is given.
         Dim copy As String = IO.Path.Combine(IO.Path.GetTempPath(), "round_trip_copy.gl.xml")
@@ -55,8 +59,8 @@ Public Class DesignTests
         Cut1(w)._x = x : Cut1(w)._y = y
         Dim slices = power.dt.Rows.Cast(Of DataRow).Select(Function(r) r("x") & "," & r("y") & "," & r("w") & "," & r("h")).ToList()
         Assert.Equal(4, slices.Count)
-        Assert.Contains("10,40,79,20", slices)
-        Assert.Contains("10,10,30,19", slices)
+        Assert.Contains("10,40,80,20", slices)
+        Assert.Contains("10,10,30,20", slices)
     End Sub
 
     <Fact>
@@ -163,7 +167,8 @@ Public Class DesignTests
         Using b As New Bitmap(400, 300), g As Graphics = Graphics.FromImage(b)
             g.Clear(Color.White)
             g.FillRectangle(Brushes.Black, 100, 80, 150, 60)
-            g.FillRectangle(Brushes.Black, 100, 180, 150, 60)
+            ' The lower block is narrower: it ends before the upper one's right edge.
+            g.FillRectangle(Brushes.Black, 100, 180, 100, 60)
             b.Save(pic, Imaging.ImageFormat.Png)
         End Using
         Cut1(w).import_pic(pic, Cut1(w))

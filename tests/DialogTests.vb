@@ -30,13 +30,14 @@ Public Class DialogTests
                             Click(f, "Cancel")
                             Exit Sub
                         End If
-                        CType(f, dlg_linkcss).link_hover_other_css.Text = "font-weight:bold;" & vbCrLf & "background-image: url(http://a/b.png);" & vbCrLf & "cursor:pointer;"
+                        ' A size in em is not the size box's: it stays in the custom text.
+                        CType(f, dlg_linkcss).link_hover_other_css.Text = "font-weight:bold;" & vbCrLf & "background-image: url(http://a/b.png);" & vbCrLf & "font-size:1.2em;" & vbCrLf & "cursor:pointer;"
                         f.BeginInvoke(Sub()
                                           Field(Of Button)(f, "Button57").PerformClick()
                                           Click(f, "Cancel")
                                       End Sub)
                     End Sub)
-        Assert.Equal("True http://a/b.png cursor:pointer;", shown)
+        Assert.Equal("True http://a/b.png font-size:1.2em;cursor:pointer;", shown)
     End Sub
 
     ''' <summary>The menu item list through the panel's item button: Cancel keeps it, Confirm returns the edited list.</summary>

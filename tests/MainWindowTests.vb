@@ -69,6 +69,29 @@ Public Class MainWindowTests
         Next
         Assert.DoesNotContain(".movenext", code)
     End Sub
+
+    ' On a php page the jQuery slide walks its table's rows in PHP; generated as static, a slice
+    ' showing five rows opens the loop that it closes.
+    <Fact>
+    Public Sub Php_page_slide_reads_its_table_rows_in_php()
+        Dim w = MainWindow()
+        Command(w, "File", "New")
+        power.add(Field(Of uc_div_edit)(w, "Uc_div_edit1").Ctl_cut1, 50, 50, 100, 60, "0", "", "")
+        Dim r As DataRow = power.dt.Rows(0), n As String = power.dt.Rows(0)("name").ToString
+        r("is_swf_switch") = "1" : r("is_swf_switch_type") = "Jquery switching mode with tiny dot in lower right corner"
+        r("data_table") = "news" : r("img_field") = "pic" : r("template_item_field_title") = "title" : r("link_field") = "id"
+        Dim ext As ToolStripComboBox = Field(Of ToolStripComboBox)(w, "file_ext")
+        Dim old As String = ext.Text
+        ext.Text = ".php"
+        WithDialogs(Sub() Command(w, "Generate", "Generate page (F5)"), Sub(f) Click(f, "No", "OK"))
+        Dim code As String = Field(Of ScintillaNet.Scintilla)(w, "TextBox1").Text
+        Assert.Contains("while($r_" & n & "=$db->fetch_row($result_" & n & ")){", code)
+        Assert.Contains("<?php echo $lis_" & n & "; ?>", code)
+        r("is_swf_switch") = "0" : r("template_item_field_title") = "" : r("data_top_num") = "5"
+        WithDialogs(Sub() Command(w, "Generate", "Static page and program files"), Sub(f) Click(f, "No", "OK"))
+        ext.Text = old
+        Assert.Contains("while($i_" & n & "<$j_" & n, power.div_static_code)
+    End Sub
 End Class
 
 ''' <summary>Page export: the written page of a two-slice design.</summary>
