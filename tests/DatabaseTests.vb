@@ -38,6 +38,22 @@ Public Class DatabaseTests
         Return w
     End Function
 
+    ''' <summary>
+    ''' Database ▸ Field settings… with edit applied to its grid, then Generate data code… into a
+    ''' fresh folder of that name under the temp folder, which becomes the site path.
+    ''' </summary>
+    Private Shared Sub FieldSettingsThenGenerate(ByVal w As frm_main, ByVal folder As String, ByVal edit As Action(Of DataGridView))
+        WithDialogs(Sub() Command(w, "Database", "Field settings..."),
+                    Sub(f)
+                        edit(AllControls(f).OfType(Of DataGridView).First())
+                        f.Close()
+                    End Sub)
+        power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), folder)
+        If IO.Directory.Exists(power.site_path) Then IO.Directory.Delete(power.site_path, True)
+        IO.Directory.CreateDirectory(power.site_path)
+        WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
+    End Sub
+
     Private Shared Function Fields(ByVal t As DataTable) As String
         Return String.Join(",", t.Rows.Cast(Of DataRow).Select(Function(r) r("Field").ToString))
     End Function
@@ -80,25 +96,20 @@ Public Class DatabaseTests
     <Fact>
     Public Sub Php_list_page_from_fields_marked_in_the_field_settings()
         Dim w = NewsAfterConnect("php")
-        WithDialogs(Sub() Command(w, "Database", "Field settings..."),
-                    Sub(f)
-                        Dim grid = AllControls(f).OfType(Of DataGridView).First()
-                        grid.Rows(1).Cells("seekby").Value = True
-                        grid.Rows(0).Cells("orderby").Value = True
-                        ' Title and id checked for repeats; content a combo box of inline values,
-                        ' listed by its text; addtime only shown.
-                        grid.Rows(1).Cells("addCheckExist").Value = True
-                        grid.Rows(0).Cells("addCheckExist").Value = True
-                        grid.Rows(2).Cells("EditType").Value = "combox"
-                        grid.Rows(2).Cells("comboxValue").Value = "1|One"
-                        grid.Rows(2).Cells("dataListShow").Value = True
-                        grid.Rows(3).Cells("EditType").Value = "showValue"
-                        grid.Rows(3).Cells("FormShow").Value = True
-                        f.Close()
-                    End Sub)
-        power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_php")
-        IO.Directory.CreateDirectory(power.site_path)
-        WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
+        FieldSettingsThenGenerate(w, "welvidor_php",
+            Sub(grid)
+                grid.Rows(1).Cells("seekby").Value = True
+                grid.Rows(0).Cells("orderby").Value = True
+                ' Title and id checked for repeats; content a combo box of inline values,
+                ' listed by its text; addtime only shown.
+                grid.Rows(1).Cells("addCheckExist").Value = True
+                grid.Rows(0).Cells("addCheckExist").Value = True
+                grid.Rows(2).Cells("EditType").Value = "combox"
+                grid.Rows(2).Cells("comboxValue").Value = "1|One"
+                grid.Rows(2).Cells("dataListShow").Value = True
+                grid.Rows(3).Cells("EditType").Value = "showValue"
+                grid.Rows(3).Cells("FormShow").Value = True
+            End Sub)
         Dim list As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_list.php"))
         Assert.Contains("<option value='title'", list)
         Assert.Contains(" order by id desc", list)
@@ -123,21 +134,15 @@ Public Class DatabaseTests
     <Fact>
     Public Sub Php_form_list_boxes_mark_the_stored_item_and_read_their_list_table()
         Dim w = NewsAfterConnect("php")
-        WithDialogs(Sub() Command(w, "Database", "Field settings..."),
-                    Sub(f)
-                        Dim grid = AllControls(f).OfType(Of DataGridView).First()
-                        For Each i As Integer In {1, 2}
-                            grid.Rows(i).Cells("EditType").Value = "listbox"
-                            grid.Rows(i).Cells("FormShow").Value = True
-                        Next
-                        grid.Rows(1).Cells("listValue").Value = "1|One"
-                        grid.Rows(2).Cells("listTable").Value = "code_cata"
-                        f.Close()
-                    End Sub)
-        power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_php_list")
-        If IO.Directory.Exists(power.site_path) Then IO.Directory.Delete(power.site_path, True)
-        IO.Directory.CreateDirectory(power.site_path)
-        WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
+        FieldSettingsThenGenerate(w, "welvidor_php_list",
+            Sub(grid)
+                For Each i As Integer In {1, 2}
+                    grid.Rows(i).Cells("EditType").Value = "listbox"
+                    grid.Rows(i).Cells("FormShow").Value = True
+                Next
+                grid.Rows(1).Cells("listValue").Value = "1|One"
+                grid.Rows(2).Cells("listTable").Value = "code_cata"
+            End Sub)
         Dim add As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_add.php"))
         Assert.Contains("<option value='1' <? if($title==""1""){echo ' selected';}?>>One</option>", add)
         Assert.Contains("<?=createCombox(""code_cata"",", add)
@@ -149,23 +154,18 @@ Public Class DatabaseTests
     <Fact>
     Public Sub Asp_add_page_encodes_a_shown_value_and_selects_the_stored_list_item()
         Dim w = NewsAfterConnect("asp")
-        WithDialogs(Sub() Command(w, "Database", "Field settings..."),
-                    Sub(f)
-                        Dim grid = AllControls(f).OfType(Of DataGridView).First()
-                        grid.Rows(1).Cells("EditType").Value = "showValue"
-                        grid.Rows(1).Cells("FormShow").Value = True
-                        grid.Rows(2).Cells("EditType").Value = "listbox"
-                        grid.Rows(2).Cells("listValue").Value = "1|One"
-                        grid.Rows(2).Cells("FormShow").Value = True
-                        ' A list box of a list table gets its options from it.
-                        grid.Rows(3).Cells("EditType").Value = "listbox"
-                        grid.Rows(3).Cells("listTable").Value = "code_cata"
-                        grid.Rows(3).Cells("FormShow").Value = True
-                        f.Close()
-                    End Sub)
-        power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_asp")
-        IO.Directory.CreateDirectory(power.site_path)
-        WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
+        FieldSettingsThenGenerate(w, "welvidor_asp",
+            Sub(grid)
+                grid.Rows(1).Cells("EditType").Value = "showValue"
+                grid.Rows(1).Cells("FormShow").Value = True
+                grid.Rows(2).Cells("EditType").Value = "listbox"
+                grid.Rows(2).Cells("listValue").Value = "1|One"
+                grid.Rows(2).Cells("FormShow").Value = True
+                ' A list box of a list table gets its options from it.
+                grid.Rows(3).Cells("EditType").Value = "listbox"
+                grid.Rows(3).Cells("listTable").Value = "code_cata"
+                grid.Rows(3).Cells("FormShow").Value = True
+            End Sub)
         Dim add As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_add.asp"))
         Assert.Contains("<%=Server.HTMLEncode(title & """")%>", add)
         Assert.Contains("<option value='1' <% if content=""1"" then response.write "" selected""%>>One</option>", add)
@@ -210,19 +210,14 @@ Public Class DatabaseTests
     <Fact>
     Public Sub Jsp_data_code_list_deletes_the_requested_row()
         Dim w = NewsAfterConnect("jsp")
-        WithDialogs(Sub() Command(w, "Database", "Field settings..."),
-                    Sub(f)
-                        Dim grid = AllControls(f).OfType(Of DataGridView).First()
-                        grid.Rows(1).Cells("seekby").Value = True
-                        ' A list box of a list table gets its options from it.
-                        grid.Rows(2).Cells("EditType").Value = "listbox"
-                        grid.Rows(2).Cells("listTable").Value = "code_cata"
-                        grid.Rows(2).Cells("FormShow").Value = True
-                        f.Close()
-                    End Sub)
-        power.site_path = IO.Path.Combine(IO.Path.GetTempPath(), "welvidor_jsp")
-        IO.Directory.CreateDirectory(power.site_path)
-        WithDialogs(Sub() Command(w, "Database", "Generate data code..."), Sub(f) Click(f, "OK"))
+        FieldSettingsThenGenerate(w, "welvidor_jsp",
+            Sub(grid)
+                grid.Rows(1).Cells("seekby").Value = True
+                ' A list box of a list table gets its options from it.
+                grid.Rows(2).Cells("EditType").Value = "listbox"
+                grid.Rows(2).Cells("listTable").Value = "code_cata"
+                grid.Rows(2).Cells("FormShow").Value = True
+            End Sub)
         Dim list As String = IO.File.ReadAllText(IO.Path.Combine(power.site_path, "news_list.jsp"))
         Assert.Contains("sql = ""select  * from SCOTT.news where id=""+Long.parseLong(id);", list)
         Assert.Contains("cls_db.ExecSql(""delete"" + sql.substring(sql.indexOf("" from "")));", list)
